@@ -289,8 +289,8 @@ Public Class Form1
             ' first "\" becomes ":\", giving "srv:\share\db". Only the first match is replaced
             ' each time (count 1).
             If xdbpath Like "\\*" Then
-                xdbpath = Replace(xdbpath, "\\", "", 1)
-                xdbpath = Replace(xdbpath, "\", ":\", 1)
+                xdbpath = Strings.Replace(xdbpath, "\\", "", 1)
+                xdbpath = Strings.Replace(xdbpath, "\", ":\", 1)
             End If
 
             ' Both boxes end with "\", so txtdbpath1 holds the converted form and txtdbpath the

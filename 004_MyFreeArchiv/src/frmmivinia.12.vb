@@ -5,15 +5,6 @@ Imports MyFreeArchivDLL.MyFreeArchivDLLFunktion
 Partial Public Class frmmivinia
     Inherits Form
 
-    ''' <summary>
-    ''' Doubles single quotes so the value can sit inside a SQL string literal, so "it's" becomes
-    ''' "it''s". Nothing and DBNull become an empty string.
-    ''' </summary>
-    Private Function SqlText(ByVal wert As Object) As String
-        If wert Is Nothing OrElse IsDBNull(wert) Then Return ""
-        Return Replace(CStr(wert), "'", "''")
-    End Function
-
     Sub BearbeitenDokumente()
         Dim xzähler As Integer
         Dim xidvorhanden As String = "N"
