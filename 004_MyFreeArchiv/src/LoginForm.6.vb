@@ -112,6 +112,9 @@ Partial Public Class LoginForm
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            ' Also closes con when the CSV file is missing, so the next Open finds it closed.
+            con.Close()
         End Try
     End Sub
 
@@ -119,7 +122,8 @@ Partial Public Class LoginForm
     Sub UpdateFelderCBGRUPPE()
         Const delim As String = ";"
         Dim spl() As String
-        ' This file is read from readValue, not from dbpathserver like DataMapper.csv.
+        ' This file is read from readValue (Module1, the LaufwerkServerFBORG folder set by
+        ' ProviderStandardFB), not from dbpathserver like DataMapper.csv.
         Dim xdir As String = readValue & "CBGruppe.csv"
         Dim readdir As String = readValue
         Dim str() As String = Nothing
@@ -206,15 +210,19 @@ Partial Public Class LoginForm
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            ' Also closes con when the CSV file is missing, so the next Open finds it closed.
+            con.Close()
         End Try
     End Sub
 
 
     ''' <summary>
-    ''' This logs a logout caused by a missing internet connection, ends the helper programs,
-    ''' removes temporary files and login rows, and then ends the application.
+    ''' This logs a logout (by default one caused by a missing internet connection; the main menu
+    ''' passes "Abmeldung"), ends the helper programs, removes temporary files and login rows, and
+    ''' then ends the application.
     ''' </summary>
-    Sub Abmeldung()
+    Sub Abmeldung(Optional ByVal xfunktion As String = "Abmeldung fehlende Internetverbindung.")
         Dim x As Integer
         Try
             con.Open()
@@ -226,9 +234,10 @@ Partial Public Class LoginForm
             ' This sets xnewidlog, which @id reads.
             letzteIDermittelnLogbuch()
             cmd.CommandText = "insert into tbllog(id,benutzerid, benutzer, datum, funktion, seriennummer, logdatum)" &
-            "values (@id, @benutzerid, @benutzer, @datum, 'Abmeldung fehlende Internetverbindung.', @seriennummer, @logdatum)"
+            "values (@id, @benutzerid, @benutzer, @datum, @funktion, @seriennummer, @logdatum)"
             cmd.Parameters.Clear()
             cmd.Parameters.AddWithValue("@id", CStr(xnewidlog))
+            cmd.Parameters.AddWithValue("@funktion", xfunktion)
             ' If() turns a Nothing value into an empty string, so the log row gets an empty field
             ' rather than a missing parameter value.
             cmd.Parameters.AddWithValue("@benutzerid", If(xpwid, ""))

@@ -426,4 +426,236 @@ Partial Public Class LoginForm
         End Try
         con.Close()
     End Sub
+    ''' <summary>
+    ''' Fills the user list with every user of tblpasswortstammsatz; IDs holds their ids in the same
+    ''' order.
+    ''' </summary>
+    Public Sub BenutzerEintragen()
+        ComboBox1.Items.Clear()
+        IDs.Clear()
+        Try
+            con.Open()
+            cmd.CommandText = "select id, benutzer from tblpasswortstammsatz order by id"
+            reader = cmd.ExecuteReader
+            While reader.Read
+                If IsDBNull(reader("benutzer")) = False Then
+                    ComboBox1.Items.Add(RTrim(reader("benutzer")))
+                    IDs.Add(reader("id"))
+                End If
+            End While
+            reader.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            con.Close()
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Reads the mask-call folder and its stop file from MyFreeArchiv.ini (KEY|value| lines, written
+    ''' by the launcher). Without the file the defaults stay.
+    ''' </summary>
+    Sub INILesen()
+        Dim DateiINI As String = userDir & "\MyFreeArchiv\MyFreeArchiv.ini"
+        If File.Exists(DateiINI) = False Then Exit Sub
+        Try
+            For Each sLine As String In File.ReadAllLines(DateiINI, System.Text.Encoding.Default)
+                Dim Feld() As String = sLine.Split("|")
+                If Feld.Length < 2 Then Continue For
+                Select Case Feld(0)
+                    Case Is = "FILEPATHMASKENAUFRUF" : filepathmaskenaufruf = Feld(1)
+                    Case Is = "FILEPATHMASKENAUFRUFSTOP" : filepathmaskenaufrufstop = Feld(1)
+                End Select
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Starts a helper program the launcher copied into the user folder: MyFreeArchivSynchro.exe
+    ''' (DateiStartProcess) at login, MyFreeArchivMasken.exe (DateiStartProcessManuell) from the
+    ''' main menu, as the launcher starts MyFreeArchiv.exe.
+    ''' </summary>
+    Public Sub ProzessStarten(Optional ByVal xManuell As Boolean = False)
+        Dim xDatei As String = If(xManuell, DateiStartProcessManuell, DateiStartProcess)
+        If File.Exists(xDatei) = False Then
+            MessageBox.Show("Anwendung " & xDatei & " nicht vorhanden.", xProduktName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Dim p As New Process
+        Try
+            p.StartInfo.UseShellExecute = False
+            p.StartInfo.FileName = xDatei
+            p.StartInfo.CreateNoWindow = True
+            p.Start()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Takes the first call file DMS.<id>.txt from the mask-call folder, in the form frmdmssuche
+    ''' writes it (id~lang~gruppe~kurz~id~dbspalte~), hands its object over to frmmivinia through the
+    ''' globals, deletes the file and opens the archive window. A file with fewer than six fields is
+    ''' left for the next tick (it may still be being written).
+    ''' </summary>
+    Public Sub MaskenaufrufLesen()
+        treffer = "N"
+        Filename = Nothing
+        Filenurname = Nothing
+        FileArt = Nothing
+        Try
+            For Each xDatei As String In Directory.GetFiles(filepathmaskenaufruf, "DMS.*.txt")
+                Filename = xDatei
+                Filenurname = Path.GetFileName(xDatei)
+                FileArt = Split(Filenurname, ".")(0)
+                treffer = "J"
+                Exit For
+            Next
+        Catch ex As Exception
+        End Try
+        If treffer = "N" Then Exit Sub
+        Try
+            deinString = Split(File.ReadAllText(Filename, System.Text.Encoding.Default).Trim, "~")
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        If deinString.Length < 6 Then Exit Sub
+        gid = deinString(0)
+        dmsnamekriegfb = deinString(1)
+        xMaskNameLang = deinString(1)
+        dmsgruppekriegfb = deinString(2)
+        xMaskNameKurz = deinString(3)
+        dmsidkriegfb = deinString(4)
+        dmsspalte = deinString(5)
+        Try
+            File.Delete(Filename)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Dim xMaske As New frmmivinia
+        xMaske.Show()
+    End Sub
+    Private Sub LoginForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ProviderStandardFB()
+        INILesen()
+    End Sub
+    ''' <summary>
+    ''' The form starts minimized; one second later it shows lbldb ("Datenbanken werden
+    ''' synchronisiert") over the whole screen, and Timer9 does the work once it is painted.
+    ''' </summary>
+    Private Sub Timer8_Tick(sender As Object, e As EventArgs) Handles Timer8.Tick
+        Timer8.Enabled = False
+        lbldb.Visible = True
+        WindowState = FormWindowState.Maximized
+        Timer9.Enabled = True
+    End Sub
+    ''' <summary>
+    ''' Start-up: database updates and CSV imports, licence state, user list; then the login comes
+    ''' up at its size.
+    ''' </summary>
+    Private Sub Timer9_Tick(sender As Object, e As EventArgs) Handles Timer9.Tick
+        Timer9.Enabled = False
+        Cursor.Current = Cursors.WaitCursor
+        Update8000()
+        Update9000()
+        Update10000()
+        Update11000()
+        Update12000()
+        UpdateFelderErweiterteEigenschaften()
+        UpdateFelderCBGRUPPE()
+        BenutzerEintragen()
+        Cursor.Current = Cursors.Default
+        lbldb.Visible = False
+        WindowState = FormWindowState.Normal
+        Lizenz()
+        Timer3.Enabled = True
+    End Sub
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
+        Timer3.Enabled = False
+        Activate()
+        ComboBox1.Focus()
+    End Sub
+    Private Sub LoginForm_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+        If Me.WindowState = FormWindowState.Normal Then
+            Me.Height = lngHeight
+            Me.Width = lngWidth
+        End If
+    End Sub
+    ''' <summary>
+    ''' PasswortPrüfen reads the hidden UsernameTextBox, which takes the user chosen in the list.
+    ''' </summary>
+    Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox1.GotFocus, PasswordTextBox.Validated
+        UsernameTextBox.Text = ComboBox1.Text
+    End Sub
+    ''' <summary>
+    ''' Login: PasswortPrüfen writes the session and log rows or refuses with its message. The user
+    ''' goes to the registry (Benutzer = id, Benutzername = name) for MyFreeArchivSynchro, the DMS
+    ''' search and betriebsdatenupdatedatuminternet; then the login hides and Timer2 opens the main
+    ''' menu.
+    ''' </summary>
+    Private Sub OK_Click(sender As Object, e As EventArgs) Handles OK.Click
+        UsernameTextBox.Text = ComboBox1.Text
+        xfpass = False
+        PasswortPrüfen()
+        If xfpass = True Then Exit Sub
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzer", xpwid)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzername", xbenutzer)
+        PasswortDateienEintragen()
+        betriebsdatenupdatedatuminternet()
+        Me.Visible = False
+        Timer2.Enabled = True
+    End Sub
+    Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
+        End
+    End Sub
+    ''' <summary>
+    ''' After the login: opens the main menu, starts MyFreeArchivSynchro (Timer1) and the polling of
+    ''' the call files (Timer4).
+    ''' </summary>
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        Timer2.Enabled = False
+        frmhauptmenue.Show()
+        Timer1.Enabled = True
+        Timer4.Enabled = True
+    End Sub
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        Timer1.Enabled = False
+        ProzessStarten()
+    End Sub
+    ''' <summary>
+    ''' Polls the mask-call folder. While the stop file exists, Timer5 waits instead.
+    ''' </summary>
+    Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles Timer4.Tick
+        If File.Exists(filepathmaskenaufrufstop) Then
+            Timer4.Enabled = False
+            Timer5.Enabled = True
+            Exit Sub
+        End If
+        MaskenaufrufLesen()
+    End Sub
+    Private Sub Timer5_Tick(sender As Object, e As EventArgs) Handles Timer5.Tick
+        If File.Exists(filepathmaskenaufrufstop) Then Exit Sub
+        Timer5.Enabled = False
+        Timer4.Enabled = True
+    End Sub
+    ''' <summary>
+    ''' Licence key entry: the typed key is stored in tblbetriebsdaten.gdatum (row 2) and the
+    ''' licence is checked again by Lizenz.
+    ''' </summary>
+    Private Sub btnlizenz_Click(sender As Object, e As EventArgs) Handles btnlizenz.Click
+        Dim xSchluessel As String = InputBox("Bitte geben Sie den Lizenzschlüssel ein.", "Lizenzschlüsseleingabe")
+        If xSchluessel = "" Then Exit Sub
+        Try
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "update tblbetriebsdaten set gdatum = @gdatum where ID = 2"
+            cmd.Parameters.AddWithValue("@gdatum", xSchluessel)
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            cmd.Parameters.Clear()
+            con.Close()
+        End Try
+        Lizenz()
+    End Sub
 End Class

@@ -8,17 +8,16 @@ Partial Public Class LoginForm
     Inherits System.Windows.Forms.Form
 
 
-    Private Datei As String = userDir & "\MyFreeArchive\MyFreeArchive.txt"
-    Private DateiInProcess As String = userDir & "\MyFreeArchive\ImportInProcess.txt"
-    Private DateiStartProcess As String
-    Private DateiStartProcessManuell As String
+    Private Datei As String = userDir & "\MyFreeArchiv\MyFreeArchive.txt"
+    Private DateiInProcess As String = userDir & "\MyFreeArchiv\ImportInProcess.txt"
+    Private DateiStartProcess As String = userDir & "\MyFreeArchiv\MyFreeArchivSynchro.exe"
+    Private DateiStartProcessManuell As String = userDir & "\MyFreeArchiv\MyFreeArchivMasken.exe"
     Private xlasttime As DateTime
     Private xErsterStart As String = "N"
     Private xabgLizenz As String
     Private xorgabglizenz As String
     Private xclientlizenz As String = Nothing
     Private xFehler As String = "N"
-    Private readValue As String
     Private xmeld01 As String = "Beispiel Software" & Chr(10) & Chr(13) & "Bestellen Sie Ihre Lizenz unter info(at).vertrieb.example"
     Private xLizenzArtArchiv As String
     Private laufwerk As String
@@ -34,6 +33,7 @@ Partial Public Class LoginForm
     Private Filenurname As String = Nothing
     Private FileArt As String = Nothing
     Private filepathmaskenaufruf As String = userDir & "\MyFreeArchiv\AutoAufruf\"
+    Private filepathmaskenaufrufstop As String
     Private xLaufwerk As String
     Private xNetWorkOK As String = "N"
     Private xUpdatefehler As String

@@ -1,0 +1,71 @@
+''' <summary>
+''' Main menu after the login: one button for each form that no other form opens. Closing it logs
+''' off (LoginForm.Abmeldung) and ends the program.
+''' </summary>
+Public Class frmhauptmenue
+
+    Private Sub btnmivinia_Click(sender As Object, e As EventArgs) Handles btnmivinia.Click
+        frmmivinia.Show()
+    End Sub
+    Private Sub btndmssuche_Click(sender As Object, e As EventArgs) Handles btndmssuche.Click
+        ' "3" shows the search tab.
+        xtreewoher = "3"
+        frmdmssuche.Show()
+    End Sub
+    Private Sub btnstandardmenue_Click(sender As Object, e As EventArgs) Handles btnstandardmenue.Click
+        frmstandardMenue.Show()
+    End Sub
+    Private Sub btndokugruppe_Click(sender As Object, e As EventArgs) Handles btndokugruppe.Click
+        dokugruppe.Show()
+    End Sub
+    Private Sub btndokrechte_Click(sender As Object, e As EventArgs) Handles btndokrechte.Click
+        frmdokrechte.Show()
+    End Sub
+    Private Sub btnwertemenge_Click(sender As Object, e As EventArgs) Handles btnwertemenge.Click
+        ' Group 1 = Wertemengen (2 = Erweiterte Eigenschaften).
+        xfeldeigenschaftengruppe = 1
+        frmwertemenge.Show()
+    End Sub
+    Private Sub btnuser_Click(sender As Object, e As EventArgs) Handles btnuser.Click
+        frmuserIcon.Show()
+    End Sub
+    Private Sub btnrechte_Click(sender As Object, e As EventArgs) Handles btnrechte.Click
+        frmRechteIcon.Show()
+    End Sub
+    Private Sub btnbetriebsdaten_Click(sender As Object, e As EventArgs) Handles btnbetriebsdaten.Click
+        frmbetriebsdatenIcon.Show()
+    End Sub
+    Private Sub btnlogbuch_Click(sender As Object, e As EventArgs) Handles btnlogbuch.Click
+        frmlogbuchIcon.Show()
+    End Sub
+    Private Sub btnstandard_Click(sender As Object, e As EventArgs) Handles btnstandard.Click
+        frmStandardIcon.Show()
+    End Sub
+    Private Sub btnhilfetexte_Click(sender As Object, e As EventArgs) Handles btnhilfetexte.Click
+        frmHilfe.Show()
+    End Sub
+    Private Sub btndbpfad_Click(sender As Object, e As EventArgs) Handles btndbpfad.Click
+        frmdbpfad.Show()
+    End Sub
+    Private Sub btndatenbankupdate_Click(sender As Object, e As EventArgs) Handles btndatenbankupdate.Click
+        DatenbankUpdate.Show()
+    End Sub
+    Private Sub btnzuordnung_Click(sender As Object, e As EventArgs) Handles btnzuordnung.Click
+        frmzuordnung.Show()
+    End Sub
+    Private Sub btnform1_Click(sender As Object, e As EventArgs) Handles btnform1.Click
+        Form1.Show()
+    End Sub
+    Private Sub btnform3_Click(sender As Object, e As EventArgs) Handles btnform3.Click
+        Form3.Show()
+    End Sub
+    Private Sub btnform4_Click(sender As Object, e As EventArgs) Handles btnform4.Click
+        Form4.Show()
+    End Sub
+    Private Sub btnhilfe_Click(sender As Object, e As EventArgs) Handles btnhilfe.Click
+        LoginForm.ProzessStarten(True)
+    End Sub
+    Private Sub frmhauptmenue_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        LoginForm.Abmeldung("Abmeldung")
+    End Sub
+End Class
