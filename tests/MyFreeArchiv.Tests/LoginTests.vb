@@ -1,0 +1,256 @@
+Imports System.Diagnostics
+Imports MyFreeArchiv
+
+''' <summary>
+''' MyFreeArchiv.exe's start (LoginForm): start-up, login, main menu, licence entry, call files and
+''' logout, driven through LoginForm's own handlers on a fresh database.
+''' </summary>
+Public Class LoginTests
+    Implements IClassFixture(Of Testumgebung)
+
+    Private ReadOnly umgebung As Testumgebung
+
+    Public Sub New(u As Testumgebung)
+        umgebung = u
+        xpwid = "1"
+        xbenutzer = "Administrator"
+        xAnmeldungOK = "N"
+        gid = Nothing
+        dmsgruppekriegfb = Nothing
+        dmsnamekriegfb = Nothing
+        dmsidkriegfb = Nothing
+        dmsspalte = Nothing
+        umgebung.Sql("delete from tblanmeldung")
+    End Sub
+
+    ''' <summary>A login form whose start-up timer is off, shown, with its user list.</summary>
+    Private Function Anmeldemaske() As LoginForm
+        Dim f As New LoginForm()
+        f.Timer8.Enabled = False
+        f.Show()
+        f.WindowState = FormWindowState.Normal
+        f.BenutzerEintragen()
+        Return f
+    End Function
+
+    Private Sub Anmelden(f As LoginForm, passwort As String)
+        f.ComboBox1.SelectedItem = "Demo"
+        f.PasswordTextBox.Text = passwort
+        f.OK.PerformClick()
+    End Sub
+
+    Private Shared Function Hauptmenue() As frmhauptmenue
+        Return Application.OpenForms.OfType(Of frmhauptmenue)().SingleOrDefault()
+    End Function
+
+    Private Shared Sub Schliessen(ParamArray formulare As Form())
+        For Each f As Form In formulare
+            If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartAktualisiertDatenbankUndZeigtAnmeldung()
+        File.WriteAllLines(Path.Combine(umgebung.Ordner, "CBGruppe.csv"), {"s1;s2;s3;s4;s5;ablage", "Kundenakte;KUNDE;1;J;spalte30;nein"})
+        Dim f As New LoginForm()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                Meldungen.Warten(4000)
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Contains("Demo", f.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
+            Assert.False(f.lbldb.Visible)
+            Assert.Equal(FormWindowState.Normal, f.WindowState)
+            Assert.Equal(250, f.Height)
+            Assert.Equal("KUNDE", CStr(umgebung.Sql("select spalte2 from tblcbgruppe where spalte1 = 'Kundenakte'")).Trim())
+            Assert.True(File.Exists(Path.Combine(umgebung.Ordner, "xCBGruppe.csv")))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UpdateFelderOhneCsvLassenVerbindungZu()
+        Dim f = Anmeldemaske()
+        Try
+            f.UpdateFelderErweiterteEigenschaften()
+            f.UpdateFelderCBGRUPPE()
+            Assert.Equal(ConnectionState.Closed, con.State)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DemoWirdAngemeldet()
+        Dim f = Anmeldemaske()
+        Try
+            Using m As New Meldungen()
+                Anmelden(f, "demo")
+                Meldungen.Warten(500)
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.False(f.Visible)
+            Assert.True(Hauptmenue().Visible)
+            Dim id As String = CStr(umgebung.Sql("select id from tblpasswortstammsatz where benutzer = 'Demo'")).Trim()
+            Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tblanmeldung where serialnr = @p0", id & "--" & My.Computer.Name)))
+            Assert.True(CInt(umgebung.Sql("select count(*) from tbllog where funktion = 'Anmeldung' and benutzer = 'Demo'")) > 0)
+            Assert.Equal(id, CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzer", Nothing)))
+            Assert.Equal("Demo", CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzername", Nothing)))
+        Finally
+            f.Timer1.Enabled = False
+            f.Timer4.Enabled = False
+            Schliessen(Hauptmenue(), f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FalschesKennwortUndLeereAuswahlWerdenAbgewiesen()
+        Dim f = Anmeldemaske()
+        Try
+            Using m As New Meldungen()
+                Anmelden(f, "falsch")
+                f.ComboBox1.SelectedIndex = -1
+                f.PasswordTextBox.Text = "demo"
+                f.OK.PerformClick()
+                Assert.Equal({"Bitte zuerst richtigen Benutzer und Passwort eingeben!", "Bitte zuerst Benutzer und Passwort eingeben!"}, m.Texte)
+            End Using
+            Assert.True(f.Visible)
+            Assert.Equal(0, CInt(umgebung.Sql("select count(*) from tblanmeldung")))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HauptmenueOeffnetJedesFormular()
+        Dim f = Anmeldemaske()
+        Try
+            Using m As New Meldungen()
+                Anmelden(f, "demo")
+                Meldungen.Warten(300)
+                f.Timer1.Enabled = False
+                f.Timer4.Enabled = False
+                For Each knopf As Button In Hauptmenue().Controls.OfType(Of Button)().Where(Function(b) b.Name <> "btnhilfe")
+                    Dim vorher = Application.OpenForms.Cast(Of Form)().ToList()
+                    knopf.PerformClick()
+                    Meldungen.Warten(200)
+                    Dim neu = Application.OpenForms.Cast(Of Form)().Except(vorher).ToList()
+                    Assert.True(neu.Count = 1 AndAlso neu(0).Visible, knopf.Text & ": " & String.Join(" | ", m.Texte))
+                    ' frmdbpfad ends the program when it is closed, so it is only disposed.
+                    If neu(0).Name <> "frmdbpfad" Then neu(0).Close()
+                    Schliessen(neu(0))
+                Next
+                Assert.Empty(m.Texte)
+                Hauptmenue().btnhilfe.PerformClick()
+                Assert.Contains("MyFreeArchivMasken.exe nicht vorhanden", m.Texte.Single())
+            End Using
+        Finally
+            Schliessen(Hauptmenue(), f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LizenzschluesselWirdGespeichertAberNichtAngenommen()
+        umgebung.Sql("update tblbetriebsdaten set abglizenz = 'J' where id = 2")
+        Dim f = Anmeldemaske()
+        Try
+            Using m As New Meldungen()
+                m.Dialog = Sub(d)
+                               d.Controls.OfType(Of TextBox)().Single().Text = "ABCDE-12345"
+                               d.DialogResult = DialogResult.OK
+                           End Sub
+                f.Lizenz()
+                f.btnlizenz.PerformClick()
+                Assert.Equal(2, m.Texte.Count)
+                Assert.StartsWith("Lizenzschlüssel-Fehler", m.Texte(1))
+                Assert.EndsWith(MyFreeArchivDLL.MyFreeArchivDLLFunktion.ObjektStreamIMG.objekt_lizenz_zeigen(xdbpathpruef), m.Texte(1))
+            End Using
+            Assert.Equal("ABCDE-12345", CStr(umgebung.Sql("select gdatum from tblbetriebsdaten where id = 2")).Trim())
+            Assert.False(f.OK.Enabled)
+        Finally
+            umgebung.Sql("update tblbetriebsdaten set abglizenz = 'N', gdatum = NULL where id = 2")
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AufrufdateiOeffnetArchivFuerDasObjekt()
+        Dim ordner As String = Path.Combine(umgebung.Daten, "DMS")
+        Dim datei As String = Path.Combine(ordner, "DMS.4711.txt")
+        Dim f = Anmeldemaske()
+        Dim archiv As Form = Nothing
+        Try
+            Using m As New Meldungen()
+                Anmelden(f, "demo")
+                Meldungen.Warten(300)
+                f.Timer1.Enabled = False
+                File.WriteAllText(datei, "4711~Müller GmbH, Hamburg~KUNDE~Müller~4711~spalte30~")
+                f.Timer4.Interval = 100
+                Meldungen.Warten(1000)
+                archiv = Application.OpenForms.OfType(Of frmmivinia)().Single()
+                Assert.Empty(m.Texte)
+            End Using
+            Dim a = DirectCast(archiv, frmmivinia)
+            Assert.Equal("4711", a.txtID.Text)
+            Assert.Equal("KUNDE", a.txtgruppe.Text)
+            Assert.Equal("Müller", a.txtkdkurz.Text)
+            Assert.Equal("Müller GmbH, Hamburg", a.txtkdlang.Text)
+            Assert.Equal("spalte30", a.txtdbspalte.Text)
+            Assert.False(File.Exists(datei))
+        Finally
+            f.Timer4.Enabled = False
+            Schliessen(archiv, Hauptmenue(), f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AufrufdateiWartetSolangeStopdateiDa()
+        Dim ordner As String = Path.Combine(umgebung.Daten, "DMS")
+        Dim datei As String = Path.Combine(ordner, "DMS.4712.txt")
+        Dim stopp As String = Path.Combine(ordner, "xStopMaskenaufruf.txt")
+        Dim f = Anmeldemaske()
+        Try
+            File.WriteAllText(stopp, "")
+            File.WriteAllText(datei, "4712~Lang~KUNDE~Kurz~4712~spalte30~")
+            f.Timer4.Interval = 100
+            f.Timer4.Enabled = True
+            Meldungen.Warten(500)
+            Assert.True(File.Exists(datei))
+            Assert.False(f.Timer4.Enabled)
+            Assert.True(f.Timer5.Enabled)
+        Finally
+            f.Timer4.Enabled = False
+            f.Timer5.Enabled = False
+            File.Delete(stopp)
+            File.Delete(datei)
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Abmeldung ends the program (End), so it runs in a process of its own: Mono's csharp shell
+    ''' loads MyFreeArchiv.exe (its dependencies from the test's bin folder) and calls it as the main
+    ''' menu does.
+    ''' </summary>
+    <Fact>
+    Public Sub AbmeldungLoeschtSitzungen()
+        umgebung.Sql("insert into tblanmeldung (id, benutzerid, benutzer, serialnr, art) values (90, '1', 'Demo', @p0, 'Anmeldung')", "1--" & My.Computer.Name)
+        Dim tmp As String = Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "TMP", "bild.jpg")
+        File.WriteAllText(tmp, "x")
+        Dim skript As String = Path.Combine(umgebung.Ordner, "abmelden.cs")
+        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
+        File.WriteAllText(skript,
+            "System.AppDomain.CurrentDomain.AssemblyResolve += (s, e) => System.Reflection.Assembly.LoadFrom(@""" & bin & """ + new System.Reflection.AssemblyName(e.Name).Name + "".dll"");" & vbLf &
+            "var a = System.Reflection.Assembly.LoadFrom(@""" & Path.Combine(bin, "MyFreeArchiv.exe") & """);" & vbLf &
+            "a.GetType(""MyFreeArchiv.Module1"").GetMethod(""ProviderStandardFB"").Invoke(null, null);" & vbLf &
+            "var t = a.GetType(""MyFreeArchiv.LoginForm"");" & vbLf &
+            "t.GetMethod(""Abmeldung"").Invoke(System.Activator.CreateInstance(t), new object[] { ""Abmeldung"" });" & vbLf)
+        Testumgebung.Ausfuehren("csharp", "-r:System.Windows.Forms.dll """ & skript & """")
+        Assert.Equal(0, CInt(umgebung.Sql("select count(*) from tblanmeldung")))
+        Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbllog where funktion = 'Abmeldung'")))
+        Assert.False(File.Exists(tmp))
+    End Sub
+
+End Class
