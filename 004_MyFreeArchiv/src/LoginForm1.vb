@@ -484,7 +484,8 @@ Partial Public Class LoginForm
         Dim p As New Process
         Try
             p.StartInfo.UseShellExecute = False
-            p.StartInfo.FileName = xDatei
+            ' The full path has the platform's separators (Mono takes the program's folder from it).
+            p.StartInfo.FileName = Path.GetFullPath(xDatei)
             p.StartInfo.CreateNoWindow = True
             p.Start()
         Catch ex As Exception

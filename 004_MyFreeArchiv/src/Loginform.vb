@@ -41,8 +41,9 @@ Partial Public Class LoginForm
     Private anzahl As Integer
     Private xOrdnerKey As String
     Private xOrdnerKeyVergleich As String
-    Private lngHeight As Long = 250
-    Private lngWidth As Long = 530
+    ' Large enough for Label1 (95..537 x 221..320), which names the demo login.
+    Private lngHeight As Long = 370
+    Private lngWidth As Long = 560
     Private deinString As String()
     Private xPfadDatum As DateTime
     Private xZUDatumTage As Integer = 180

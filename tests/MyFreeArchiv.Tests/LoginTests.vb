@@ -62,7 +62,7 @@ Public Class LoginTests
             Assert.Contains("Demo", f.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
             Assert.False(f.lbldb.Visible)
             Assert.Equal(FormWindowState.Normal, f.WindowState)
-            Assert.Equal(250, f.Height)
+            Assert.Equal(370, f.Height)
             Assert.Equal("KUNDE", CStr(umgebung.Sql("select spalte2 from tblcbgruppe where spalte1 = 'Kundenakte'")).Trim())
             Assert.True(File.Exists(Path.Combine(umgebung.Ordner, "xCBGruppe.csv")))
         Finally
