@@ -594,7 +594,6 @@ Partial Public Class LoginForm
     ''' menu.
     ''' </summary>
     Private Sub OK_Click(sender As Object, e As EventArgs) Handles OK.Click
-        UsernameTextBox.Text = ComboBox1.Text
         xfpass = False
         PasswortPrüfen()
         If xfpass = True Then Exit Sub
