@@ -23,13 +23,15 @@ Public Class LoginTests
         umgebung.Sql("delete from tblanmeldung")
     End Sub
 
-    ''' <summary>A login form whose start-up timer is off, shown, with its user list.</summary>
+    ''' <summary>A login form after its start-up (Timer8, Timer9: database updates, user list).</summary>
     Private Function Anmeldemaske() As LoginForm
         Dim f As New LoginForm()
-        f.Timer8.Enabled = False
         f.Show()
-        f.WindowState = FormWindowState.Normal
-        f.BenutzerEintragen()
+        Dim ende As Date = Date.Now.AddSeconds(20)
+        Do Until f.ComboBox1.Items.Count > 0 OrElse Date.Now > ende
+            Meldungen.Warten(100)
+        Loop
+        Meldungen.Warten(200)
         Return f
     End Function
 
@@ -52,11 +54,10 @@ Public Class LoginTests
     <Fact>
     Public Sub StartAktualisiertDatenbankUndZeigtAnmeldung()
         File.WriteAllLines(Path.Combine(umgebung.Ordner, "CBGruppe.csv"), {"s1;s2;s3;s4;s5;ablage", "Kundenakte;KUNDE;1;J;spalte30;nein"})
-        Dim f As New LoginForm()
+        Dim f As LoginForm = Nothing
         Try
             Using m As New Meldungen()
-                f.Show()
-                Meldungen.Warten(4000)
+                f = Anmeldemaske()
                 Assert.Empty(m.Texte)
             End Using
             Assert.Contains("Demo", f.ComboBox1.Items.Cast(Of Object).Select(Function(o) CStr(o)))
@@ -132,6 +133,7 @@ Public Class LoginTests
                 Meldungen.Warten(300)
                 f.Timer1.Enabled = False
                 f.Timer4.Enabled = False
+                Assert.True(Hauptmenue() IsNot Nothing, String.Join(" | ", m.Texte))
                 For Each knopf As Button In Hauptmenue().Controls.OfType(Of Button)().Where(Function(b) b.Name <> "btnhilfe")
                     Dim vorher = Application.OpenForms.Cast(Of Form)().ToList()
                     knopf.PerformClick()
@@ -153,8 +155,8 @@ Public Class LoginTests
 
     <Fact>
     Public Sub LizenzschluesselWirdGespeichertAberNichtAngenommen()
-        umgebung.Sql("update tblbetriebsdaten set abglizenz = 'J' where id = 2")
         Dim f = Anmeldemaske()
+        umgebung.Sql("update tblbetriebsdaten set abglizenz = 'J' where id = 2")
         Try
             Using m As New Meldungen()
                 m.Dialog = Sub(d)
@@ -240,14 +242,14 @@ Public Class LoginTests
         Dim tmp As String = Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "TMP", "bild.jpg")
         File.WriteAllText(tmp, "x")
         Dim skript As String = Path.Combine(umgebung.Ordner, "abmelden.cs")
-        Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim bin As String = Path.GetDirectoryName(GetType(LoginForm).Assembly.Location) & "/"
         File.WriteAllText(skript,
             "System.AppDomain.CurrentDomain.AssemblyResolve += (s, e) => System.Reflection.Assembly.LoadFrom(@""" & bin & """ + new System.Reflection.AssemblyName(e.Name).Name + "".dll"");" & vbLf &
-            "var a = System.Reflection.Assembly.LoadFrom(@""" & Path.Combine(bin, "MyFreeArchiv.exe") & """);" & vbLf &
+            "var a = System.Reflection.Assembly.LoadFrom(@""" & bin & "MyFreeArchiv.exe"");" & vbLf &
             "a.GetType(""MyFreeArchiv.Module1"").GetMethod(""ProviderStandardFB"").Invoke(null, null);" & vbLf &
             "var t = a.GetType(""MyFreeArchiv.LoginForm"");" & vbLf &
             "t.GetMethod(""Abmeldung"").Invoke(System.Activator.CreateInstance(t), new object[] { ""Abmeldung"" });" & vbLf)
-        Testumgebung.Ausfuehren("csharp", "-r:System.Windows.Forms.dll """ & skript & """")
+        Assert.DoesNotContain("Exception", Testumgebung.Ausfuehren("csharp", "-r:System.Windows.Forms.dll """ & skript & """"))
         Assert.Equal(0, CInt(umgebung.Sql("select count(*) from tblanmeldung")))
         Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbllog where funktion = 'Abmeldung'")))
         Assert.False(File.Exists(tmp))
