@@ -486,6 +486,22 @@ Partial Public Class frmdokrechte
         End If
         FelderSchreibenDGVForm2()
     End Sub
+    ''' <summary>
+    ''' The typed user id or name goes to frmauswahlbenutzer in mode "Benutzer". The user picked
+    ''' there comes back as gid (id) and gidsuch (name), which cmdspeichernbenutzer then adds as a
+    ''' row. Closing the list without a pick empties both boxes.
+    ''' </summary>
+    Private Sub txtbenutzer_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtbenutzer.Validated
+        If txtbenutzer.Text = Nothing Then Exit Sub
+        MaskName = "Benutzer"
+        MaskModus = "Z"
+        gid = txtbenutzer.Text
+        frmauswahlbenutzer.ShowDialog()
+        txtbenutzer.Text = gid
+        txtbenutzername.Text = gidsuch
+        gid = Nothing
+        gidsuch = Nothing
+    End Sub
     Private Sub cmdloeschenbenutzer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdloeschenbenutzer.Click
         txtbenutzer.Text = Nothing
         txtbenutzername.Text = Nothing

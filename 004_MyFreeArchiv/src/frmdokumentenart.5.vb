@@ -39,6 +39,8 @@ Partial Public Class frmdokumentenart
         Dim xmyKey As String
 
         xmyKey = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmdokumentenart111", Nothing)
+        ' Nothing is stored before the first close, so the designer layout stays.
+        If xmyKey Is Nothing Then Exit Sub
 
         ' The saved string ends with "|", so Split gives one more, empty element after the four
         ' distances.
@@ -51,6 +53,7 @@ Partial Public Class frmdokumentenart
 
         'lese standartwert
         xmyKey = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmgenerell13", Nothing)
+        If xmyKey Is Nothing Then Exit Sub
         mysplitterdistance = Split(xmyKey, "|")
         SplitContainer1.SplitterDistance = mysplitterdistance(0)
         SplitContainer3.SplitterDistance = mysplitterdistance(2)
@@ -68,7 +71,7 @@ Partial Public Class frmdokumentenart
         xmyKey = xmyKey & SplitContainer4.SplitterDistance.ToString & "|"
 
         Dim RegistryKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser
-        RegistryKey = RegistryKey.OpenSubKey("Software\MyFreeArchiv\Form", True)
+        RegistryKey = RegistryKey.CreateSubKey("Software\MyFreeArchiv\Form")
 
         'Wert aus Me.Name 
         RegistryKey.SetValue("frmdokumentenart111", xmyKey)

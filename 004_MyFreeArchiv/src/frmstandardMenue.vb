@@ -835,9 +835,9 @@ Public Class frmstandardMenue
         ToolStripStatusLabel3.Text = xToolStripStatusLabel3Text
     End Sub
     ''' <summary>
-    ''' Moves the selected node above its previous sibling. TreeNodeCollection.Remove detaches the
-    ''' node from its actual parent, so nested nodes move too. A first child has no PrevNode and
-    ''' stays where it is.
+    ''' Moves the selected node above its previous sibling. TreeNode.Remove detaches the node from
+    ''' its actual parent, so nested nodes move too. A first child has no PrevNode and stays where
+    ''' it is.
     ''' </summary>
     Private Sub NodeMoveUp()
         Dim OTreeView As TreeView = TreeView1
@@ -845,7 +845,7 @@ Public Class frmstandardMenue
         If Not objSelectedNode Is Nothing Then
             Dim objPreviousNode As TreeNode = objSelectedNode.PrevNode
             If Not objPreviousNode Is Nothing Then
-                OTreeView.Nodes.Remove(objSelectedNode)
+                objSelectedNode.Remove()
                 If Not objPreviousNode.Parent Is Nothing Then
                     objPreviousNode.Parent.Nodes.Insert(objPreviousNode.Index, objSelectedNode)
                 Else
@@ -869,7 +869,7 @@ Public Class frmstandardMenue
         If Not objSelectedNode Is Nothing Then
             Dim objPreviousNode As TreeNode = objSelectedNode.NextNode
             If Not objPreviousNode Is Nothing Then
-                OTreeView.Nodes.Remove(objPreviousNode)
+                objPreviousNode.Remove()
                 If Not objSelectedNode.Parent Is Nothing Then
                     objSelectedNode.Parent.Nodes.Insert(objSelectedNode.Index, objPreviousNode)
                 Else
@@ -1398,7 +1398,7 @@ Public Class frmstandardMenue
         xfirstdatensatz = 0
         If MessageBox.Show("Speichern ?", xProduktName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
 
-        TreeView1.Nodes.Remove(TreeView1.SelectedNode)
+        TreeView1.SelectedNode.Remove()
 
         xtreename = Nothing
         xTreeView1Tag1("xx", TreeView1.Nodes).ToString()

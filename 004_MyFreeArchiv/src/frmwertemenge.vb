@@ -948,7 +948,8 @@ erweiterung:
         txtModus.Text = "N"
         FelderFarbeBearbeiten()
         FelderSchreiben()
-        ' Group 2 refuses a new entry once 1099 is used in spalte9.
+        ' Group 2 gets the next free spalte9 number from 1001 on and refuses a new entry once 1099
+        ' is used.
         If feldeigenschaftengruppe.Text = 1 Then
         Else
             letzteIDermittelnSpalte1000()
@@ -957,7 +958,7 @@ erweiterung:
                 Maskeleeren()
                 Exit Sub
             Else
-
+                txtspalte9.Text = xnewid
             End If
         End If
     End Sub

@@ -26,5 +26,6 @@ Public Class frmzuordnung
         Else
             xtreewoher = "1"
         End If
+        Me.Close()
     End Sub
 End Class
