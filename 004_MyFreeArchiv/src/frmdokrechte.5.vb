@@ -284,7 +284,7 @@ Partial Public Class frmdokrechte
     End Sub
     Private Sub cmdlöschen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdlöschen.Click
         ' Record 1 is never deleted from this form.
-        If txtid.Text = 1 Then
+        If txtid.Text = "1" Then
             MsgBox("Der Datensatz " & txtid.Text & " kann nicht gelöscht werden.", MsgBoxStyle.Information, xProduktName)
             Exit Sub
         End If

@@ -1148,6 +1148,8 @@ Public Class frmstandardMenue
             ' Each opening overwrites StandardMenue.txt with the stored text of the record just
             ' read.
             DateiAufbauenMenueStandardOLD()
+            ' Edits start from the stored text, as after a click in the list.
+            txtstdmenueneu.Text = Nothing
         End If
         btn_dokumentenart.Enabled = True
         Me.Visible = True
@@ -1554,7 +1556,7 @@ Public Class frmstandardMenue
                 MsgBox(Len(xstring4))
             Else
                 xstring4 = xstring4.Replace(vbCr, "").Replace(vbLf, "")
-                If xstring4 Like "*," + txttreekey.Text + ",*" Then
+                If Split(xstring4, ",").ElementAtOrDefault(2) = txttreekey.Text Then
 
                     Dim ausgabe3() As String
                     ausgabe3 = Split(xstring4, ",")
