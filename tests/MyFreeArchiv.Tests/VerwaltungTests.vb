@@ -72,15 +72,27 @@ Public Class VerwaltungTests
         Ereignis(f, "DGVForm1_CellClick", New DataGridViewCellEventArgs(0, zeile.Index))
     End Sub
 
+    ''' <summary>Clicks the row, then the form's delete button, and confirms its question.</summary>
+    Private Shared Sub Loeschen(ByVal m As Meldungen, ByVal f As Form, ByVal grid As DataGridView, ByVal id As String, ByVal knopf As Button)
+        ZeileKlicken(f, grid, id)
+        m.Antworten.Enqueue(DialogResult.Yes)
+        knopf.PerformClick()
+    End Sub
+
 #Region "frmstandardMenue"
+    ''' <summary>Opens the filing plan in edit mode with the tree tab shown.</summary>
+    Private Shared Sub Bearbeiten(ByVal f As frmstandardMenue)
+        f.Show()
+        f.cmdändern.PerformClick()
+        f.TabControl1.SelectTab(1)
+    End Sub
+
     <Fact>
     Public Sub AktenplanNeuerOrdnerWirdAlsNeuerStandGespeichert()
         Dim f As New frmstandardMenue()
         Try
             Using m As New Meldungen()
-                f.Show()
-                f.cmdändern.PerformClick()
-                f.TabControl1.SelectTab(1)
+                Bearbeiten(f)
                 f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
                 f.btn_insert.PerformClick()
                 f.txtneuerregister.Text = "Gutschriften"
@@ -103,9 +115,7 @@ Public Class VerwaltungTests
         Dim f As New frmstandardMenue()
         Try
             Using m As New Meldungen()
-                f.Show()
-                f.cmdändern.PerformClick()
-                f.TabControl1.SelectTab(1)
+                Bearbeiten(f)
                 f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(1)
                 f.btn_up.PerformClick()
                 f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
@@ -210,9 +220,7 @@ Public Class VerwaltungTests
         Dim f As New frmstandardMenue()
         Try
             Using m As New Meldungen()
-                f.Show()
-                f.cmdändern.PerformClick()
-                f.TabControl1.SelectTab(1)
+                Bearbeiten(f)
                 f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0)
                 f.btn_deleted.PerformClick()
                 Assert.Equal({"Dieser Ordner darf nicht gelöscht werden!"}, m.Texte)
@@ -227,5 +235,360 @@ Public Class VerwaltungTests
         End Try
     End Sub
 #End Region
+
+#Region "frmdokumentenart"
+    ''' <summary>Type 3 "Rechnungen" and two fields of group 2 (extended properties) it can take.</summary>
+    Private Sub DokumentenartAnlegen(ByVal loeschschutz As String)
+        umgebung.Sql("delete from tbldokumentenart")
+        umgebung.Sql("insert into tbldokumentenart (id, spalte1, spalte2, spalte3, spalte4, spalte9, ablage) values (3, 'Rechnungen', 'RE', 'Standard (50 Jahre)', 'K', @p0, 'nein')", loeschschutz)
+        umgebung.Sql("delete from tblwertemengen")
+        umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (901, 'Testnummer', 'Alphanumerisch', '2', 'spalte30', '20', 1001, 'nein')")
+        umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (902, 'Testdatum', 'Datum(TT.MM.JJJJ)', '2', 'spalte35', '10', 1002, 'nein')")
+    End Sub
+
+    ''' <summary>A stored field row (position) of type 3.</summary>
+    Private Sub FeldzeileAnlegen(ByVal id As Integer, ByVal pos As String, ByVal feldid As String, ByVal dbfeld As String)
+        umgebung.Sql("insert into tbldokumentenart (id, spalte4, spalte5, spalte6, spalte8, spalte10, spalte11, spalte12, spalte13, spalte14, spalte15, spalte16, ablage) values (@p0, 'P', @p1, '3', @p2, 'N', 'N', 'N', 'N', 'N', @p3, '2', 'nein')", id, pos, feldid, dbfeld)
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenartFelderEinfuegenVerschiebenUndSpeichern()
+        DokumentenartAnlegen("N")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "3")
+                f.cmdändern.PerformClick()
+                For Each feld As String In {"Testnummer", "Testdatum"}
+                    f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf(feld)
+                    f.btntabelleZeileEinfuegen.PerformClick()
+                Next
+                f.DGVForm2.CurrentCell = f.DGVForm2(2, 0)
+                f.btnzeilenachunten.PerformClick()
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Die Dokumentenart Rechnungen wurde geändert"}, m.Texte)
+            End Using
+            Assert.Equal("1 spalte35 902, 2 spalte30 901", Wert("select list(trim(spalte5) || ' ' || trim(spalte15) || ' ' || trim(spalte8), ', ') from (select * from tbldokumentenart where spalte4 = 'P' and spalte6 = '3' and ablage = 'nein' order by spalte5)"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenartMarkierteFeldzeileWirdAbgelegt()
+        DokumentenartAnlegen("N")
+        FeldzeileAnlegen(904, "1", "901", "spalte30")
+        FeldzeileAnlegen(905, "2", "902", "spalte35")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "3")
+                Assert.Equal({"Testnummer", "Testdatum"}, f.DGVForm2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("tbl2feldname").Value)))
+                f.cmdändern.PerformClick()
+                f.DGVForm2.CurrentCell = f.DGVForm2(2, 0)
+                f.ZeileLöschenToolStripMenuItem1.PerformClick()
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Die Dokumentenart Rechnungen wurde geändert"}, m.Texte)
+            End Using
+            Assert.Equal("ja", Wert("select ablage from tbldokumentenart where id = 904"))
+            Assert.Equal("1", Wert("select spalte5 from tbldokumentenart where id = 905 and ablage = 'nein'"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenartMitLoeschschutzBleibt()
+        DokumentenartAnlegen("J")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "3")
+                f.cmdlöschen.PerformClick()
+                Assert.Equal({"Dieser Datensatz kann nicht gelöscht werden."}, m.Texte)
+            End Using
+            Assert.Equal("nein", Wert("select ablage from tbldokumentenart where id = 3"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenartWirdMitIhrenFeldernGeloescht()
+        DokumentenartAnlegen("N")
+        FeldzeileAnlegen(904, "1", "901", "spalte30")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                Loeschen(m, f, f.DGVForm1, "3", f.cmdlöschen)
+                Assert.Equal({"Wollen Sie den Datensatz Rechnungen wirklich löschen?", "Der Datensatz wurde gelöscht."}, m.Texte)
+            End Using
+            Assert.Equal("ja ja", Wert("select list(trim(ablage), ' ') from tbldokumentenart where id in (3, 904)"))
+            Assert.Equal(0, f.DGVForm1.Rows.Count)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>On a first start nothing is stored under HKCU\Software\MyFreeArchiv\Form yet.</summary>
+    <Fact>
+    Public Sub DokumentenartStartetOhneGespeichertesLayout()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\MyFreeArchiv\Form", False)
+        DokumentenartAnlegen("N")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                Assert.Equal(1, f.DGVForm1.Rows.Count)
+                f.Close()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.NotNull(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmdokumentenart111", Nothing))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+#End Region
+
+#Region "dokugruppe"
+    ''' <summary>The areas from company data (tblbetriebsdaten ID 2, spalte74) and one value set field.</summary>
+    Private Sub GruppenGrundlagen()
+        umgebung.Sql("delete from tblcbgruppe")
+        umgebung.Sql("update tblbetriebsdaten set spalte74 = 'Verkauf|Einkauf|' where id = 2")
+        umgebung.Sql("delete from tblwertemengen")
+        umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (901, 'Testnummer', 'Alphanumerisch', '2', 'spalte30', '20', 1001, 'nein')")
+    End Sub
+
+    <Fact>
+    Public Sub DokumentengruppeWirdAngelegt()
+        GruppenGrundlagen()
+        Dim f As New dokugruppe()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                f.cmdneu.PerformClick()
+                f.txtspalte1.Text = "Kundenakte"
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Bitte Pflichtfelder auswählen"}, m.Texte)
+                f.ComboBox3Laden()
+                f.ComboBox3.SelectedItem = "Einkauf"
+                f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testnummer")
+                f.cmdspeichern.PerformClick()
+                Assert.Equal("Die Dokumentengruppe Kundenakte wurde angelegt.", m.Texte.Last())
+            End Using
+            Assert.Equal("Kundenakte Einkauf spalte30 0 nein", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte5) || ' ' || trim(spalte3) || ' ' || trim(ablage) from tblcbgruppe"))
+            Assert.Equal(1, f.DGVForm1.Rows.Count)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DokumentengruppeAendernBlaetternUndLoeschen()
+        GruppenGrundlagen()
+        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (1, 'Kundenakte', 'Verkauf', '1', 'spalte30', 'nein')")
+        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (2, 'Lieferantenakte', 'Einkauf', '2', 'spalte30', 'nein')")
+        Dim f As New dokugruppe()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                Assert.Equal("Kundenakte", f.txtspalte1.Text)
+                f.btnvorwaerts.PerformClick()
+                Assert.Equal("Lieferantenakte", f.txtspalte1.Text)
+                f.btnrueckwaerts.PerformClick()
+                Assert.Equal("Kundenakte", f.txtspalte1.Text)
+                f.cmdändern.PerformClick()
+                f.txtspalte1.Text = "Kundenakte Inland"
+                f.cmdspeichern.PerformClick()
+                Loeschen(m, f, f.DGVForm1, "2", f.cmdlöschen)
+                Assert.Equal({"Die Dokumentengruppe Kundenakte Inland wurde geändert", "Wollen Sie den Datensatz wirklich löschen?" & vbNewLine & "ACHTUNG ES WERDEN AUCH ALLE DOKUMENTE DIE ZUGEORDNET SIND GELÖSCHT", "Der Datensatz wurde gelöscht."}, m.Texte)
+            End Using
+            Assert.Equal("1 Kundenakte Inland nein, 2 Lieferantenakte ja", Wert("select list(id || ' ' || trim(spalte1) || ' ' || trim(ablage), ', ') from (select * from tblcbgruppe order by id)"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+#End Region
+
+#Region "frmdokrechte"
+    ''' <summary>Permission group 1 (protected) and group 5 with the user row of user 1.</summary>
+    Private Sub RechtegruppenAnlegen()
+        umgebung.Sql("delete from tbldokrechte")
+        umgebung.Sql("delete from tbldokrechtep")
+        umgebung.Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (1, 'ALLE', 'Alle Benutzer', 'nein')")
+        umgebung.Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (5, 'BUCH', 'Buchhaltung', 'nein')")
+        umgebung.Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (1, '5', '1', 'Administrator', 'True', 'True', 'True', 'A', 'nein')")
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenrechteGruppeWirdAngelegt()
+        RechtegruppenAnlegen()
+        Dim f As New frmdokrechte()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                f.cmdneu.PerformClick()
+                f.txtsuch.Text = "LAGER"
+                f.txtspalte1.Text = "Lager"
+                f.cmdspeichern.PerformClick()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal("LAGER Lager nein", Wert("select trim(such) || ' ' || trim(spalte1) || ' ' || trim(ablage) from tbldokrechte where id = 6"))
+            Assert.Equal("Z", f.txtModus.Text)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A typed user id is looked up in frmauswahlbenutzer (txtbenutzer.Validated); the user row and a
+    ''' menu lock of the chosen user are stored as grid rows A and B with the rights as True/False.
+    ''' </summary>
+    <Fact>
+    Public Sub DokumentenrechteBenutzerUndMenuesperreWerdenGespeichert()
+        RechtegruppenAnlegen()
+        Dim name As String = Wert("select trim(benutzer) from tblpasswortstammsatz where id = 2")
+        Dim f As New frmdokrechte()
+        Try
+            Using m As New Meldungen()
+                m.Dialog = Sub(d)
+                               ZeileKlicken(d, DirectCast(d, frmauswahlbenutzer).DGVFormA1, "2")
+                               d.Close()
+                           End Sub
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "5")
+                f.cmdändern.PerformClick()
+                f.TabControl1.SelectTab(1)
+                f.txtbenutzer.Text = "2"
+                Ereignis(f, "txtbenutzer_Validated", EventArgs.Empty)
+                Assert.Equal(name, f.txtbenutzername.Text)
+                f.cmdspeichernbenutzer.PerformClick()
+                f.DGVForm3.Rows.Add()
+                f.DGVForm3.CurrentCell = f.DGVForm3(5, 0)
+                Ereignis(f, "DGVForm3_CellClick", New DataGridViewCellEventArgs(5, 0))
+                f.DGVForm3.Rows(0).Cells("tblmenue3").Value = "3"
+                f.DGVForm3.Rows(0).Cells("tblsperren3").Value = True
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
+            End Using
+            Assert.Equal("5 2 " & name & " True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte8 = 'A' and spalte2 = '2' and ablage = 'nein'"))
+            Assert.Equal("5 1 3 True False", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte7) || ' ' || trim(spalte9) || ' ' || trim(spalte4) from tbldokrechtep where spalte8 = 'B' and ablage = 'nein'"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenrechteGruppe1BleibtAndereWerdenGeloescht()
+        RechtegruppenAnlegen()
+        Dim f As New frmdokrechte()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                f.cmdlöschen.PerformClick()
+                ZeileKlicken(f, f.DGVForm1, "1")
+                f.cmdlöschen.PerformClick()
+                Loeschen(m, f, f.DGVForm1, "5", f.cmdlöschen)
+                Assert.Equal({"Wählen Sie einen Datensatz aus.", "Der Datensatz 1 kann nicht gelöscht werden.", "Wollen Sie den Datensatz 5 - BUCH wirklich löschen?", "Der Datensatz wurde gelöscht."}, m.Texte)
+            End Using
+            Assert.Equal("1 nein, 5 ja", Wert("select list(id || ' ' || trim(ablage), ', ') from (select * from tbldokrechte order by id)"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+#End Region
+
+#Region "frmwertemenge"
+    ''' <summary>Opens the value sets (1) or the extended properties (2), as the main menu does.</summary>
+    Private Function Wertemengen(ByVal gruppe As Integer) As frmwertemenge
+        xfeldeigenschaftengruppe = gruppe
+        Dim f As New frmwertemenge()
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub ErweiterteEigenschaftBekommtIhreSpaltennummer()
+        umgebung.Sql("delete from tblwertemengen")
+        umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (901, 'Testnummer', 'Alphanumerisch', '2', 'spalte30', '20', 1001, 'nein')")
+        Dim f As frmwertemenge = Nothing
+        Try
+            Using m As New Meldungen()
+                f = Wertemengen(2)
+                f.cmdneu.PerformClick()
+                f.txtspalte1.Text = "Kostenstelle"
+                f.txtspalte6.Text = "spalte37"
+                f.txtspalte7.Text = "10"
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Der Wertemengenstammsatz Kostenstelle wurde angelegt."}, m.Texte)
+            End Using
+            Assert.Equal("2 spalte37 10 1002", Wert("select trim(spalte5) || ' ' || trim(spalte6) || ' ' || trim(spalte7) || ' ' || spalte9 from tblwertemengen where spalte1 = 'Kostenstelle'"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WertemengeAnlegenAendernUndLoeschen()
+        umgebung.Sql("delete from tblwertemengen")
+        umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (901, 'Testnummer', 'Alphanumerisch', '2', 'spalte30', '20', 1001, 'nein')")
+        Dim f As frmwertemenge = Nothing
+        Try
+            Using m As New Meldungen()
+                f = Wertemengen(1)
+                f.cmdneu.PerformClick()
+                f.txtspalte1.Text = "Zahlungsart"
+                f.txtspalte4.Text = "Bar|Karte|"
+                f.ComboBox4Laden()
+                f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testnummer")
+                f.cmdspeichern.PerformClick()
+                ZeileKlicken(f, f.DGVForm1, "902")
+                f.cmdändern.PerformClick()
+                f.txtspalte4.Text = "Bar|Karte|Rechnung|"
+                f.cmdspeichern.PerformClick()
+                Loeschen(m, f, f.DGVForm1, "902", f.cmdlöschen)
+                Assert.Equal({"Der Wertemengenstammsatz Zahlungsart wurde angelegt.", "Der Wertemengenstammsatz Zahlungsart wurde geändert", "Wollen Sie den Datensatz Zahlungsart wirklich löschen?", "Der Datensatz wurde gelöscht."}, m.Texte)
+            End Using
+            Assert.Equal("1 Alphanumerisch spalte30 20 1001 Bar|Karte|Rechnung| ja", Wert("select trim(spalte5) || ' ' || trim(spalte2) || ' ' || trim(spalte6) || ' ' || trim(spalte7) || ' ' || spalte9 || ' ' || spalte4 || ' ' || trim(ablage) from tblwertemengen where id = 902"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>Other users only look at extended properties, and may not change or delete value sets.</summary>
+    <Fact>
+    Public Sub WertemengenRechteAndererBenutzer()
+        xpwid = "2"
+        Anmelden()
+        Dim f1 As frmwertemenge = Nothing
+        Dim f2 As frmwertemenge = Nothing
+        Try
+            f1 = Wertemengen(1)
+            Assert.Equal({True, False, True, False}, {f1.cmdzeigen.Enabled, f1.cmdändern.Enabled, f1.cmdneu.Enabled, f1.cmdlöschen.Enabled})
+            f2 = Wertemengen(2)
+            Assert.Equal({True, False, False, False}, {f2.cmdzeigen.Enabled, f2.cmdändern.Enabled, f2.cmdneu.Enabled, f2.cmdlöschen.Enabled})
+        Finally
+            Schliessen(f1, f2)
+        End Try
+    End Sub
+#End Region
+
+    <Fact>
+    Public Sub ZuordnungOkUebernimmtUndSchliesst()
+        Dim f As New frmzuordnung()
+        Try
+            f.Show()
+            f.cbgruppe.SelectedItem = "Pfad"
+            f.OK.PerformClick()
+            Assert.Equal("2", xtreewoher)
+            Assert.True(f.IsDisposed)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
 
 End Class
