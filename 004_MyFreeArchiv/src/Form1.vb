@@ -68,7 +68,7 @@ Public Class Form1
         End If
     End Sub
     Sub ProviderStandardDLL()
-        ObjektStreamIMG.ProviderStandardRegestryDLL()
+        xdatabesfb = ObjektStreamIMG.ProviderStandardRegestryDLL()
         Try
             con.ConnectionString = xdatabesfb
             cmd.Connection = con

@@ -787,7 +787,7 @@ Public Class frmRechteIcon
         xsplitter = xsplitter & SplitContainer2.SplitterDistance.ToString & "|"
         xsplitter = xsplitter & SplitContainer3.SplitterDistance.ToString & "|"
 
-        Dim regKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\MyfreeArchiv\Form", True)
+        Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\MyfreeArchiv\Form")
         regKey.SetValue("frmrechteicon111", xsplitter)
 
         xsplitter = SplitContainer1.SplitterDistance.ToString & "|"

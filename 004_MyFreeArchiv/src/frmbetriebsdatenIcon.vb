@@ -1047,9 +1047,10 @@ Public Class frmbetriebsdatenIcon
         ' The registry value is a "|" list written by SplitterDistanceSave: fields 0 to 2 are the
         ' three splitter distances, 3 to 10 are zeros, 11 is the window state, 12 and 13 are width
         ' and height, and 14 is the location. Example:
-        ' "65|47|969|0|0|0|0|0|0|0|0|Nor|1200|800|{X=10,Y=20}|". The value must already hold at
-        ' least 15 fields.
+        ' "65|47|969|0|0|0|0|0|0|0|0|Nor|1200|800|{X=10,Y=20}|". A written value holds at least
+        ' 15 fields; one not written yet (first start) keeps the designer layout.
         Dim mysplitterdistance1 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmbetriebsdaten111", Nothing)
+        If mysplitterdistance1 Is Nothing Then Exit Sub
         mysplitterdistance = Split(mysplitterdistance1, "|")
         xwindowstate = mysplitterdistance(11)
         If mysplitterdistance(11) = "Min" Then
@@ -1075,6 +1076,7 @@ Public Class frmbetriebsdatenIcon
         ' written as "0", so SplitContainer2 keeps the value read from "frmbetriebsdaten111".
         If xwindowstate = "Max" Then
             mysplitterdistance1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmgenerell13", Nothing)
+            If mysplitterdistance1 Is Nothing Then Exit Sub
             mysplitterdistance = Split(mysplitterdistance1, "|")
             SplitContainer1.SplitterDistance = mysplitterdistance(0)
             SplitContainer3.SplitterDistance = mysplitterdistance(2)
@@ -1089,9 +1091,9 @@ Public Class frmbetriebsdatenIcon
         xsplitter &= "0|"
         xsplitter &= "0|0|0|0|0|0|"
         xsplitter &= xwindowstate
-        ' OpenSubKey does not create the key, so "Software\MyFreeArchiv\Form" must already exist
-        ' under the current user.
-        Dim regKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\Form", True)
+        ' CreateSubKey opens "Software\MyFreeArchiv\Form" for writing and creates it on the first
+        ' close.
+        Dim regKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\MyFreeArchiv\Form")
         regKey.SetValue("frmbetriebsdaten111", xsplitter)
         xsplitter = SplitContainer1.SplitterDistance.ToString & "|"
         xsplitter &= "0|"
@@ -1352,6 +1354,7 @@ Public Class frmbetriebsdatenIcon
         If Me.WindowState = FormWindowState.Maximized Then
             Dim mysplitterdistance1 As String
             mysplitterdistance1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmgenerell13", Nothing)
+            If mysplitterdistance1 Is Nothing Then Exit Sub
             mysplitterdistance = Split(mysplitterdistance1, "|")
             SplitContainer1.SplitterDistance = mysplitterdistance(0)
             SplitContainer3.SplitterDistance = mysplitterdistance(2)
@@ -1359,6 +1362,7 @@ Public Class frmbetriebsdatenIcon
         If Me.WindowState = FormWindowState.Normal Then
             Dim mysplitterdistance1 As String
             mysplitterdistance1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmbetriebsdaten111", Nothing)
+            If mysplitterdistance1 Is Nothing Then Exit Sub
             mysplitterdistance = Split(mysplitterdistance1, "|")
             SplitContainer1.SplitterDistance = mysplitterdistance(0)
             SplitContainer3.SplitterDistance = mysplitterdistance(2)

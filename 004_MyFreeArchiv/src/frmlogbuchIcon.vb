@@ -368,8 +368,10 @@ Public Class frmlogbuchIcon
     Public Sub SplitterDistanceVariabel()
         Dim xSplitterDistance As String
         ' The value is stored as three splitter distances joined by "|", for example
-        ' "51|107|580|", and indexes 0, 1 and 2 belong to SplitContainer1, 2 and 3.
+        ' "51|107|580|", and indexes 0, 1 and 2 belong to SplitContainer1, 2 and 3. A value not
+        ' written yet (first start, or never closed maximized) keeps the designer distances.
         xSplitterDistance = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmlogbuchicon111", Nothing)
+        If xSplitterDistance Is Nothing Then Exit Sub
         mysplitterdistance = Split(xSplitterDistance, "|")
         SplitContainer1.SplitterDistance = mysplitterdistance(0)
         SplitContainer2.SplitterDistance = mysplitterdistance(1)
@@ -378,6 +380,7 @@ Public Class frmlogbuchIcon
         ' The shared value "frmgenerell13" then overrides SplitContainer1 and SplitContainer3. Its
         ' middle slot is only a placeholder "0", so index 1 is never read from it.
         xSplitterDistance = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmgenerell13", Nothing)
+        If xSplitterDistance Is Nothing Then Exit Sub
         mysplitterdistance = Split(xSplitterDistance, "|")
         SplitContainer1.SplitterDistance = mysplitterdistance(0)
         SplitContainer3.SplitterDistance = mysplitterdistance(2)
@@ -390,7 +393,7 @@ Public Class frmlogbuchIcon
         xSplitterDistance = xSplitterDistance & SplitContainer3.SplitterDistance.ToString & "|"
 
         Dim key As Microsoft.Win32.RegistryKey
-        key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\Form", True)
+        key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\MyFreeArchiv\Form")
         key.SetValue("frmlogbuchicon111", xSplitterDistance)
 
         ' This builds the same three-slot format as above, with "0" in the middle so the indexes

@@ -385,14 +385,17 @@ Public Class frmuserIcon
     Sub SplitterDistanceVariabel()
         Dim mydatakennung As String
         ' The stored value has the form "51|44|429|". Split gives {"51","44","429",""}, so indexes
-        ' 0 to 2 are the three splitters.
+        ' 0 to 2 are the three splitters. A value not written yet (first start, or never closed
+        ' maximized) keeps the designer distances.
         mydatakennung = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmusericon111", Nothing)
+        If mydatakennung Is Nothing Then Exit Sub
         mysplitterdistance = Split(mydatakennung, "|")
         SplitContainer1.SplitterDistance = mysplitterdistance(0)
         SplitContainer2.SplitterDistance = mysplitterdistance(1)
         SplitContainer3.SplitterDistance = mysplitterdistance(2)
         ' ##########################################################
         mydatakennung = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmgenerell13", Nothing)
+        If mydatakennung Is Nothing Then Exit Sub
         mysplitterdistance = Split(mydatakennung, "|")
         SplitContainer1.SplitterDistance = mysplitterdistance(0)
         SplitContainer3.SplitterDistance = mysplitterdistance(2)
@@ -404,7 +407,7 @@ Public Class frmuserIcon
         mydatakennung = SplitContainer1.SplitterDistance.ToString & "|"
         mydatakennung = mydatakennung & SplitContainer2.SplitterDistance.ToString & "|"
         mydatakennung = mydatakennung + SplitContainer3.SplitterDistance.ToString & "|"
-        regWert = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\Form", True)
+        regWert = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\MyFreeArchiv\Form")
         regWert.SetValue("frmusericon111", mydatakennung)
         ' ##########################################################
         mydatakennung = SplitContainer1.SplitterDistance.ToString & "|"
