@@ -67,6 +67,19 @@ Public Class WerkzeugTests
     End Function
 
     <Fact>
+    Public Sub ErsterStartOhneGespeicherteAufteilungUndSchliessenSpeichertSie()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\MyFreeArchiv\Form", False)
+        Assert.Empty(Maske(Of frmuserIcon)(Sub(f, m) f.Refresh()))
+        Assert.Empty(Maske(Of frmlogbuchIcon)(Sub(f, m) f.Refresh()))
+        Assert.Empty(Maske(Of frmbetriebsdatenIcon)(Sub(f, m) f.Refresh()))
+        Dim werte As String() = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\Form").GetValueNames()
+        ' frmgenerell13 only comes from a window closed maximized.
+        Assert.Equal({"frmbetriebsdaten111", "frmlogbuchicon111", "frmusericon111"}, werte.Where(Function(w) w <> "frmgenerell13").OrderBy(Function(w) w))
+        ' The next start reads them back.
+        Assert.Empty(Maske(Of frmbetriebsdatenIcon)(Sub(f, m) f.Refresh()))
+    End Sub
+
+    <Fact>
     Public Sub SitzungWirdGeloeschtUndProtokolliert()
         umgebung.Sql("insert into tblanmeldung (id, benutzerid, benutzer, anmeldung, serialnr, art) values (2, '7', 'Meier', @p0, '7--PC7', 'Anmeldung')", CStr(Date.Now))
         Dim texte = Maske(Of frmuserIcon)(
