@@ -130,12 +130,16 @@ Public Class frmstartfreearchiv
         ' are counted.
         Dim alleProzess() As Process = Process.GetProcesses
         For Each a As Process In alleProzess
-            If a.ProcessName = "MyFreeArchiv" Then
-                xAnzahl += 1
-            End If
-            If a.ProcessName = "MYFREEARCHIV" Then
-                xAnzahl32 += 1
-            End If
+            ' Under Mono ProcessName throws for a process that has ended since GetProcesses: it is skipped.
+            Try
+                If a.ProcessName = "MyFreeArchiv" Then
+                    xAnzahl += 1
+                End If
+                If a.ProcessName = "MYFREEARCHIV" Then
+                    xAnzahl32 += 1
+                End If
+            Catch ex As Exception
+            End Try
         Next
         If xAnzahl > 0 Or xAnzahl32 > 0 Then
             MessageBox.Show("MyFreeArchiv kann nur einmal gestartet werden!", "MyFreeArchiv", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -244,6 +248,8 @@ Public Class frmstartfreearchiv
             ' StartMenu is the current user's start menu. The folder is deleted and recreated so
             ' only the shortcuts made below remain. Failures are ignored.
             Dim commonStartMenuPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
+            ' Mono has no start menu (empty path): the links then go into the desktop's applications folder.
+            If commonStartMenuPath = "" Then commonStartMenuPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\applications"
 
             Try
                 Directory.Delete(commonStartMenuPath & "\Programme\MyFreeArchiv", True)
@@ -304,6 +310,7 @@ Public Class frmstartfreearchiv
             writeKey.SetValue("LaufwerkServerFBORG", xLAUFWERKSERVERFBORG)
 
             Dim commonStartMenuPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
+            If commonStartMenuPath = "" Then commonStartMenuPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\applications"
             Try
                 Directory.Delete(commonStartMenuPath & "\Programme\MyFreeArchiv", True)
             Catch ex As Exception
@@ -526,9 +533,12 @@ Public Class frmstartfreearchiv
             zähler = 0
 
             For Each p2 As Process In Process.GetProcesses
-                If p2.ProcessName = "MyFreeArchivMasken" Then
-                    zähler += 1
-                End If
+                Try
+                    If p2.ProcessName = "MyFreeArchivMasken" Then
+                        zähler += 1
+                    End If
+                Catch ex As Exception
+                End Try
             Next
             If zähler > 0 Then
             Else
@@ -595,7 +605,8 @@ Public Class frmstartfreearchiv
             Try
                 ' CreateNoWindow only takes effect when UseShellExecute is False.
                 p.StartInfo.UseShellExecute = False
-                p.StartInfo.FileName = Filename
+                ' The full path has the platform's separators (Mono takes the program's folder from it).
+                p.StartInfo.FileName = Path.GetFullPath(Filename)
                 p.StartInfo.CreateNoWindow = True
                 p.Start()
 
