@@ -105,7 +105,6 @@ Partial Class frmHilfe
         Me.Button6.TabIndex = 87
         Me.Button6.Text = "DB speichern"
         Me.Button6.UseVisualStyleBackColor = True
-        Me.Button6.Visible = False
         '
         'Button5
         '

@@ -229,8 +229,9 @@ Public Class frmHilfe
         WebBrowser1.Navigate(_DataFileClient)
 
         ' This waits until the browser has finished loading before the temporary file is deleted
-        ' below. Other UI events can run during DoEvents while the wait lasts.
-        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete
+        ' below. Other UI events can run during DoEvents while the wait lasts. Under Mono the
+        ' browser has no engine and never completes, so there the wait is skipped.
+        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         Try
@@ -299,7 +300,7 @@ Public Class frmHilfe
 
         WebBrowser1.Navigate(_DataFileClient)
 
-        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete
+        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         If System.IO.File.Exists(_DataFileClient) Then
@@ -425,7 +426,7 @@ Public Class frmHilfe
 
         WebBrowser1.Navigate(_DataFileClient)
 
-        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete
+        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         If System.IO.File.Exists(_DataFileClient) Then
@@ -561,7 +562,7 @@ Public Class frmHilfe
 
         WebBrowser1.Navigate(_DataFileClient)
 
-        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete
+        While Not WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         If System.IO.File.Exists(_DataFileClient) Then

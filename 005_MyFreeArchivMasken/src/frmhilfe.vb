@@ -123,12 +123,14 @@ Public Class frmhilfe
         End Try
     End Sub
     Public Sub HilfeAufbauen()
-        HilfeDatenLesenTag(TreeView1.SelectedNode.Tag.ToString)
+        HilfeDatenLesenTag(TreeView2.SelectedNode.Tag.ToString)
         DateiSchreibenMenueClient()
+        ' DateiAufbauenMenueClient writes txthtmx2, so the page just read into txthtmx goes there.
+        txthtmx2.Text = txthtmx.Text
         DateiAufbauenMenueClient()
         WebBrowser1.Navigate("about:blank")
         WebBrowser1.Navigate(_DataFileClient)
-        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         Try
@@ -264,8 +266,9 @@ Public Class frmhilfe
         DateiAufbauenMenueClient()
         WebBrowser1.Navigate(_DataFileClient)
         ' Messages are pumped until the browser has finished loading, because the file is deleted
-        ' right after and must still be there while it loads.
-        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        ' right after and must still be there while it loads. Under Mono the browser has no engine
+        ' and never completes, so there the wait is skipped.
+        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         Try
@@ -299,7 +302,7 @@ Public Class frmhilfe
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
         End While
         If File.Exists(_DataFileClient) Then
