@@ -49,6 +49,7 @@ Public Class HilfeTests
             Assert.Equal(Seite, umgebung.Sql("select spalte2 from tblhilfe where id = 1040"))
             Dim geschrieben As String = File.ReadAllText("C:\MyFreeArchiv\Hilfe\Hilfe1040.htm", Text.Encoding.Default)
             Assert.NotEqual(Seite, geschrieben)
+            ' The author ships the page into the install folder's Hilfe\, where the help program reads it.
             File.Copy("C:\MyFreeArchiv\Hilfe\Hilfe1040.htm", Path.Combine(umgebung.Ordner, "Hilfe", "Hilfe1040.htm"), True)
         Finally
             autor.Close()
@@ -59,6 +60,7 @@ Public Class HilfeTests
         Global.MyFreeArchivMasken.Module1.ProviderStandardFB()
         Dim hilfe As New Global.MyFreeArchivMasken.frmhilfe()
         Try
+            ' The tree selects a node once it has its window.
             Dim baum As IntPtr = hilfe.TreeView1.Handle
             hilfe.TreeView1.SelectedNode = Knoten(hilfe.TreeView1.Nodes, "1040")
             Assert.Equal(Seite, hilfe.txthtmx2.Text)
