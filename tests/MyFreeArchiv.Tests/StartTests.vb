@@ -7,7 +7,7 @@ Imports System.Xml.Linq
 ''' End or waits on a message box, so each run is ended by the test once its effects are there.
 ''' </summary>
 Public Class StartTests
-    Implements IClassFixture(Of Testumgebung)
+    Implements IClassFixture(Of Testumgebung), IDisposable
 
     Private ReadOnly umgebung As Testumgebung
     Private ReadOnly heim As String = Path.Combine(Path.GetTempPath(), "mfa-start-" & Guid.NewGuid().ToString("N").Substring(0, 8))
@@ -111,5 +111,9 @@ Public Class StartTests
             Return ""
         End Try
     End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(heim, True)
+    End Sub
 
 End Class
