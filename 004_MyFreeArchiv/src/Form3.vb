@@ -173,8 +173,9 @@ Public Class Form3
         WebBrowser1.Navigate(_DataFileClient)
 
         ' Pumps messages until the page is Complete; other events, including another selection,
-        ' can run during this loop.
-        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        ' can run during this loop. Under Mono the browser has no engine and never completes, so
+        ' there the wait is skipped.
+        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
 
             Application.DoEvents()
 
@@ -260,7 +261,7 @@ Public Class Form3
 
         WebBrowser1.Navigate(_DataFileClient)
 
-        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
 
         End While
@@ -332,7 +333,7 @@ Public Class Form3
 
         WebBrowser1.Navigate(_DataFileClient)
 
-        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
 
         End While
@@ -456,7 +457,7 @@ Public Class Form3
             MsgBox(ex.Message)
         End Try
 
-        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+        While Me.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso Type.GetType("Mono.Runtime") Is Nothing
             Application.DoEvents()
 
         End While
