@@ -12,6 +12,7 @@ Public Class VerwaltungTests
     Implements IClassFixture(Of Testumgebung)
 
     Private ReadOnly umgebung As Testumgebung
+    Private Shared aktualisiert As String
 
     ''' <summary>A filing plan in the stored form: name,level,key and the sibling-index path.</summary>
     Private Shared ReadOnly Plan As String = String.Join(vbCrLf, {"Aktenplan,0,1,0,-1,", "Verkauf,1,2,0,0,",
@@ -32,11 +33,23 @@ Public Class VerwaltungTests
         xMid = 0
         gid = Nothing
         gidsuch = Nothing
+        ProviderStandardFB()
+        If aktualisiert <> umgebung.Ordner Then
+            ' The database updates of the program start create tbldokumentenart and complete
+            ' tblcbgruppe, tblwertemengen and tbldokrechtep.
+            Using start As New LoginForm()
+                start.Update8000()
+                start.Update9000()
+                start.Update10000()
+                start.Update11000()
+                start.Update12000()
+            End Using
+            aktualisiert = umgebung.Ordner
+        End If
         Anmelden()
         umgebung.Sql("delete from tblstandardmenue")
         umgebung.Sql("insert into tblstandardmenue (id, spalte2, spalte3, ablage) values (1, 'Standard', @p0, 'nein')", Plan)
         ' After the login the shared reader has been used once (some session checks close it).
-        ProviderStandardFB()
         con.Open()
         cmd.CommandText = "select 1 from rdb$database"
         reader = cmd.ExecuteReader()
@@ -215,7 +228,7 @@ Public Class VerwaltungTests
     ''' <summary>Other users may not change the fixed folders (keys up to 50), nor edit at all with xAktenplan "N".</summary>
     <Fact>
     Public Sub AktenplanFesteOrdnerNurFuerDenAdministrator()
-        xpwid = "2"
+        xpwid = "3"
         Anmelden()
         Dim f As New frmstandardMenue()
         Try
@@ -451,21 +464,22 @@ Public Class VerwaltungTests
     <Fact>
     Public Sub DokumentenrechteBenutzerUndMenuesperreWerdenGespeichert()
         RechtegruppenAnlegen()
-        Dim name As String = Wert("select trim(benutzer) from tblpasswortstammsatz where id = 2")
+        xpwid = "3"
+        Anmelden()
         Dim f As New frmdokrechte()
         Try
             Using m As New Meldungen()
                 m.Dialog = Sub(d)
-                               ZeileKlicken(d, DirectCast(d, frmauswahlbenutzer).DGVFormA1, "2")
+                               ZeileKlicken(d, DirectCast(d, frmauswahlbenutzer).DGVFormA1, "3")
                                d.Close()
                            End Sub
                 f.Show()
                 ZeileKlicken(f, f.DGVForm1, "5")
                 f.cmdändern.PerformClick()
                 f.TabControl1.SelectTab(1)
-                f.txtbenutzer.Text = "2"
+                f.txtbenutzer.Text = "3"
                 Ereignis(f, "txtbenutzer_Validated", EventArgs.Empty)
-                Assert.Equal(name, f.txtbenutzername.Text)
+                Assert.Equal("Demo", f.txtbenutzername.Text)
                 f.cmdspeichernbenutzer.PerformClick()
                 f.DGVForm3.Rows.Add()
                 f.DGVForm3.CurrentCell = f.DGVForm3(5, 0)
@@ -475,7 +489,7 @@ Public Class VerwaltungTests
                 f.cmdspeichern.PerformClick()
                 Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
             End Using
-            Assert.Equal("5 2 " & name & " True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte8 = 'A' and spalte2 = '2' and ablage = 'nein'"))
+            Assert.Equal("5 3 Demo True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte8 = 'A' and spalte2 = '3' and ablage = 'nein'"))
             Assert.Equal("5 1 3 True False", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte7) || ' ' || trim(spalte9) || ' ' || trim(spalte4) from tbldokrechtep where spalte8 = 'B' and ablage = 'nein'"))
         Finally
             Schliessen(f)
@@ -562,7 +576,7 @@ Public Class VerwaltungTests
     ''' <summary>Other users only look at extended properties, and may not change or delete value sets.</summary>
     <Fact>
     Public Sub WertemengenRechteAndererBenutzer()
-        xpwid = "2"
+        xpwid = "3"
         Anmelden()
         Dim f1 As frmwertemenge = Nothing
         Dim f2 As frmwertemenge = Nothing
