@@ -10,7 +10,7 @@
   Was diese Updates anlegen oder ergaenzen, steht deshalb hier nicht:
     - tbldokumentenart und tblrechtepos legen Update11000/Update10000 ganz an;
     - tbldokumente.spalte29..spalte40 und spalte30_1..spalte40_1 (Update8000/Update12000),
-      tblpasswortstammsatz.spalte13 und tbldokrechtep.spalte7..spalte9 (Update8000);
+      tblpasswortstammsatz.spalte13 (Update8000);
     - tblcbgruppe (Update8000) und tblwertemengen (Update9000): hier stehen nur id und die
       Spalten, die der Code benutzt, die aber kein Update anlegt. Das CREATE TABLE des Updates
       scheitert dann ("already exists"); der Code faengt das ab, und die ALTER TABLE ADD des
@@ -144,7 +144,10 @@ CREATE TABLE tbldokrechte (
 );
 
 /* Dokumentenrechte, Positionen: spalte1 Kopf-ID, spalte2 Benutzer-ID, spalte3 Benutzer,
-   spalte4..spalte6 Anzeigen/Bearbeiten/Loeschen. spalte7..spalte9 legt Update8000 an. */
+   spalte4..spalte6 Anzeigen/Bearbeiten/Loeschen (True/False), spalte7 Menue, spalte8 Tabelle
+   (A Benutzer, B Menuesperre), spalte9 Menue gesperrt. spalte7..spalte9 legt auch Update8000 an
+   (dessen ALTER scheitert dann, der Code faengt das ab); sie stehen hier, weil der Startsatz
+   der Gruppe 1 spalte8 braucht. */
 CREATE TABLE tbldokrechtep (
     id INTEGER,
     spalte1 VARCHAR(254),
@@ -153,6 +156,9 @@ CREATE TABLE tbldokrechtep (
     spalte4 VARCHAR(254),
     spalte5 VARCHAR(254),
     spalte6 VARCHAR(254),
+    spalte7 BLOB SUB_TYPE TEXT,
+    spalte8 VARCHAR(10),
+    spalte9 VARCHAR(10),
     ablage VARCHAR(10),
     erfass VARCHAR(30),
     erfassname VARCHAR(254),
@@ -376,6 +382,12 @@ VALUES (3, 'DEMO', 'Demo', 'demo', 'D', 'Verdana', 'Black', 'N', 1, 'J', '0');
    frmmivinia immer anzeigt und fuer den es keine Dokumentenart verlangt. */
 INSERT INTO tblstandardmenue (id, spalte2, spalte3, gesperrt, ablage)
 VALUES (1, 'Standard', 'Archiv,0,23,0,-1,' || ASCII_CHAR(13) || ASCII_CHAR(10), 'nein', 'nein');
+
+/* Dokumentenrechte: Gruppe 1 (frmdokrechte loescht sie nie) mit dem Benutzer Demo. Nur eine Gruppe
+   mit Benutzerzeile laesst sich in frmdokrechte bearbeiten; neue Gruppen entstehen als Kopie. */
+INSERT INTO tbldokrechte (id, such, spalte1, gesperrt, ablage) VALUES (1, 'ALLE', 'Alle Benutzer', 'nein', 'nein');
+INSERT INTO tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage)
+VALUES (1, '1', '3', 'Demo', 'True', 'True', 'True', 'A', 'nein');
 
 /* Hilfeseite ID 5 (frmHilfe/frmhilfe: HilfeDatenLesen). */
 INSERT INTO tblhilfe (id, spalte1, spalte2, ablage)
