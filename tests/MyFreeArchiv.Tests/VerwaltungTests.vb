@@ -428,13 +428,12 @@ Public Class VerwaltungTests
 #End Region
 
 #Region "frmdokrechte"
-    ''' <summary>Permission group 1 (protected) and group 5 with the user row of user 1.</summary>
+    ''' <summary>The shipped group 1 (protected, user Demo) and group 5 with the user row of user 1.</summary>
     Private Sub RechtegruppenAnlegen()
-        umgebung.Sql("delete from tbldokrechte")
-        umgebung.Sql("delete from tbldokrechtep")
-        umgebung.Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (1, 'ALLE', 'Alle Benutzer', 'nein')")
+        umgebung.Sql("delete from tbldokrechte where id <> 1")
+        umgebung.Sql("delete from tbldokrechtep where id <> 1")
         umgebung.Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (5, 'BUCH', 'Buchhaltung', 'nein')")
-        umgebung.Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (1, '5', '1', 'Administrator', 'True', 'True', 'True', 'A', 'nein')")
+        umgebung.Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (2, '5', '1', 'Administrator', 'True', 'True', 'True', 'A', 'nein')")
     End Sub
 
     <Fact>
@@ -452,6 +451,28 @@ Public Class VerwaltungTests
             End Using
             Assert.Equal("LAGER Lager nein", Wert("select trim(such) || ' ' || trim(spalte1) || ' ' || trim(ablage) from tbldokrechte where id = 6"))
             Assert.Equal("Z", f.txtModus.Text)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>A new group made as a copy of the shipped group 1 takes its user row along.</summary>
+    <Fact>
+    Public Sub DokumentenrechteKopieDerGruppe1BehaeltIhreBenutzer()
+        RechtegruppenAnlegen()
+        Dim f As New frmdokrechte()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "1")
+                f.cmdkopieren.PerformClick()
+                f.txtsuch.Text = "VERTRIEB"
+                f.txtspalte1.Text = "Vertrieb"
+                f.cmdspeichern.PerformClick()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal("Vertrieb", Wert("select trim(spalte1) from tbldokrechte where id = 6"))
+            Assert.Equal("3 Demo True A", Wert("select trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte8) from tbldokrechtep where spalte1 = '6' and ablage = 'nein'"))
         Finally
             Schliessen(f)
         End Try
@@ -489,7 +510,7 @@ Public Class VerwaltungTests
                 f.cmdspeichern.PerformClick()
                 Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
             End Using
-            Assert.Equal("5 3 Demo True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte8 = 'A' and spalte2 = '3' and ablage = 'nein'"))
+            Assert.Equal("5 3 Demo True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte1 = '5' and spalte8 = 'A' and spalte2 = '3' and ablage = 'nein'"))
             Assert.Equal("5 1 3 True False", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte7) || ' ' || trim(spalte9) || ' ' || trim(spalte4) from tbldokrechtep where spalte8 = 'B' and ablage = 'nein'"))
         Finally
             Schliessen(f)
