@@ -179,7 +179,8 @@ Partial Public Class frmimportsynchro
             Filename = jplpath & SourceGridTwo.Rows(0).Cells(1).Value
             Filenurname = SourceGridTwo.Rows(0).Cells(1).Value
 
-            FileArt = txtart(1)   'Entwerder PDF oder XLS
+            ' The type is the text after the last dot, in lower case: a.b.JPL gives jpl.
+            FileArt = LCase(txtart(txtart.Length - 1))   'Entwerder PDF oder XLS
 
         End If
 

@@ -254,10 +254,13 @@ Partial Public Class frmimportsynchro
         End If
 
         Dim karte As String
-        ' LastIndexOf takes the last block in the text. Only the start marker was tested above, so
-        ' "@@JPLE" must follow it.
+        ' LastIndexOf takes the last block in the text. A text whose last start marker has no
+        ' "@@JPLE" after it counts as a text without a block.
         i = xGanzerText.LastIndexOf("JPLA@@")
         j = xGanzerText.LastIndexOf("@@JPLE")
+        If j < i + 7 Then
+            xFehler = "J" : Exit Sub
+        End If
         Dim iLaenge As Integer = j - i - 1
         ' Skips the six characters of "JPLA@@" plus one more and stops right before "@@JPLE".
         ' Example: in "@@JPLA@@ a|b|@@JPLE", i = 2 and j = 13, so the length is 13 - 2 - 7 = 4 and
@@ -352,6 +355,10 @@ Partial Public Class frmimportsynchro
             Me.Timer3.Enabled = False
         End If
 
+        ' The error folder (it holds the log) and the archive folder the imports move files into.
+        Directory.CreateDirectory(jplpath & "Fehler\")
+        Directory.CreateDirectory(jplpathdok & "Archiv\")
+
         If File.Exists(DateiProtokollFehler) Then
         Else
             ' Creates the log only when absent; later entries go through
@@ -417,6 +424,7 @@ Partial Public Class frmimportsynchro
         End If
 
         Dim filepath, filepathDATA As String
+        Dim xversuche As Integer = 0
 
 
         filepath = userDir & "\MyFreeArchiv"
@@ -448,9 +456,13 @@ Schleife:       'dateieinlesen
             Me.txttest.Text = sLine
 
         Catch ex As Exception
-            ' A read failure jumps back and retries with no limit, so this waits until the text
-            ' file can be opened.
-            GoTo Schleife
+            ' A read failure jumps back and retries every 100 ms, so this waits until the text
+            ' file can be opened; after 20 seconds without it the PDF counts as one without a block.
+            xversuche += 1
+            If xversuche < 200 Then
+                Threading.Thread.Sleep(100)
+                GoTo Schleife
+            End If
         End Try
 
         If File.Exists(filepathDATA) = True Then

@@ -172,9 +172,9 @@ Partial Public Class frmimportsynchro
                             xdateigroesse = dteilength & " Byte"
                         Case 1024 To 1048575
                             xdateigroesse = Format(dteilength / 1024, "###0.00") & " KB"
-                        Case 1048576 To 1043741824
+                        Case 1048576 To 1073741824
                             xdateigroesse = Format(dteilength / 1048576, "###0.00") & " MB"
-                        Case Is > 1043741824
+                        Case Is > 1073741824
                             xdateigroesse = Format(dteilength / 1073741824, "###0.00") & " GB"
                     End Select
                     ArchiveGrid.CurrentRow.Cells("tlastwritedatum1").Value = zlastwritedatum

@@ -228,9 +228,9 @@ Partial Public Class frmimportsynchro
                                     xlength = klength & " Byte"
                                 Case 1024 To 1048575
                                     xlength = Format(klength / 1024, "###0.00") & " KB"
-                                Case 1048576 To 1043741824
+                                Case 1048576 To 1073741824
                                     xlength = Format(klength / 1048576, "###0.00") & " MB"
-                                Case Is > 1043741824
+                                Case Is > 1073741824
                                     xlength = Format(klength / 1073741824, "###0.00") & " GB"
                             End Select
 
@@ -571,8 +571,9 @@ naechste1:
                 End If
 
 
-                ' The read is repeated until it succeeds. Any exception starts it again, with no
-                ' limit and no pause.
+                ' The read is repeated every 100 ms until it succeeds. After 20 seconds without a
+                ' text file the PDF counts as one without a block.
+                Dim xversuche As Integer = 0
                 While Not 1 = 2
                     Try
                         ' Encoding.Default is the system ANSI code page on .NET Framework.
@@ -587,7 +588,11 @@ naechste1:
                         reader.Close()
                         txttest.Text = sOneLine
                     Catch ex As Exception
-                        Continue While
+                        xversuche += 1
+                        If xversuche < 200 Then
+                            Threading.Thread.Sleep(100)
+                            Continue While
+                        End If
                     End Try
                     Exit While
                 End While
