@@ -147,6 +147,24 @@ Public Class SynchroTests
         Assert.Empty(Directory.GetFiles(jpl, "*.jpl"))
     End Sub
 
+    <Fact>
+    Public Sub OhneMyFreeArchivBeendetSichDasProgramm()
+        ' Started hidden, as the main program's login starts it (Verdeckt|J| runs Timer2); its own
+        ' process, because the watchdog kills it.
+        Dim ini As String = Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "MyFreeArchiv.ini")
+        File.WriteAllText(ini, File.ReadAllText(ini).Replace("Verdeckt|N|", "Verdeckt|J|"))
+        Dim info As New Diagnostics.ProcessStartInfo("mono", """" & Path.Combine(umgebung.Ordner, "MyFreeArchivSynchro.exe") & """")
+        info.UseShellExecute = False
+        info.WorkingDirectory = Path.GetDirectoryName(ini)
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(info)
+            Dim beendet As Boolean = p.WaitForExit(30000)
+            If Not beendet Then p.Kill()
+            Assert.True(beendet)
+            ' 128 + 9: ended by the watchdog's Kill (SIGKILL), not by an error.
+            Assert.Equal(137, p.ExitCode)
+        End Using
+    End Sub
+
     ' ---- helpers ----
 
     ''' <summary>Starts the form as the program does (Load), runs the step, answers message boxes, closes it.</summary>
