@@ -29,13 +29,23 @@ Public Class SynchroTests
         File.WriteAllText(Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "MyFreeArchiv.ini"), ini)
         Synchro.Module1.xFehler = "N"
         Synchro.Module1.xSoftwareArt = "N"
-        If CInt(u.Sql("select count(*) from tbldokumentenart where spalte6 = 'Rechnung'")) = 0 Then
-            u.Sql("insert into tbldokumentenart (id, spalte4, spalte6, spalte10, spalte15, ablage) values (901, 'P', 'Rechnung', 'J', @p0, 'nein')", Schluessel)
+        ' The database as the main program's login leaves it before it starts this program: its
+        ' updates add tbldokumentenart, tblwertemengen's columns and tbldokumente.spalte29..40_1.
+        If CInt(u.Sql("select count(*) from rdb$relations where rdb$relation_name = 'TBLDOKUMENTENART'")) = 0 Then
+            MyFreeArchiv.Module1.ProviderStandardFB()
+            Using login As New MyFreeArchiv.LoginForm()
+                login.Update8000()
+                login.Update9000()
+                login.Update11000()
+                login.Update12000()
+            End Using
+            ' Document type of register 7 (dokuart) with its key field.
+            u.Sql("insert into tbldokumentenart (id, spalte4, spalte6, spalte10, spalte15, ablage) values (901, 'P', '7', 'J', @p0, 'nein')", Schluessel)
         End If
     End Sub
 
-    ''' <summary>The index field of the document type "Rechnung": a free column of tbldokumente.</summary>
-    Private Const Schluessel As String = "spalte11"
+    ''' <summary>The key field of document type 7: an extended property, a column of tbldokumente.</summary>
+    Private Const Schluessel As String = "spalte1001"
 
     <Fact>
     Public Sub JplWirdArchiviert()
@@ -45,7 +55,7 @@ Public Class SynchroTests
         Ablauf(Sub(f) Handler(f, "Timer1_Tick"))
 
         Assert.False(File.Exists(beleg))
-        Dim id As Integer = CInt(umgebung.Sql("select id from tbldokumente where spalte24 = 'Rechnung' and " & Schluessel & " = 'R-4711'"))
+        Dim id As Integer = CInt(umgebung.Sql("select id from tbldokumente where spalte24 = 7 and " & Schluessel & " = 'R-4711'"))
         Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbldokumentedaten where spalte1 = 'R-4711' and spalte2 = @p0", Schluessel)))
         Dim archiv As String = CStr(umgebung.Sql("select spalte13 from tbldokumente where id = @p0", id))
         Assert.Equal(inhalt, File.ReadAllBytes(Path.Combine(jpldok, "Archiv", archiv)))
@@ -98,7 +108,7 @@ Public Class SynchroTests
 
     <Fact>
     Public Sub PdfMitBlockWirdJpl()
-        Dim pdf As String = PdfSchreiben("scan1.pdf", "Rechnung Nr. R-9", "@@JPLA@@", "dokuart=Rechnung|", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan1.pdf")) & "|", Schluessel & "=R-9|", "@@JPLE")
+        Dim pdf As String = PdfSchreiben("scan1.pdf", "Rechnung Nr. R-9", "@@JPLA@@", "dokuart=7|", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan1.pdf")) & "|", Schluessel & "=R-9|", "@@JPLE")
 
         Ablauf(Sub(f) Handler(f, "Timer3_Tick"))
 
@@ -106,12 +116,12 @@ Public Class SynchroTests
         Assert.True(File.Exists(Path.Combine(jpldok, "scan1.pdf")))
         Dim neu As String = Directory.GetFiles(jpl, "Beleg*.jpl").Single()
         Dim zeilen As String() = File.ReadAllLines(neu, Encoding.Default).Select(Function(z) z.Trim()).ToArray()
-        Assert.Equal({"dokuart=Rechnung", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan1.pdf")), Schluessel & "=R-9"}, zeilen)
+        Assert.Equal({"dokuart=7", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan1.pdf")), Schluessel & "=R-9"}, zeilen)
     End Sub
 
     <Fact>
     Public Sub PdfPerHandWirdJplUndImportiert()
-        PdfSchreiben("scan2.pdf", "@@JPLA@@", "dokuart=Rechnung|", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan2.pdf")) & "|", Schluessel & "=R-10|", "@@JPLE")
+        PdfSchreiben("scan2.pdf", "@@JPLA@@", "dokuart=7|", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan2.pdf")) & "|", Schluessel & "=R-10|", "@@JPLE")
 
         Ablauf(Sub(f)
                    f.Button2.PerformClick()
@@ -125,7 +135,7 @@ Public Class SynchroTests
 
     <Theory>
     <InlineData("Nur Text")>
-    <InlineData("@@JPLA@@ dokuart=Rechnung|")>
+    <InlineData("@@JPLA@@ dokuart=7|")>
     Public Sub PdfOhneVollstaendigenBlockWirdNurVerschoben(ByVal text As String)
         Dim pdf As String = PdfSchreiben("ohne.pdf", text)
 
@@ -202,7 +212,7 @@ Public Class SynchroTests
 
     Private Function JplSchreiben(ByVal name As String, ByVal original As String, ByVal wert As String) As String
         Dim datei As String = Path.Combine(jpl, name)
-        File.WriteAllLines(datei, {"dokuart=Rechnung", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, original)), Schluessel & "=" & wert}, Encoding.Default)
+        File.WriteAllLines(datei, {"dokuart=7", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, original)), Schluessel & "=" & wert}, Encoding.Default)
         Return datei
     End Function
 
