@@ -141,10 +141,19 @@ Public Class frmdmssuche
         End Try
     End Sub
     ''' <summary>
-    ''' The file name comes from the object id. For id 123 it is C:\MyFreeArchivDMS\DMS.123.txt.
+    ''' The file name comes from the object id. For id 123 it is DMS.123.txt in the mask-call folder
+    ''' FILEPATHMASKENAUFRUF of MyFreeArchiv.ini, which the login polls (C:\MyFreeArchivDMS\ when the
+    ''' ini has none).
     ''' </summary>
     Sub DateiSchreibenDMS()
-        DateiDMS = "C:\MyFreeArchivDMS\" & "DMS" & "." & txtobjektid.Text & ".txt"
+        Dim xordner As String = "C:\MyFreeArchivDMS\"
+        Try
+            For Each xzeile As String In File.ReadAllLines(userDir & "\MyFreeArchiv\MyFreeArchiv.ini", Encoding.Default)
+                If xzeile.Split("|"c)(0) = "FILEPATHMASKENAUFRUF" Then xordner = xzeile.Split("|"c)(1)
+            Next
+        Catch ex As Exception
+        End Try
+        DateiDMS = xordner & "DMS" & "." & txtobjektid.Text & ".txt"
         Try
             File.WriteAllText(DateiDMS, xListe, Encoding.Default)
         Catch ex As Exception

@@ -183,6 +183,8 @@ Partial Public Class frmmivinia
                     Finally
 
                     End Try
+                Else
+                    wfrage = "J"
                 End If
 
                 If wfrage = "J" Then GoTo weiterb

@@ -132,6 +132,8 @@ Partial Public Class frmmivinia
                         MsgBox(ex.Message)
                     Finally
                     End Try
+                Else
+                    xidvorhanden = "J"
                 End If
                 If xidvorhanden = "J" Then Continue For
 
@@ -328,9 +330,8 @@ Partial Public Class frmmivinia
         mysplitterdistance += "0|0|0|0|0|0|"
         mysplitterdistance += xwindowstate
 
-        ' The key must already exist. OpenSubKey returns Nothing otherwise, and SetValue then
-        ' fails.
-        Dim key3 As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\Form", True)
+        ' CreateSubKey opens the key for writing, or creates it on the first close.
+        Dim key3 As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\MyFreeArchiv\Form")
         key3.SetValue("frmmivinia", mysplitterdistance)
 
 
@@ -349,8 +350,9 @@ Partial Public Class frmmivinia
         Dim xposition(20) As String
         ' SplitterDistance lesen aus Registry abarbeiten
         Dim registry_string As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmmivinia", Nothing)
-        ' The stored value needs at least 12 fields, or 15 for "Nor". A missing registry value
-        ' fails at index 11.
+        ' Before the first close nothing is stored, and the designer layout stays.
+        If registry_string = Nothing Then Exit Sub
+        ' The stored value needs at least 12 fields, or 15 for "Nor".
         mysplitterdistance = Split(registry_string, "|")
         xwindowstate = mysplitterdistance(11)
 

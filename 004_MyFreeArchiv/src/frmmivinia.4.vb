@@ -429,7 +429,9 @@ Partial Public Class frmmivinia
 
         ' There is no Try block here, so a failing query raises to the caller.
         con.Open()
-        cmd.CommandText = "select count(*) from tbldokumente where ablage = 'nein' and spalte7 = '1' and '" & Replace(txtdbspalte.Text, "'", "''") & "' = '" & Replace(txtID.Text, "'", "''") & "'"
+        ' Without an object column (archive opened without an object) every document counts.
+        cmd.CommandText = "select count(*) from tbldokumente where ablage = 'nein' and spalte7 = '1'"
+        If txtdbspalte.Text <> "" Then cmd.CommandText &= " and " & SpaltenName(txtdbspalte.Text) & " = '" & Replace(txtID.Text, "'", "''") & "'"
         Dim returnWert As Integer
         returnWert = cmd.ExecuteScalar()
         ' A count of zero leaves xDokumenteAnzahl at its previous value instead of setting it to

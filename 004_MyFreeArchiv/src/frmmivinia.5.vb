@@ -152,7 +152,7 @@ Partial Public Class frmmivinia
         xgruppe = Me.txtgruppe.Text
         con.Open()
         Try
-            If xsearchfile = Nothing Then
+            If xnewfilesearch = Nothing Then
                 cmd.CommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1' ORDER BY spalte9 ASC"
             Else
                 ' Both sides are upper-cased, so the match ignores case. The text is wrapped in %,

@@ -224,6 +224,10 @@ Partial Public Class frmmivinia
                     Finally
 
                     End Try
+                Else
+                    ' Without an object id no row is inserted and xnewid still holds the previous
+                    ' document's id, so the file is not stored.
+                    xjatnein = "J"
                 End If
 
                 If xjatnein = "J" Then GoTo Andere

@@ -137,6 +137,25 @@ Public Class frmordnerstrukturneuTV
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Stores the menu text just written to the file (xListe) in the active standard menu row,
+    ''' from which Load rebuilds the file.
+    ''' </summary>
+    Public Sub DatenschreibenStandardMenue()
+        Try
+            con.Open()
+            cmd.Parameters.Clear()
+            cmd.CommandText = "update tblstandardmenue set spalte3 = @spalte3 where ablage = 'nein'"
+            cmd.Parameters.AddWithValue("@spalte3", xListe)
+            Dim xcount As Integer = cmd.ExecuteNonQuery
+        Catch EX As Exception
+            MsgBox(EX.Message)
+        Finally
+            cmd.Parameters.Clear()
+            con.Close()
+        End Try
+    End Sub
+
     Public Sub ToolTip1Text()
         ToolTip1.SetToolTip(cmdspeichern, "Neuen Register speichern ")
         ToolTip1.SetToolTip(cmdschließen, "Abbruch ")
@@ -1084,6 +1103,7 @@ ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
             ' The file is written before Logfile runs. The log entry reads txtneuerregister, which
             ' is cleared a few lines below, so both calls must stay ahead of that.
             Call DateiAufbauenMenueStandard()
+            Call DatenschreibenStandardMenue()
             Call Logfile()
             txtneuerregister.BackColor = xFelderFarbeDefaultColor
             txtneuerregister.ReadOnly = True

@@ -165,7 +165,7 @@ Public Class frmseldokuart
 
         xcspalte = DGVForm1.Columns(DGVForm1.CurrentCell.ColumnIndex).Name
         Dim x03 As String = xcspalte
-        xspaltennummer = xcspalte.Substring(6, 4)
+        xspaltennummer = xcspalte.Substring(6)
 
         xara02 = Split(xara01(xspaltennummer), "|")
         Dim xspaltenbreite As Integer = xara02(0)
@@ -249,7 +249,7 @@ Public Class frmseldokuart
                     End If
                 End If
 
-            Case "DECIMAL"
+            Case "DECIMAL(2)"
                 If IsNumeric(DGVForm1.CurrentRow.Cells(x03).Value) Then
                     DGVForm1.CurrentRow.Cells(x03).Value = Format(CDec(DGVForm1.CurrentRow.Cells(x03).Value), xformat)
                     If DGVForm1.Rows(1).Cells(x03).ReadOnly() Then
@@ -276,7 +276,7 @@ Public Class frmseldokuart
                     MsgBox("Nur numerische Werte erlaubt.", vbOKOnly + vbInformation, xProduktName)
                     Exit Sub
                 End If
-            Case "DATUM"
+            Case "DATUM(TT.MM.JJJJ)"
                 Dim x01 As Date
                 Try
                     x01 = DGVForm1.CurrentRow.Cells(x03).Value
