@@ -173,10 +173,10 @@ Public Class frmauswahlbenutzer
     End Sub
 
     ''' <summary>
-    ''' Marks a document as removed instead of deleting it. It sets ablage to 'ja' and records who
+    ''' Marks a record as removed instead of deleting it. It sets ablage to 'ja' and records who
     ''' did it and when. The lists only read rows with ablage = 'nein', so the row drops out of
-    ''' them. The update always targets tbldokumentedaten, matched by spalte1 = ID.Text and spalte2
-    ''' = gruppe.Text, whatever list mode is open.
+    ''' them. In DMSSUCHE mode the update targets tbldokumentedaten, matched by spalte1 = ID.Text
+    ''' and spalte2 = gruppe.Text; in BGruppe mode the tbldokrechte row with id ID.Text.
     ''' </summary>
     Public Sub Löschen()
         If ID.Text = "" Then
@@ -192,7 +192,16 @@ Public Class frmauswahlbenutzer
                 con.Open()
 
                 cmd.Parameters.Clear()
-                cmd.CommandText = "update tbldokumentedaten set ablage = 'ja', loesch = @loesch, loeschname = @loeschname, ablagedatum = @ablagedatum, ablagename = @ablagename " & " where spalte1 = @spalte1 and spalte2 = @spalte2"
+                ' The row is marked in the table of the list mode: a B-group by its id, an object
+                ' by object id and group field. A user row has no deletion mark.
+                Select Case maskenname.Text
+                    Case "BGruppe"
+                        cmd.CommandText = "update tbldokrechte set ablage = 'ja', loesch = @loesch, loeschname = @loeschname, ablagedatum = @ablagedatum, ablagename = @ablagename " & " where id = @spalte1"
+                    Case "DMSSUCHE"
+                        cmd.CommandText = "update tbldokumentedaten set ablage = 'ja', loesch = @loesch, loeschname = @loeschname, ablagedatum = @ablagedatum, ablagename = @ablagename " & " where spalte1 = @spalte1 and spalte2 = @spalte2"
+                    Case Else
+                        Exit Sub
+                End Select
                 ParameterSetzen("@loesch", CStr(Date.Now))
                 ParameterSetzen("@loeschname", xbenutzer)
                 ParameterSetzen("@ablagedatum", CStr(Date.Now))

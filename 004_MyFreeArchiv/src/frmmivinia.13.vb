@@ -168,15 +168,16 @@ Partial Public Class frmmivinia
 
             Dim spalte As String = txtdbspalte.Text
             ' A column name cannot be passed as a parameter, so it is joined into the SQL text and
-            ' must pass this identifier pattern first.
-            If Not Regex.IsMatch(spalte, "^[A-Za-z][A-Za-z0-9_$]*$") Then
+            ' must pass this identifier pattern first. Without an object column (archive opened
+            ' without an object) the registers of every document are listed.
+            If spalte <> "" AndAlso Not Regex.IsMatch(spalte, "^[A-Za-z][A-Za-z0-9_$]*$") Then
                 Throw New ArgumentException("Ungültiger Spaltenname")
             End If
 
             con.Open()
             cmd.Parameters.Clear()
-            cmd.CommandText = "select spalte24 from tbldokumente where ablage = 'nein' and spalte7 = '1' and " & spalte & " = @wert GROUP by spalte24 ORDER BY spalte24 ASC "
-            SqlParameterAnfuegen("@wert", txtID.Text)
+            cmd.CommandText = "select spalte24 from tbldokumente where ablage = 'nein' and spalte7 = '1' " & If(spalte = "", "", "and " & spalte & " = @wert ") & "GROUP by spalte24 ORDER BY spalte24 ASC "
+            If spalte <> "" Then SqlParameterAnfuegen("@wert", txtID.Text)
             reader = cmd.ExecuteReader
             DGVForm2.Rows.Clear()
 

@@ -51,13 +51,16 @@ Partial Public Class frmmivinia
                 DGVForm1.Rows(i).Cells("txtbildpfad1").Value = file
 
                 ' A freshly added row has no artid, so the current record's keys (txtID,
-                ' txtspalte5, txtspalte14) are always copied in.
+                ' txtspalte5, txtspalte14) are always copied in. The object id also goes to cell
+                ' spalte30 and the object's column to spalte30_1, which the save writes it into.
                 wertx1 = DGVForm1.Rows(i).Cells("txtartid1").Value
 
                 If wertx1 = "" Then
                     DGVForm1.Rows(i).Cells("txtartid1").Value = txtID.Text
                     DGVForm1.Rows(i).Cells("txtabasid1").Value = txtspalte5.Text
                     DGVForm1.Rows(i).Cells("tbldmsid1").Value = txtspalte14.Text
+                    DGVForm1.Rows(i).Cells("spalte30").Value = txtID.Text
+                    DGVForm1.Rows(i).Cells("spalte30_1").Value = txtdbspalte.Text
 
                 End If
 

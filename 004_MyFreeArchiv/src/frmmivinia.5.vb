@@ -230,8 +230,9 @@ Partial Public Class frmmivinia
         Try
             ' A column name cannot be written as a quoted literal, so SpaltenName checks it before
             ' it goes into the SQL. An invalid name throws inside the Try. The message box reports
-            ' it, and the grid keeps its old rows because Clear is never reached.
-            cmd.CommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1' and " & SpaltenName(Me.txtdbspalte.Text) & " = '" & Me.txtID.Text.Replace("'", "''") & "' ORDER BY spalte9 ASC"
+            ' it, and the grid keeps its old rows because Clear is never reached. Without an object
+            ' column (archive opened without an object) every document is read.
+            cmd.CommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1'" & If(Me.txtdbspalte.Text = "", "", " and " & SpaltenName(Me.txtdbspalte.Text) & " = '" & Me.txtID.Text.Replace("'", "''") & "'") & " ORDER BY spalte9 ASC"
             reader = cmd.ExecuteReader
             Me.DGVFormDokumente.Rows.Clear()
             While reader.Read = True

@@ -165,7 +165,7 @@ Public Class frmseldokuart
 
         xcspalte = DGVForm1.Columns(DGVForm1.CurrentCell.ColumnIndex).Name
         Dim x03 As String = xcspalte
-        xspaltennummer = xcspalte.Substring(6)
+        xspaltennummer = xcspalte.Substring(6, 4)
 
         xara02 = Split(xara01(xspaltennummer), "|")
         Dim xspaltenbreite As Integer = xara02(0)
