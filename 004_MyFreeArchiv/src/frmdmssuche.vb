@@ -554,6 +554,9 @@ Public Class frmdmssuche
                 Height = lngHeight
                 Width = lngWidth
             Case "3"
+                ' Selected first: Mono does not show the page that becomes selected when the
+                ' selected one is removed.
+                TabControl1.SelectTab(TabPage2)
                 TabControl1.TabPages.Remove(TabPage1)
                 cbgruppe2.Items.Clear()
                 cbgruppe2.Enabled = False

@@ -210,6 +210,9 @@ Partial Public Class frmmivinia
         txtstatusbar2.Visible = False
 
         '-------------ZUORDNUNG KUNDENNR-----WENN GRUPPE LEER------------------------------------
+        ' The register tab is selected before the others go, because Mono does not show the page
+        ' that becomes selected when the selected one is removed.
+        TabControl1.SelectTab(TabPage3)
         If txtgruppe.Text = Nothing Then
             ' The customer assignment tab is only kept when a group was handed over.
             TabControl1.TabPages.Remove(TabPage3)

@@ -1,0 +1,198 @@
+Imports System.Reflection
+Imports MyFreeArchiv
+Imports MyFreeArchivDLL.MyFreeArchivDLLFunktion
+
+''' <summary>
+''' Test data of an archive as the administration forms leave it: the database brought up to date
+''' by the login's own update steps, the master user (id 1, the only one who may drop files), his
+''' document rights, document groups with their object column, the extended properties, a filing
+''' plan with registers and the document types of register "Rechnungen".
+''' </summary>
+Public Class Archivdaten
+    Inherits Testumgebung
+
+    Public Sub New()
+        ProviderStandardFB()
+        Using anmeldung As New LoginForm()
+            anmeldung.Update8000()
+            anmeldung.Update9000()
+            anmeldung.Update10000()
+            anmeldung.Update11000()
+            anmeldung.Update12000()
+        End Using
+        Sql("insert into tblpasswortstammsatz (id, such12, benutzer, passwort, sprache, textfont, textforecolor, xadmin, tblrechtev, spalte6, spalte12, spalte13) values (1, 'ADMIN', 'Admin', 'admin', 'D', 'Verdana', 'Black', 'J', 1, 'J', '0', '1')")
+        Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (1, 'ALLE', 'Alle Dokumente', 'nein')")
+        Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (2, 'BUCHHALTUNG', 'Buchhaltung', 'nein')")
+        Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (1, '1', '1', 'Admin', 'True', 'True', 'True', 'A', 'nein')")
+        Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte4, spalte5, ablage) values (1, 'Kundenakte', 'KUNDE', '1', '40', 'spalte1001', 'nein')")
+        Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte4, spalte5, ablage) values (2, 'Lieferantenakte', 'LIEFERANT', '2', '40', 'spalte1002', 'nein')")
+        Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, spalte13, ablage) values (1, 'Kunden-Nr', 'Alphanumerisch', '2', 'spalte1001', '20', 1001, '', 'nein')")
+        Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, spalte13, ablage) values (2, 'Rechnungsnummer', 'Alphanumerisch', '2', 'spalte1003', '20', 1003, '', 'nein')")
+        Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, spalte13, ablage) values (3, 'Betrag', 'Decimal(2)', '2', 'spalte1004', '12', 1004, '0.00', 'nein')")
+        Dim feld As Integer = 0
+        For Each spalte As String In {"spalte1001", "spalte1003", "spalte1004"}
+            feld += 1
+            Sql("insert into tbldokumentenart (id, spalte4, spalte5, spalte6, spalte8, spalte11, spalte12, spalte14, spalte15, ablage) values (@p0, 'P', @p1, '25', @p2, 'J', 'J', 'N', @p3, 'nein')", feld, CStr(feld), CStr(feld), spalte)
+        Next
+        Dim menue As String = "Archiv,0,22,0,-1," & vbCrLf & "Eingang,1,23,0,0," & vbCrLf & "Kunden,1,24,0,1," & vbCrLf & "Rechnungen,2,25,0,1,0," & vbCrLf & "Briefe,1,26,0,2," & vbCrLf
+        Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", menue)
+        File.WriteAllText(Path.Combine(Ordner, "StandardMenue.txt"), menue, Text.Encoding.Unicode)
+    End Sub
+
+End Class
+
+''' <summary>
+''' The archive window frmmivinia and its dialogs (frmauswahlbenutzer, frmzuordnungdokumente,
+''' frmordnerstrukturneuTV, frmtree1mivinia, frmfilemivinia, frmseldokuart), driven through their
+''' own handlers on a fresh database.
+''' </summary>
+Public Class ArchivTests
+    Implements IClassFixture(Of Archivdaten), IDisposable
+
+    Private ReadOnly daten As Archivdaten
+
+    Public Sub New(d As Archivdaten)
+        daten = d
+    End Sub
+
+    ''' <summary>Each test brings its own documents.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        daten.Sql("delete from tbldokumente")
+        daten.Sql("delete from tblobjektstream")
+    End Sub
+
+    ''' <summary>Calls a handler or member of a form that the test cannot reach otherwise.</summary>
+    Friend Shared Function Aufruf(ziel As Object, name As String, ParamArray werte As Object()) As Object
+        Return ziel.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(ziel, werte)
+    End Function
+
+    ''' <summary>The globals the main menu or a call file set before frmmivinia opens.</summary>
+    Friend Shared Sub Anmelden(objekt As String, gruppe As String, spalte As String)
+        Module1.xpwid = "1"
+        Module1.xbenutzer = "Admin"
+        Module1.xDokumentenRechte = "1"
+        Module1.xAnmeldungOK = "J"
+        Module1.xSprache = "D"
+        Module1.gid = objekt
+        Module1.dmsidkriegfb = objekt
+        Module1.dmsgruppekriegfb = gruppe
+        Module1.dmsnamekriegfb = If(objekt = Nothing, Nothing, "Meier GmbH")
+        Module1.dmsspalte = spalte
+        Module1.xMaskNameKurz = If(objekt = Nothing, Nothing, "MEIER")
+        Module1.xMaskNameLang = If(objekt = Nothing, Nothing, "Meier GmbH, Musterstadt")
+    End Sub
+
+    Friend Shared Function Oeffnen(objekt As String) As frmmivinia
+        Anmelden(objekt, If(objekt = Nothing, Nothing, "KUNDE"), If(objekt = Nothing, Nothing, "spalte1001"))
+        Dim f As New frmmivinia()
+        f.Show()
+        Meldungen.Warten(300)
+        Return f
+    End Function
+
+    Friend Shared Function Knoten(f As frmmivinia, text As String) As TreeNode
+        Return Alle(f.TreeView1.Nodes).FirstOrDefault(Function(n) n.Text = text)
+    End Function
+
+    Friend Shared Function Alle(knoten As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Return knoten.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(Alle(n.Nodes)))
+    End Function
+
+    Friend Shared Sub Taste(f As frmmivinia, taste As Keys)
+        Aufruf(f, "frmmivinia_KeyDown", f, New KeyEventArgs(taste))
+    End Sub
+
+    ''' <summary>A stored document of an object in a register, as the archive writes it.</summary>
+    Friend Shared Function Dokument(d As Testumgebung, id As Integer, objekt As String, register As String, datei As String, inhalt As Byte()) As String
+        Dim pfad As String = Path.Combine(d.Ordner, datei)
+        File.WriteAllBytes(pfad, inhalt)
+        Dim name As String = Path.GetFileNameWithoutExtension(datei).ToUpper
+        d.Sql("insert into tbldokumente (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte7, spalte9, spalte10, spalte13, spalte16, spalte18, spalte19, spalte21, spalte24, spalte29, spalte1001, ablage) " &
+              "values (@p0, @p1, @p2, '0', '', 'KUNDE', '01.02.2024 10:00:00', '1', @p3, 'PDF', @p4, 'Rechnungen\', '1', @p5, '1', @p6, @p0, @p1, 'nein')",
+              id, objekt, pfad, name, name & "01022024100000.PDF", datei, CInt(register))
+        Dim zip As String = ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen_vor(pfad, pfad)
+        ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen(zip, id, 0)
+        Return pfad
+    End Function
+
+    '''<summary>A file as Windows hands it to the drop: the code splits paths at "\".</summary>
+    Friend Shared Function Datei(d As Testumgebung, name As String, groesse As Integer) As String
+        Dim inhalt(groesse - 1) As Byte
+        Call New Random(groesse).NextBytes(inhalt)
+        Dim pfad As String = Path.Combine(d.Daten, name)
+        File.WriteAllBytes(pfad, inhalt)
+        Return pfad.Replace("/", "\")
+    End Function
+
+    Friend Shared Sub Fallenlassen(f As frmmivinia, ParamArray dateien As String())
+        Aufruf(f, "DGVForm1_DragDrop", f.DGVForm1, New DragEventArgs(New DataObject(DataFormats.FileDrop, dateien), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
+    <Fact>
+    Public Sub ArchivZeigtRegisterUndDokumenteMitUndOhneObjekt()
+        Dokument(daten, 1, "4711", "25", "Rechnung 1.pdf", New Byte() {1, 2, 3})
+        Dokument(daten, 2, "4712", "26", "Brief 2.pdf", New Byte() {4, 5})
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4711")
+            Try
+                If Environment.GetEnvironmentVariable("SCHAU") <> "" Then Meldungen.Warten(10000)
+                Assert.Equal({"Archiv", "Eingang", "Kunden", "Rechnungen"}, Alle(f.TreeView1.Nodes).Select(Function(n) n.Text).ToArray())
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                Assert.Equal("1", f.txtdatensätze4.Text)
+                Assert.Equal("RECHNUNG 1", f.DGVForm1.Rows(0).Cells("tlfilename1").Value)
+                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
+                Assert.Equal("0", f.txtdatensätze4.Text)
+                Assert.False(f.DGVForm1.Visible)
+            Finally
+                f.Close()
+            End Try
+            f = Oeffnen(Nothing)
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Briefe")
+                Assert.Equal("1", f.txtdatensätze4.Text)
+                Assert.Equal("4712", f.DGVForm1.Rows(0).Cells("txtartid1").Value)
+            Finally
+                f.Close()
+            End Try
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZweiDateienArchivierenDieselbeDateiNurEinmal()
+        Dim angebot As String = Datei(daten, "Angebot 7.pdf", 70000)
+        Dim lieferschein As String = Datei(daten, "Lieferschein 8.txt", 300)
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4713")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
+                Taste(f, Keys.F3)
+                Assert.Equal("B", f.txtModus.Text)
+                Fallenlassen(f, angebot, lieferschein, angebot)
+                Taste(f, Keys.F1)
+                Assert.Equal(2, CInt(daten.Sql("select count(*) from tbldokumente where spalte1001 = '4713' and spalte24 = 23 and ablage = 'nein'")))
+                Assert.Equal(2, CInt(daten.Sql("select count(*) from tblobjektstream s join tbldokumente d on d.id = s.id where d.spalte1001 = '4713'")))
+                Assert.Equal(2, CInt(daten.Sql("select count(*) from tbllog where funktion like 'Eingefügt DMS__Eingang\__%'")))
+            Finally
+                f.Close()
+            End Try
+            ' The same file for another object: the new document points at the stored content,
+            ' which is not stored a second time.
+            f = Oeffnen("4714")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
+                Taste(f, Keys.F3)
+                Fallenlassen(f, angebot)
+                Taste(f, Keys.F1)
+                Assert.Equal(daten.Sql("select id from tbldokumente where spalte1001 = '4713' and spalte19 = 'Angebot 7.pdf'").ToString(),
+                             daten.Sql("select spalte29 from tbldokumente where spalte1001 = '4714'"))
+                Assert.Equal(2, CInt(daten.Sql("select count(*) from tblobjektstream")))
+
+            Finally
+                f.Close()
+            End Try
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+End Class
