@@ -172,7 +172,7 @@ Public Class ArchivTests
                 Taste(f, Keys.F1)
                 Assert.Equal(2, CInt(daten.Sql("select count(*) from tbldokumente where spalte1001 = '4713' and spalte24 = 23 and ablage = 'nein'")))
                 Assert.Equal(2, CInt(daten.Sql("select count(*) from tblobjektstream s join tbldokumente d on d.id = s.id where d.spalte1001 = '4713'")))
-                Assert.Equal(2, CInt(daten.Sql("select count(*) from tbllog where funktion like 'Eingefügt DMS__Eingang\__%'")))
+                Assert.Equal(2, CInt(daten.Sql("select count(*) from tbllog where funktion like 'Eingefügt DMS__Eingang\__%Angebot 7.pdf' or funktion like 'Eingefügt DMS__Eingang\__%Lieferschein 8.txt'")))
             Finally
                 f.Close()
             End Try
@@ -192,6 +192,85 @@ Public Class ArchivTests
                 f.Close()
             End Try
             Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OhneObjektIdWirdKeineDateiUnterDerVorigenIdAbgelegt()
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4722")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
+                Taste(f, Keys.F3)
+                Fallenlassen(f, Datei(daten, "Vertrag 1.pdf", 900))
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Dim voriger As Integer = CInt(daten.Sql("select id from tbldokumente where spalte1001 = '4722'"))
+            Dim inhalt As Byte() = daten.Sql("select inhalt from tblobjektstream where id = @p0", voriger)
+
+            Anmelden(Nothing, "ALLGEMEIN", Nothing)
+            f = New frmmivinia()
+            f.Show()
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
+                Taste(f, Keys.F3)
+                Fallenlassen(f, Datei(daten, "Vertrag 2.pdf", 800))
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal(1, CInt(daten.Sql("select count(*) from tbldokumente")))
+            Assert.Equal(inhalt, daten.Sql("select inhalt from tblobjektstream where id = @p0", voriger))
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoeschenMarkierenAufhebenUndSpeichern()
+        Dokument(daten, 10, "4720", "25", "Rechnung 10.pdf", New Byte() {10})
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4720")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                Taste(f, Keys.F3)
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                f.ZeileLöschenToolStripMenuItem.PerformClick()
+                Assert.Equal(True, f.DGVForm1.Rows(0).Cells("lkz1").Value)
+                Assert.Equal(Drawing.Color.Red, f.DGVForm1.Rows(0).Cells("bildbesch1").Style.BackColor)
+                f.ZeileLöschenAufhebenToolStripMenuItem.PerformClick()
+                Assert.Equal(False, f.DGVForm1.Rows(0).Cells("lkz1").Value)
+                f.ZeileLöschenToolStripMenuItem.PerformClick()
+                Assert.True(f.cmdspeichern.Enabled)
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal("ja", daten.Sql("select ablage from tbldokumente where id = 10"))
+            Assert.Equal("Admin", daten.Sql("select loeschname from tbldokumente where id = 10"))
+            Assert.Equal(1, CInt(daten.Sql("select count(*) from tbllog where funktion like 'Gelöscht DMS__Rechnungen\__10__%'")))
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    ''' <summary>In the freeware edition (the seed) marking is refused beyond yanzahldsfreeware documents.</summary>
+    <Fact>
+    Public Sub FreewareGrenzeSperrtDasSpeichernEinerMarkierung()
+        Dokument(daten, 11, "4721", "25", "Rechnung 11.pdf", New Byte() {11})
+        Dokument(daten, 12, "4721", "25", "Rechnung 12.pdf", New Byte() {12})
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4721")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                Taste(f, Keys.F3)
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                f.ZeileLöschenToolStripMenuItem.PerformClick()
+                Assert.False(f.cmdspeichern.Enabled)
+                Assert.StartsWith("Dieses ist eine FREEWARE Lizenz", m.Texte.Single())
+            Finally
+                f.Close()
+            End Try
         End Using
     End Sub
 
