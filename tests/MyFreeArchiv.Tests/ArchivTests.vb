@@ -274,4 +274,117 @@ Public Class ArchivTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BGruppeAendern()
+        Dokument(daten, 20, "4730", "25", "Rechnung 20.pdf", New Byte() {20})
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim auswahl As frmauswahlbenutzer = d
+                           auswahl.DGVFormA1.CurrentCell = auswahl.DGVFormA1.Rows(1).Cells(0)
+                           Aufruf(auswahl, "DGVForm1_CellClick", auswahl.DGVFormA1, New DataGridViewCellEventArgs(0, 1))
+                           auswahl.Close()
+                       End Sub
+            m.Antworten.Enqueue(DialogResult.Yes)
+            Dim f As frmmivinia = Oeffnen("4730")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                Taste(f, Keys.F3)
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                f.DGVForm1.Rows(0).Selected = True
+                f.BGruppeÄndernToolStripMenuItem.PerformClick()
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal("2", daten.Sql("select spalte21 from tbldokumente where id = 20"))
+            Assert.Equal({"Sollen diese Zuordnungen (markiert) geändert werden?"}, m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IndexfelderBearbeiten()
+        Dokument(daten, 21, "4731", "25", "Rechnung 21.pdf", New Byte() {21})
+        Dim bezeichnung As String = Nothing
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim felder As frmzuordnungdokumente = d
+                           bezeichnung = felder.TabPage2.Controls("lbl31").Text
+                           felder.cmdändern.PerformClick()
+                           felder.TabPage2.Controls("txtspalte31").Text = "RE-2024-17"
+                           felder.cmdspeichern.PerformClick()
+                       End Sub
+            Dim f As frmmivinia = Oeffnen("4731")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                f.ZuordnungDokumentToolStripMenuItem.PerformClick()
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal("Rechnungsnummer", bezeichnung)
+            Assert.Equal("RE-2024-17", daten.Sql("select spalte1003 from tbldokumente where id = 21"))
+            Assert.Equal("4731", daten.Sql("select spalte1001 from tbldokumente where id = 21"))
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InAnderenRegisterVerschieben()
+        Dokument(daten, 22, "4732", "25", "Rechnung 22.pdf", New Byte() {22})
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim register As frmordnerstrukturneuTV = d
+                           register.TreeView1.SelectedNode = Alle(register.TreeView1.Nodes).First(Function(n) n.Text = "Briefe")
+                           register.OK.PerformClick()
+                       End Sub
+            m.Antworten.Enqueue(DialogResult.Yes)
+            m.Antworten.Enqueue(DialogResult.Yes)
+            Dim f As frmmivinia = Oeffnen("4732")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                f.DGVForm1.Rows(0).Selected = True
+                f.btnzuordnung.PerformClick()
+                Assert.NotNull(Knoten(f, "Briefe"))
+                Assert.Null(Knoten(f, "Rechnungen"))
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal(26, CInt(daten.Sql("select spalte24 from tbldokumente where id = 22")))
+            Assert.Equal("Briefe\", daten.Sql("select spalte16 from tbldokumente where id = 22"))
+            Assert.Equal(1, CInt(daten.Sql("select count(*) from tbllog where funktion like 'Geändert DMS__Briefe\__22__%'")))
+            Assert.Equal({"Sollen diese Zuordnungen (markiert) geändert werden?", "Speichern?"}, m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NeuerRegisterBleibtNachDemNaechstenOeffnen()
+        Dim menue As Object = daten.Sql("select spalte3 from tblstandardmenue where ablage = 'nein'")
+        Module1.xtreewoher = "1"
+        Using m As New Meldungen()
+            m.Antworten.Enqueue(DialogResult.Yes)
+            Dim register As New frmordnerstrukturneuTV()
+            Try
+                register.Show()
+                register.btnnreg.PerformClick()
+                register.cmdändern.PerformClick()
+                register.TreeView1.SelectedNode = Alle(register.TreeView1.Nodes).First(Function(n) n.Text = "Kunden")
+                register.cbebene.Checked = True
+                register.txtneuerregister.Text = "Mahnungen"
+                register.cmdspeichern.PerformClick()
+                Assert.True(register.IsDisposed)
+                register = New frmordnerstrukturneuTV()
+                register.Show()
+                Dim neu As TreeNode = Alle(register.TreeView1.Nodes).First(Function(n) n.Text = "Mahnungen")
+                Assert.Equal("Kunden", neu.Parent.Text)
+                Assert.Equal("27", neu.Tag)
+            Finally
+                register.Close()
+                daten.Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", menue)
+                File.WriteAllText(Path.Combine(daten.Ordner, "StandardMenue.txt"), menue, Text.Encoding.Unicode)
+            End Try
+            Assert.Equal({"Speichern ?"}, m.Texte)
+        End Using
+    End Sub
+
 End Class
