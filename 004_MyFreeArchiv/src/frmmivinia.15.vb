@@ -273,8 +273,6 @@ Partial Public Class frmmivinia
 
         btnneumenue.Visible = False
 
-        Button1.Visible = False
-
 
         ' Adds 11 columns, Spalte30_1 to Spalte40_1. DGVForm1 must already have exactly 49 columns
         ' (index 0 to 48) so that each new column lands at index xi. Example: xi = 49 gives

@@ -387,4 +387,134 @@ Public Class ArchivTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OrdnerSuchen()
+        Dokument(daten, 30, "4740", "25", "Rechnung 30.pdf", New Byte() {30})
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim suche As frmtree1mivinia = d
+                           suche.txtkey.Text = "rechn"
+                           suche.btnok.PerformClick()
+                       End Sub
+            m.Antworten.Enqueue(DialogResult.No)
+            Dim f As frmmivinia = Oeffnen("4740")
+            Try
+                f.Button4.PerformClick()
+                Assert.Equal("Rechnungen", f.TreeView1.SelectedNode.Text)
+                Assert.Equal("1", f.txtdatensätze4.Text)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal({"Weitere Einträge suchen?"}, m.Texte)
+        End Using
+    End Sub
+
+    ''' <summary>The file search is offered on record 1 of BETRIEB and looks through every object.</summary>
+    <Fact>
+    Public Sub DateinamenSuchen()
+        Dokument(daten, 31, "4741", "25", "Rechnung 31.pdf", New Byte() {31})
+        Dokument(daten, 32, "4742", "26", "Brief 32.pdf", New Byte() {32})
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim suche As frmfilemivinia = d
+                           suche.txtkey.Text = "rechnung"
+                           suche.btnok.PerformClick()
+                       End Sub
+            Anmelden("1", "BETRIEB", Nothing)
+            Dim f As New frmmivinia()
+            f.Show()
+            Try
+                f.Button1.PerformClick()
+                Assert.Equal("1", f.txtdatensätze4.Text)
+                Assert.Equal("4741", f.DGVForm1.Rows(0).Cells("txtartid1").Value)
+            Finally
+                f.Close()
+            End Try
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DokumentenartSuchen()
+        Dokument(daten, 33, "4743", "25", "Rechnung 33.pdf", New Byte() {33})
+        Dokument(daten, 34, "4743", "25", "Rechnung 34.pdf", New Byte() {34})
+        daten.Sql("update tbldokumente set spalte1003 = 'RE-' || id where id in (33, 34)")
+        Dim vorbelegt As Object = Nothing
+        Using m As New Meldungen()
+            m.Dialog = Sub(d)
+                           Dim auswahl As frmseldokuart = d
+                           vorbelegt = auswahl.DGVForm1.Rows(0).Cells("spalte1001").Value
+                           auswahl.DGVForm1.Rows(0).Cells("spalte1003").Value = "RE-34"
+                           auswahl.btnsuchen.PerformClick()
+                       End Sub
+            Dim f As frmmivinia = Oeffnen("4743")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                Assert.Equal("2", f.txtdatensätze4.Text)
+                f.Button7.PerformClick()
+                Assert.Equal("1", f.txtdatensätze4.Text)
+                Assert.Equal("34", f.DGVForm1.Rows(0).Cells("txtbildid1").Value)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal("4743", vorbelegt)
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    ''' <summary>The value types of the extended properties are stored as "Decimal(2)" and "Datum(TT.MM.JJJJ)".</summary>
+    <Fact>
+    Public Sub DokumentenartPrueftDezimalwerte()
+        Module1.xmenuekeysuche = "25"
+        Module1.xdbfeld = "spalte1001"
+        Module1.xdbfeldwert = "4744"
+        Using m As New Meldungen()
+            Dim auswahl As New frmseldokuart()
+            Try
+                auswahl.Show()
+                Dim von As DataGridViewCell = auswahl.DGVForm1.Rows(0).Cells("spalte1004")
+                auswahl.DGVForm1.CurrentCell = von
+                von.Value = "12,5"
+                Aufruf(auswahl, "DGVForm1_CellEndEdit", auswahl.DGVForm1, New DataGridViewCellEventArgs(von.ColumnIndex, 0))
+                Assert.Equal("12,50", von.Value)
+                Assert.Equal("12,50", auswahl.DGVForm1.Rows(1).Cells("spalte1004").Value)
+                von.Value = "zwölf"
+                Aufruf(auswahl, "DGVForm1_CellEndEdit", auswahl.DGVForm1, New DataGridViewCellEventArgs(von.ColumnIndex, 0))
+                Assert.Null(von.Value)
+            Finally
+                auswahl.Close()
+            End Try
+            Assert.Equal({"Nur numerische Werte erlaubt."}, m.Texte)
+        End Using
+    End Sub
+
+    ''' <summary>Deleting in the B-group list marks the rights group, not a row of tbldokumentedaten.</summary>
+    <Fact>
+    Public Sub AuswahlLoeschtInDerTabelleDerListe()
+        daten.Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (3, 'ARCHIV', 'Archiv', 'nein')")
+        daten.Sql("insert into tbldokumentedaten (id, spalte1, spalte2, spalte3, ablage) values (3, '3', '', 'Objekt 3', 'nein')")
+        Module1.MaskName = "BGruppe"
+        Module1.MaskModus = "Z"
+        Module1.gid = "%"
+        Module1.xdmsgruppe = Nothing
+        Using m As New Meldungen()
+            m.Antworten.Enqueue(DialogResult.Yes)
+            Dim auswahl As New frmauswahlbenutzer()
+            Try
+                auswahl.Show()
+                Dim zeile As Integer = auswahl.DGVFormA1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "3").Index
+                auswahl.DGVFormA1.CurrentCell = auswahl.DGVFormA1.Rows(zeile).Cells(0)
+                Aufruf(auswahl, "DGVForm1_CellClick", auswahl.DGVFormA1, New DataGridViewCellEventArgs(0, zeile))
+                auswahl.cmdloeschen.PerformClick()
+                Assert.Equal("ja", daten.Sql("select ablage from tbldokrechte where id = 3"))
+                Assert.Equal("nein", daten.Sql("select ablage from tbldokumentedaten where id = 3"))
+            Finally
+                auswahl.Close()
+                daten.Sql("delete from tbldokrechte where id = 3")
+                daten.Sql("delete from tbldokumentedaten where id = 3")
+            End Try
+            Assert.Equal("Der Datensatz wurde gelöscht.", m.Texte.Last())
+        End Using
+    End Sub
+
 End Class
