@@ -466,7 +466,8 @@ Public Class frmdmssuche
 #End Region
     ''' <summary>
     ''' Empties the temp folder. Only when xtreewoher is "1" and an object id is present does it
-    ''' pass back a key such as "123_KUNDE_Kurztext" in xdmssuchekey.
+    ''' pass back a key such as "123_KUNDE_Kurztext_spalte1001" (id, group, short text, the
+    ''' group's object column) in xdmssuchekey.
     ''' </summary>
     Private Sub frmdmssuche_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -481,7 +482,7 @@ Public Class frmdmssuche
         End If
         ' Any other origin returns no key.
         If xtreewoher = "1" Then
-            xdmssuchekey = txtobjektid.Text & "_" & xcbgruppe & "_" & txtkurzbeschreibung.Text
+            xdmssuchekey = txtobjektid.Text & "_" & xcbgruppe & "_" & txtkurzbeschreibung.Text & "_" & xdbspalte.Text
         Else
             xdmssuchekey = Nothing
         End If

@@ -229,7 +229,8 @@ Partial Public Class frmmivinia
         End If
 
         ' The key must hold at least three "_"-separated parts. Part 0 becomes the artid, parts
-        ' 0-1-2 the DMS id, and part 1 the new spalte5.
+        ' 0-1-2 the DMS id, and part 1 the new spalte5. The last part names the new object's
+        ' column, which gets the object id too.
         Dim token = xdmssuchekey.Split(New Char() {"_"c})
         Dim xSpalte5neu As String = token(1)
         For Each iRow As Object In Me.DGVForm1.SelectedRows
@@ -261,6 +262,7 @@ Partial Public Class frmmivinia
                 xCommandText = "update tbldokumente set spalte1 = @spalte1"
                 xCommandText += ", spalte14 = @spalte14"
                 xCommandText += ", spalte5 = @spalte5"
+                If token.Length > 3 AndAlso token(token.Length - 1) <> "" Then xCommandText += ", " & SqlName(token(token.Length - 1)) & " = @spalte1"
                 ' A reassigned document is marked as not filed ("nein").
                 xCommandText += ", ablage = 'nein', "
                 xCommandText += "aender = @aender, "

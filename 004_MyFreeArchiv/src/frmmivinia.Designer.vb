@@ -403,7 +403,6 @@ Partial Class frmmivinia
         Me.btnzuordnungobjekt.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.ToolTip1.SetToolTip(Me.btnzuordnungobjekt, "Objekt-Zuordnung ändern")
         Me.btnzuordnungobjekt.UseVisualStyleBackColor = True
-        Me.btnzuordnungobjekt.Visible = False
         '
         'Button4
         '
