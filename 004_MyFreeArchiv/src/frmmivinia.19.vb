@@ -37,7 +37,8 @@ Partial Public Class frmmivinia
 
     ''' <summary>
     ''' Shows the documents that the selection of frmseldokuart finds: xsqldb holds its SQL text
-    ''' from " from tbldokumente where ..." on.
+    ''' from " from tbldokumente where ..." on. It is used up here, so a selection closed without
+    ''' searching does not run the previous one again.
     ''' </summary>
     Sub DGVForm1DokumenteSelektionDokumentenart()
 
@@ -51,6 +52,7 @@ Partial Public Class frmmivinia
 
         cmd.Parameters.Clear()
         cmd.CommandText = "select * " & xsqldb & " ORDER BY spalte13 ASC"
+        xsqldb = Nothing
         DGVForm1Lesen()
 
     End Sub

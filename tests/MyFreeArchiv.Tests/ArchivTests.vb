@@ -76,14 +76,14 @@ Public Class ArchivTests
         Module1.gid = objekt
         Module1.dmsidkriegfb = objekt
         Module1.dmsgruppekriegfb = gruppe
-        Module1.dmsnamekriegfb = If(objekt = Nothing, Nothing, "Meier GmbH")
+        Module1.dmsnamekriegfb = "Meier GmbH"
         Module1.dmsspalte = spalte
-        Module1.xMaskNameKurz = If(objekt = Nothing, Nothing, "MEIER")
-        Module1.xMaskNameLang = If(objekt = Nothing, Nothing, "Meier GmbH, Musterstadt")
+        Module1.xMaskNameKurz = "MEIER"
+        Module1.xMaskNameLang = "Meier GmbH, Musterstadt"
     End Sub
 
     Friend Shared Function Oeffnen(objekt As String) As frmmivinia
-        Anmelden(objekt, If(objekt = Nothing, Nothing, "KUNDE"), If(objekt = Nothing, Nothing, "spalte1001"))
+        Anmelden(objekt, "KUNDE", "spalte1001")
         Dim f As New frmmivinia()
         f.Show()
         Meldungen.Warten(300)
@@ -135,7 +135,6 @@ Public Class ArchivTests
         Using m As New Meldungen()
             Dim f As frmmivinia = Oeffnen("4711")
             Try
-                If Environment.GetEnvironmentVariable("SCHAU") <> "" Then Meldungen.Warten(10000)
                 Assert.Equal({"Archiv", "Eingang", "Kunden", "Rechnungen"}, Alle(f.TreeView1.Nodes).Select(Function(n) n.Text).ToArray())
                 f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
                 Assert.Equal("1", f.txtdatensätze4.Text)
@@ -146,7 +145,10 @@ Public Class ArchivTests
             Finally
                 f.Close()
             End Try
-            f = Oeffnen(Nothing)
+            ' Without an object: record 1 of BETRIEB and no object column, every document.
+            Anmelden("1", "BETRIEB", Nothing)
+            f = New frmmivinia()
+            f.Show()
             Try
                 f.TreeView1.SelectedNode = Knoten(f, "Briefe")
                 Assert.Equal("1", f.txtdatensätze4.Text)
