@@ -102,6 +102,13 @@ Public Class ArchivTests
         Aufruf(f, "frmmivinia_KeyDown", f, New KeyEventArgs(taste))
     End Sub
 
+    '''<summary>Selects a register, switches to edit mode (F3) and puts the cursor on its first document.</summary>
+    Friend Shared Sub Bearbeiten(f As frmmivinia, register As String)
+        f.TreeView1.SelectedNode = Knoten(f, register)
+        Taste(f, Keys.F3)
+        If f.DGVForm1.Rows.Count > 1 Then f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+    End Sub
+
     ''' <summary>A stored document of an object in a register, as the archive writes it.</summary>
     Friend Shared Function Dokument(d As Testumgebung, id As Integer, objekt As String, register As String, datei As String, inhalt As Byte()) As String
         Dim pfad As String = Path.Combine(d.Ordner, datei)
@@ -167,8 +174,7 @@ Public Class ArchivTests
         Using m As New Meldungen()
             Dim f As frmmivinia = Oeffnen("4713")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
-                Taste(f, Keys.F3)
+                Bearbeiten(f, "Eingang")
                 Assert.Equal("B", f.txtModus.Text)
                 Fallenlassen(f, angebot, lieferschein, angebot)
                 Taste(f, Keys.F1)
@@ -182,8 +188,7 @@ Public Class ArchivTests
             ' which is not stored a second time.
             f = Oeffnen("4714")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
-                Taste(f, Keys.F3)
+                Bearbeiten(f, "Eingang")
                 Fallenlassen(f, angebot)
                 Taste(f, Keys.F1)
                 Assert.Equal(daten.Sql("select id from tbldokumente where spalte1001 = '4713' and spalte19 = 'Angebot 7.pdf'").ToString(),
@@ -202,8 +207,7 @@ Public Class ArchivTests
         Using m As New Meldungen()
             Dim f As frmmivinia = Oeffnen("4722")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
-                Taste(f, Keys.F3)
+                Bearbeiten(f, "Eingang")
                 Fallenlassen(f, Datei(daten, "Vertrag 1.pdf", 900))
                 Taste(f, Keys.F1)
             Finally
@@ -216,8 +220,7 @@ Public Class ArchivTests
             f = New frmmivinia()
             f.Show()
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Eingang")
-                Taste(f, Keys.F3)
+                Bearbeiten(f, "Eingang")
                 Fallenlassen(f, Datei(daten, "Vertrag 2.pdf", 800))
                 Taste(f, Keys.F1)
             Finally
@@ -235,9 +238,7 @@ Public Class ArchivTests
         Using m As New Meldungen()
             Dim f As frmmivinia = Oeffnen("4720")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
-                Taste(f, Keys.F3)
-                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                Bearbeiten(f, "Rechnungen")
                 f.ZeileLöschenToolStripMenuItem.PerformClick()
                 Assert.Equal(True, f.DGVForm1.Rows(0).Cells("lkz1").Value)
                 Assert.Equal(Drawing.Color.Red, f.DGVForm1.Rows(0).Cells("bildbesch1").Style.BackColor)
@@ -264,9 +265,7 @@ Public Class ArchivTests
         Using m As New Meldungen()
             Dim f As frmmivinia = Oeffnen("4721")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
-                Taste(f, Keys.F3)
-                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                Bearbeiten(f, "Rechnungen")
                 f.ZeileLöschenToolStripMenuItem.PerformClick()
                 Assert.False(f.cmdspeichern.Enabled)
                 Assert.StartsWith("Dieses ist eine FREEWARE Lizenz", m.Texte.Single())
@@ -289,9 +288,7 @@ Public Class ArchivTests
             m.Antworten.Enqueue(DialogResult.Yes)
             Dim f As frmmivinia = Oeffnen("4730")
             Try
-                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
-                Taste(f, Keys.F3)
-                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("bildbesch1")
+                Bearbeiten(f, "Rechnungen")
                 f.DGVForm1.Rows(0).Selected = True
                 f.BGruppeÄndernToolStripMenuItem.PerformClick()
                 Taste(f, Keys.F1)

@@ -77,8 +77,7 @@ Public Class DmsSucheTests
         Using m As New Meldungen()
             Dim f As frmmivinia = ArchivTests.Oeffnen("4760")
             Try
-                f.TreeView1.SelectedNode = ArchivTests.Knoten(f, "Eingang")
-                ArchivTests.Taste(f, Keys.F3)
+                ArchivTests.Bearbeiten(f, "Eingang")
                 ArchivTests.Fallenlassen(f, datei)
                 ArchivTests.Taste(f, Keys.F1)
             Finally
