@@ -51,13 +51,16 @@ Partial Public Class frmmivinia
                 DGVForm1.Rows(i).Cells("txtbildpfad1").Value = file
 
                 ' A freshly added row has no artid, so the current record's keys (txtID,
-                ' txtspalte5, txtspalte14) are always copied in.
+                ' txtspalte5, txtspalte14) are always copied in. The object id also goes to cell
+                ' spalte30 and the object's column to spalte30_1, which the save writes it into.
                 wertx1 = DGVForm1.Rows(i).Cells("txtartid1").Value
 
                 If wertx1 = "" Then
                     DGVForm1.Rows(i).Cells("txtartid1").Value = txtID.Text
                     DGVForm1.Rows(i).Cells("txtabasid1").Value = txtspalte5.Text
                     DGVForm1.Rows(i).Cells("tbldmsid1").Value = txtspalte14.Text
+                    DGVForm1.Rows(i).Cells("spalte30").Value = txtID.Text
+                    DGVForm1.Rows(i).Cells("spalte30_1").Value = txtdbspalte.Text
 
                 End If
 
@@ -226,7 +229,8 @@ Partial Public Class frmmivinia
         End If
 
         ' The key must hold at least three "_"-separated parts. Part 0 becomes the artid, parts
-        ' 0-1-2 the DMS id, and part 1 the new spalte5.
+        ' 0-1-2 the DMS id, and part 1 the new spalte5. The last part names the new object's
+        ' column, which gets the object id too.
         Dim token = xdmssuchekey.Split(New Char() {"_"c})
         Dim xSpalte5neu As String = token(1)
         For Each iRow As Object In Me.DGVForm1.SelectedRows
@@ -258,6 +262,7 @@ Partial Public Class frmmivinia
                 xCommandText = "update tbldokumente set spalte1 = @spalte1"
                 xCommandText += ", spalte14 = @spalte14"
                 xCommandText += ", spalte5 = @spalte5"
+                If token.Length > 3 AndAlso token(token.Length - 1) <> "" Then xCommandText += ", " & SqlName(token(token.Length - 1)) & " = @spalte1"
                 ' A reassigned document is marked as not filed ("nein").
                 xCommandText += ", ablage = 'nein', "
                 xCommandText += "aender = @aender, "
