@@ -498,6 +498,12 @@ naechste1:
             If pr.ProcessName = "MYFREEARCHIV" Then
                 fuellmenge2 = fuellmenge2 + 1
             End If
+
+            ' Under Mono every other program carries the runtime's name; its command line names
+            ' the program it runs.
+            If pr.ProcessName Like "mono*" AndAlso File.Exists("/proc/" & pr.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & pr.Id & "/cmdline").Contains("MyFreeArchiv.exe") Then
+                voriP = voriP + 1
+            End If
         Next
 
         If voriP > 0 Or fuellmenge2 > 0 Then

@@ -48,7 +48,8 @@ Partial Public Class frmmivinia
             For Each file As String In e.Data.GetData(DataFormats.FileDrop)
 
                 i = Me.DGVForm1.Rows.Add()
-                DGVForm1.Rows(i).Cells("txtbildpfad1").Value = file
+                ' The path is kept with "\" separators, which the code splits on (Mono hands in "/").
+                DGVForm1.Rows(i).Cells("txtbildpfad1").Value = file.Replace("/", "\")
 
                 ' A freshly added row has no artid, so the current record's keys (txtID,
                 ' txtspalte5, txtspalte14) are always copied in. The object id also goes to cell

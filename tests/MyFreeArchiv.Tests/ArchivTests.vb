@@ -21,9 +21,8 @@ Public Class Archivdaten
             anmeldung.Update12000()
         End Using
         Sql("insert into tblpasswortstammsatz (id, such12, benutzer, passwort, sprache, textfont, textforecolor, xadmin, tblrechtev, spalte6, spalte12, spalte13) values (1, 'ADMIN', 'Admin', 'admin', 'D', 'Verdana', 'Black', 'J', 1, 'J', '0', '1')")
-        Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (1, 'ALLE', 'Alle Dokumente', 'nein')")
         Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (2, 'BUCHHALTUNG', 'Buchhaltung', 'nein')")
-        Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (1, '1', '1', 'Admin', 'True', 'True', 'True', 'A', 'nein')")
+        Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (2, '1', '1', 'Admin', 'True', 'True', 'True', 'A', 'nein')")
         Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte4, spalte5, ablage) values (1, 'Kundenakte', 'KUNDE', '1', '40', 'spalte1001', 'nein')")
         Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte4, spalte5, ablage) values (2, 'Lieferantenakte', 'LIEFERANT', '2', '40', 'spalte1002', 'nein')")
         Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, spalte13, ablage) values (1, 'Kunden-Nr', 'Alphanumerisch', '2', 'spalte1001', '20', 1001, '', 'nein')")
