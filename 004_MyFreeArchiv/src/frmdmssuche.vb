@@ -141,10 +141,19 @@ Public Class frmdmssuche
         End Try
     End Sub
     ''' <summary>
-    ''' The file name comes from the object id. For id 123 it is C:\MyFreeArchivDMS\DMS.123.txt.
+    ''' The file name comes from the object id. For id 123 it is DMS.123.txt in the mask-call folder
+    ''' FILEPATHMASKENAUFRUF of MyFreeArchiv.ini, which the login polls (C:\MyFreeArchivDMS\ when the
+    ''' ini has none).
     ''' </summary>
     Sub DateiSchreibenDMS()
-        DateiDMS = "C:\MyFreeArchivDMS\" & "DMS" & "." & txtobjektid.Text & ".txt"
+        Dim xordner As String = "C:\MyFreeArchivDMS\"
+        Try
+            For Each xzeile As String In File.ReadAllLines(userDir & "\MyFreeArchiv\MyFreeArchiv.ini", Encoding.Default)
+                If xzeile.Split("|"c)(0) = "FILEPATHMASKENAUFRUF" Then xordner = xzeile.Split("|"c)(1)
+            Next
+        Catch ex As Exception
+        End Try
+        DateiDMS = xordner & "DMS" & "." & txtobjektid.Text & ".txt"
         Try
             File.WriteAllText(DateiDMS, xListe, Encoding.Default)
         Catch ex As Exception
@@ -457,7 +466,8 @@ Public Class frmdmssuche
 #End Region
     ''' <summary>
     ''' Empties the temp folder. Only when xtreewoher is "1" and an object id is present does it
-    ''' pass back a key such as "123_KUNDE_Kurztext" in xdmssuchekey.
+    ''' pass back a key such as "123_KUNDE_Kurztext_spalte1001" (id, group, short text, the
+    ''' group's object column) in xdmssuchekey.
     ''' </summary>
     Private Sub frmdmssuche_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -472,7 +482,7 @@ Public Class frmdmssuche
         End If
         ' Any other origin returns no key.
         If xtreewoher = "1" Then
-            xdmssuchekey = txtobjektid.Text & "_" & xcbgruppe & "_" & txtkurzbeschreibung.Text
+            xdmssuchekey = txtobjektid.Text & "_" & xcbgruppe & "_" & txtkurzbeschreibung.Text & "_" & xdbspalte.Text
         Else
             xdmssuchekey = Nothing
         End If
@@ -545,6 +555,9 @@ Public Class frmdmssuche
                 Height = lngHeight
                 Width = lngWidth
             Case "3"
+                ' Selected first: Mono does not show the page that becomes selected when the
+                ' selected one is removed.
+                TabControl1.SelectTab(TabPage2)
                 TabControl1.TabPages.Remove(TabPage1)
                 cbgruppe2.Items.Clear()
                 cbgruppe2.Enabled = False
