@@ -8,9 +8,11 @@ Public Class frmhauptmenue
         frmmivinia.Show()
     End Sub
     Private Sub btndmssuche_Click(sender As Object, e As EventArgs) Handles btndmssuche.Click
-        ' "3" shows the search tab.
+        ' "3" shows the search tab. A form of its own: the archive window's frmdmssuche (ShowDialog,
+        ' input tab only) stays alive after closing, without the search tab.
         xtreewoher = "3"
-        frmdmssuche.Show()
+        Dim xSuche As New frmdmssuche
+        xSuche.Show()
     End Sub
     Private Sub btnstandardmenue_Click(sender As Object, e As EventArgs) Handles btnstandardmenue.Click
         frmstandardMenue.Show()
