@@ -493,7 +493,7 @@ Partial Public Class LoginForm
         End Try
     End Sub
     ''' <summary>
-    ''' Takes the first call file DMS.<id>.txt from the mask-call folder, in the form frmdmssuche
+    ''' Takes the first call file DMS.(id).txt from the mask-call folder, in the form frmdmssuche
     ''' writes it (id~lang~gruppe~kurz~id~dbspalte~), hands its object over to frmmivinia through the
     ''' globals, deletes the file and opens the archive window. A file with fewer than six fields is
     ''' left for the next tick (it may still be being written).
