@@ -41,6 +41,7 @@ Partial Class frmhauptmenue
         Me.btnform3 = New System.Windows.Forms.Button()
         Me.btnform4 = New System.Windows.Forms.Button()
         Me.btnhilfe = New System.Windows.Forms.Button()
+        Me.btndmszuordnung = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'btnmivinia
@@ -237,7 +238,18 @@ Partial Class frmhauptmenue
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        'btndmszuordnung
+        '
+        Me.btndmszuordnung.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btndmszuordnung.Location = New System.Drawing.Point(248, 336)
+        Me.btndmszuordnung.Name = "btndmszuordnung"
+        Me.btndmszuordnung.Size = New System.Drawing.Size(230, 30)
+        Me.btndmszuordnung.TabIndex = 19
+        Me.btndmszuordnung.Text = "DMS-Zuordnung"
+        Me.btndmszuordnung.UseVisualStyleBackColor = True
+        '
         Me.ClientSize = New System.Drawing.Size(490, 378)
+        Me.Controls.Add(Me.btndmszuordnung)
         Me.Controls.Add(Me.btnhilfe)
         Me.Controls.Add(Me.btnform4)
         Me.Controls.Add(Me.btnform3)
@@ -284,4 +296,5 @@ Partial Class frmhauptmenue
     Friend WithEvents btnform3 As System.Windows.Forms.Button
     Friend WithEvents btnform4 As System.Windows.Forms.Button
     Friend WithEvents btnhilfe As System.Windows.Forms.Button
+    Friend WithEvents btndmszuordnung As System.Windows.Forms.Button
 End Class

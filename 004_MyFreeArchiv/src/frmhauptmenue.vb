@@ -5,6 +5,12 @@
 Public Class frmhauptmenue
 
     Private Sub btnmivinia_Click(sender As Object, e As EventArgs) Handles btnmivinia.Click
+        ' Without an object: the general record 1 of the group BETRIEB, which lists every document.
+        gid = "1"
+        dmsgruppekriegfb = "BETRIEB"
+        dmsnamekriegfb = "BETRIEB"
+        dmsidkriegfb = "1"
+        dmsspalte = Nothing
         frmmivinia.Show()
     End Sub
     Private Sub btndmssuche_Click(sender As Object, e As EventArgs) Handles btndmssuche.Click
@@ -13,6 +19,13 @@ Public Class frmhauptmenue
         xtreewoher = "3"
         Dim xSuche As New frmdmssuche
         xSuche.Show()
+    End Sub
+    Private Sub btndmszuordnung_Click(sender As Object, e As EventArgs) Handles btndmszuordnung.Click
+        ' "2" shows the input tab: an object is assigned and its call file written, which opens the
+        ' archive window for it.
+        xtreewoher = "2"
+        Dim xZuordnung As New frmdmssuche
+        xZuordnung.Show()
     End Sub
     Private Sub btnstandardmenue_Click(sender As Object, e As EventArgs) Handles btnstandardmenue.Click
         frmstandardMenue.Show()
