@@ -489,21 +489,26 @@ naechste1:
         Dim fuellmenge2 As Integer = 0
         Dim burr() As Process = System.Diagnostics.Process.GetProcesses
         For Each pr As Process In burr
-            ' Name comparison is case-sensitive, so both spellings of the main program are
-            ' counted.
-            If pr.ProcessName = "MyFreeArchiv" Then
-                voriP = voriP + 1
-            End If
+            ' Under Mono ProcessName throws for a process that has ended since GetProcesses: it is
+            ' skipped.
+            Try
+                ' Name comparison is case-sensitive, so both spellings of the main program are
+                ' counted.
+                If pr.ProcessName = "MyFreeArchiv" Then
+                    voriP = voriP + 1
+                End If
 
-            If pr.ProcessName = "MYFREEARCHIV" Then
-                fuellmenge2 = fuellmenge2 + 1
-            End If
+                If pr.ProcessName = "MYFREEARCHIV" Then
+                    fuellmenge2 = fuellmenge2 + 1
+                End If
 
-            ' Under Mono every other program carries the runtime's name; its command line names
-            ' the program it runs.
-            If pr.ProcessName Like "mono*" AndAlso File.Exists("/proc/" & pr.Id & "/cmdline") AndAlso File.ReadAllText("/proc/" & pr.Id & "/cmdline").Contains("MyFreeArchiv.exe") Then
-                voriP = voriP + 1
-            End If
+                ' Under Mono every other program carries the runtime's name; its command line
+                ' names the program it runs.
+                If pr.ProcessName Like "mono*" AndAlso File.ReadAllText("/proc/" & pr.Id & "/cmdline").Contains("MyFreeArchiv.exe") Then
+                    voriP = voriP + 1
+                End If
+            Catch ex As Exception
+            End Try
         Next
 
         If voriP > 0 Or fuellmenge2 > 0 Then

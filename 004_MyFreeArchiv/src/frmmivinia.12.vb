@@ -350,8 +350,9 @@ Partial Public Class frmmivinia
         Dim xposition(20) As String
         ' SplitterDistance lesen aus Registry abarbeiten
         Dim registry_string As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\Form", "frmmivinia", Nothing)
-        ' Before the first close nothing is stored, and the designer layout stays.
-        If registry_string = Nothing Then Exit Sub
+        ' Before the first close nothing is stored: the designer layout stays, in a normal window
+        ' (the designer starts it minimized for the stored state).
+        If registry_string = Nothing Then WindowState = FormWindowState.Normal : Exit Sub
         ' The stored value needs at least 12 fields, or 15 for "Nor".
         mysplitterdistance = Split(registry_string, "|")
         xwindowstate = mysplitterdistance(11)
