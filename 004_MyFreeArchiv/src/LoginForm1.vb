@@ -534,6 +534,8 @@ Partial Public Class LoginForm
         End Try
         Dim xMaske As New frmmivinia
         xMaske.Show()
+        ' Activate restores it under Mono, where a form its designer starts minimized stays so.
+        xMaske.Activate()
     End Sub
     Private Sub LoginForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         ProviderStandardFB()

@@ -12,6 +12,8 @@ Public Class frmhauptmenue
         dmsidkriegfb = "1"
         dmsspalte = Nothing
         frmmivinia.Show()
+        ' Activate restores it under Mono, where a form its designer starts minimized stays so.
+        frmmivinia.Activate()
     End Sub
     Private Sub btndmssuche_Click(sender As Object, e As EventArgs) Handles btndmssuche.Click
         ' "3" shows the search tab. A form of its own: the archive window's frmdmssuche (ShowDialog,
@@ -19,6 +21,7 @@ Public Class frmhauptmenue
         xtreewoher = "3"
         Dim xSuche As New frmdmssuche
         xSuche.Show()
+        xSuche.Activate()
     End Sub
     Private Sub btndmszuordnung_Click(sender As Object, e As EventArgs) Handles btndmszuordnung.Click
         ' "2" shows the input tab: an object is assigned and its call file written, which opens the
@@ -26,6 +29,7 @@ Public Class frmhauptmenue
         xtreewoher = "2"
         Dim xZuordnung As New frmdmssuche
         xZuordnung.Show()
+        xZuordnung.Activate()
     End Sub
     Private Sub btnstandardmenue_Click(sender As Object, e As EventArgs) Handles btnstandardmenue.Click
         frmstandardMenue.Show()
