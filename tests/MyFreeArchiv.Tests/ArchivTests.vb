@@ -12,14 +12,7 @@ Public Class Archivdaten
     Inherits Testumgebung
 
     Public Sub New()
-        ProviderStandardFB()
-        Using anmeldung As New LoginForm()
-            anmeldung.Update8000()
-            anmeldung.Update9000()
-            anmeldung.Update10000()
-            anmeldung.Update11000()
-            anmeldung.Update12000()
-        End Using
+        StartUpdates()
         Sql("insert into tblpasswortstammsatz (id, such12, benutzer, passwort, sprache, textfont, textforecolor, xadmin, tblrechtev, spalte6, spalte12, spalte13) values (1, 'ADMIN', 'Admin', 'admin', 'D', 'Verdana', 'Black', 'J', 1, 'J', '0', '1')")
         Sql("insert into tbldokrechte (id, such, spalte1, ablage) values (2, 'BUCHHALTUNG', 'Buchhaltung', 'nein')")
         Sql("insert into tbldokrechtep (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte8, ablage) values (2, '1', '1', 'Admin', 'True', 'True', 'True', 'A', 'nein')")

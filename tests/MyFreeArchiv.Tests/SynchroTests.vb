@@ -32,13 +32,7 @@ Public Class SynchroTests
         ' The database as the main program's login leaves it before it starts this program: its
         ' updates add tbldokumentenart, tblwertemengen's columns and tbldokumente.spalte29..40_1.
         If CInt(u.Sql("select count(*) from rdb$relations where rdb$relation_name = 'TBLDOKUMENTENART'")) = 0 Then
-            MyFreeArchiv.Module1.ProviderStandardFB()
-            Using login As New MyFreeArchiv.LoginForm()
-                login.Update8000()
-                login.Update9000()
-                login.Update11000()
-                login.Update12000()
-            End Using
+            u.StartUpdates()
             ' Document type of register 7 (dokuart) with its key field.
             u.Sql("insert into tbldokumentenart (id, spalte4, spalte6, spalte10, spalte15, ablage) values (901, 'P', '7', 'J', @p0, 'nein')", Schluessel)
         End If

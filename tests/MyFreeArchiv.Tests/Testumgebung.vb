@@ -35,6 +35,21 @@ Public Class Testumgebung
         File.Copy(Path.Combine(Ordner, "MyFreeArchiv.ini"), Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "MyFreeArchiv.ini"), True)
     End Sub
 
+    ''' <summary>
+    ''' The database updates that MyFreeArchiv's start runs (LoginForm.Update8000..Update12000):
+    ''' they create tbldokumentenart and tblrechtepos and complete the other tables.
+    ''' </summary>
+    Public Sub StartUpdates()
+        MyFreeArchiv.Module1.ProviderStandardFB()
+        Using anmeldung As New MyFreeArchiv.LoginForm()
+            anmeldung.Update8000()
+            anmeldung.Update9000()
+            anmeldung.Update10000()
+            anmeldung.Update11000()
+            anmeldung.Update12000()
+        End Using
+    End Sub
+
     ''' <summary>Runs a statement or query on the test database; returns the first value.</summary>
     Public Function Sql(ByVal text As String, ParamArray werte As Object()) As Object
         Using verbindung As New FbConnection(MyFreeArchivDLL.MyFreeArchivDLLFunktion.ObjektStreamIMG.ProviderStandardDLL(1))

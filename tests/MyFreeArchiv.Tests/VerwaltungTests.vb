@@ -37,13 +37,7 @@ Public Class VerwaltungTests
         If aktualisiert <> umgebung.Ordner Then
             ' The database updates of the program start create tbldokumentenart and complete
             ' tblcbgruppe, tblwertemengen and tbldokrechtep.
-            Using start As New LoginForm()
-                start.Update8000()
-                start.Update9000()
-                start.Update10000()
-                start.Update11000()
-                start.Update12000()
-            End Using
+            umgebung.StartUpdates()
             aktualisiert = umgebung.Ordner
         End If
         Anmelden()
