@@ -1,7 +1,8 @@
 #!/usr/bin/env bash
 # Sets up an install folder of MyFreeArchiv on this machine: the built programs (bin/), the
-# database MyFreeArchiv.fdb made from 004_MyFreeArchiv/src/MyFreeArchiv.sql, MyFreeArchiv.ini,
-# images/ and Hilfe/. Usage: tools/install.sh <install folder>   (build first)
+# database MyFreeArchiv.fdb made from 004_MyFreeArchiv/src/MyFreeArchiv.sql, the field list
+# DataMapper.csv (the login imports it), MyFreeArchiv.ini, images/ and Hilfe/.
+# Usage: tools/install.sh <install folder>   (build first)
 # The Firebird server must run (SYSDBA/masterkey, see .ci/run).
 set -euo pipefail
 top=$(cd "$(dirname "$0")/.." && pwd)
@@ -9,6 +10,7 @@ ziel=$(mkdir -p "$1" && cd "$1" && pwd)
 daten=${MYFREEARCHIV_DATEN:-$ziel/Daten}
 
 cp -a "$top"/bin/*.exe "$top"/bin/*.dll "$top"/bin/*.config "$ziel"/ 2>/dev/null || true
+cp "$top/004_MyFreeArchiv/src/DataMapper.csv" "$ziel"/
 mkdir -p "$ziel/images" "$ziel/Hilfe" "$daten"/{DMS,JPL,JPLPDF,JPLDOK}
 chmod 777 "$ziel"
 

@@ -355,9 +355,11 @@ Partial Public Class frmimportsynchro
             Me.Timer3.Enabled = False
         End If
 
-        ' The error folder (it holds the log) and the archive folder the imports move files into.
+        ' The error folder (it holds the log), the archive folder the imports move files into and
+        ' the work folder each import empties.
         Directory.CreateDirectory(jplpath & "Fehler\")
         Directory.CreateDirectory(jplpathdok & "Archiv\")
+        Directory.CreateDirectory("C:\MJCWAWIDMSFiles")
 
         If File.Exists(DateiProtokollFehler) Then
         Else

@@ -601,6 +601,8 @@ Partial Public Class LoginForm
         If xfpass = True Then Exit Sub
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzer", xpwid)
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzername", xbenutzer)
+        ' Mono writes the registry to disk about 3 s later; MyFreeArchivSynchro starts 2 s after this.
+        My.Computer.Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\User").Flush()
         PasswortDateienEintragen()
         betriebsdatenupdatedatuminternet()
         Me.Visible = False

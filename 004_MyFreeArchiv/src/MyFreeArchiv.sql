@@ -9,8 +9,9 @@
   (LoginForm.Update8000 .. Update12000, UpdateFelderErweiterteEigenschaften, UpdateFelderCBGRUPPE).
   Was diese Updates anlegen oder ergaenzen, steht deshalb hier nicht:
     - tbldokumentenart und tblrechtepos legen Update11000/Update10000 ganz an;
-    - tbldokumente.spalte29..spalte40 und spalte30_1..spalte40_1 (Update8000/Update12000),
-      tblpasswortstammsatz.spalte13 (Update8000);
+    - tbldokumente.spalte29..spalte40 und spalte30_1..spalte40_1 (Update8000/Update12000);
+    - tblpasswortstammsatz.spalte13 (Update8000) steht doch hier: der Startbenutzer Demo braucht
+      seine Dokumentenrechte-Gruppe 1; das ALTER des Updates scheitert dann und wird abgefangen;
     - tblcbgruppe (Update8000) und tblwertemengen (Update9000): hier stehen nur id und die
       Spalten, die der Code benutzt, die aber kein Update anlegt. Das CREATE TABLE des Updates
       scheitert dann ("already exists"); der Code faengt das ab, und die ALTER TABLE ADD des
@@ -238,7 +239,7 @@ CREATE TABLE tblbetriebsdaten (
 /* Benutzer. Anmeldung: UPPER(benutzer) = Eingabe in Grossbuchstaben und passwort = Eingabe
    (Klartext, Gross-/Kleinschreibung zaehlt). tblrechtev verweist auf tblrechte.id.
    spalte6 Startbild maximiert, spalte7 WaWi-Synchro, spalte8 Dateiliste, spalte10 letzte
-   Anmeldung, spalte12. spalte13 (Verweis Dokumentenrechte) legt Update8000 an. */
+   Anmeldung, spalte12, spalte13 Verweis auf die Dokumentenrechte (tbldokrechte.id). */
 CREATE TABLE tblpasswortstammsatz (
     id INTEGER,
     such12 VARCHAR(254),
@@ -254,7 +255,8 @@ CREATE TABLE tblpasswortstammsatz (
     spalte7 VARCHAR(10),
     spalte8 BLOB SUB_TYPE TEXT,
     spalte10 VARCHAR(30),
-    spalte12 VARCHAR(10)
+    spalte12 VARCHAR(10),
+    spalte13 VARCHAR(10)
 );
 
 /* Rechteprofile. Je Maske ein Rechtetext "J????" (1 anzeigen, 2 aendern, 3 neu, 4 loeschen):
@@ -362,9 +364,11 @@ COMMIT;
    --------------------------------------------------------------------------------------- */
 
 /* Betriebsdaten ID 2: Freeware (spalte68 'A'), Lizenz nicht abgelaufen (abglizenz 'N'),
-   eine Sitzung (spalte70 '1'), kein Lizenzschluessel (gdatum NULL), Satz nicht gesperrt. */
-INSERT INTO tblbetriebsdaten (id, such12, gesperrt, abglizenz, spalte68, spalte70)
-VALUES (2, 'MYFREEARCHIV', 'N', 'N', 'A', '1');
+   eine Sitzung (spalte70 '1'), kein Lizenzschluessel (gdatum NULL), Satz nicht gesperrt.
+   Bereiche (spalte74, fuer die Dokumentengruppen): die Gruppen der DMS-Suche ausser BETRIEB,
+   das frmbetriebsdatenIcon als Bereich abweist. */
+INSERT INTO tblbetriebsdaten (id, such12, gesperrt, abglizenz, spalte68, spalte70, spalte74)
+VALUES (2, 'MYFREEARCHIV', 'N', 'N', 'A', '1', 'KUNDE|LIEFERANT|ARTIKEL|VERKAUF|EINKAUF|MITARBEITER|ALLGEMEIN|');
 
 /* Rechteprofil 1: alle Masken anzeigen/aendern/neu/loeschen, alle J/N-Rechte. */
 INSERT INTO tblrechte (id, such, name, rechte, rechte1, rechte2, rechte3, rechte4, rechte5,
@@ -373,10 +377,11 @@ VALUES (1, 'DEMO', 'Demo', 'JJJJN', 'JJJJN', 'J', 'J', 'JJJJN', 'J',
         'JJJJN', 'JJJJN', 'JJJJN', 'nein');
 
 /* Anmeldebenutzer Demo / demo. Id 3: die Ids 1 und 2 nimmt der Code von der Pruefung der
-   Lizenzanzahl (PasswortPruefen) und von Freeware-Grenzen (frmstandardMenue, frmRechteIcon) aus. */
+   Lizenzanzahl (PasswortPruefen) und von Freeware-Grenzen (frmstandardMenue, frmRechteIcon) aus.
+   Dokumentenrechte-Gruppe 1 (spalte13): ohne sie zeigt das Archiv nur den obersten Register. */
 INSERT INTO tblpasswortstammsatz (id, such12, benutzer, passwort, sprache, textfont,
-                                  textforecolor, xadmin, tblrechtev, spalte6, spalte12)
-VALUES (3, 'DEMO', 'Demo', 'demo', 'D', 'Verdana', 'Black', 'N', 1, 'J', '0');
+                                  textforecolor, xadmin, tblrechtev, spalte6, spalte12, spalte13)
+VALUES (3, 'DEMO', 'Demo', 'demo', 'D', 'Verdana', 'Black', 'N', 1, 'J', '0', '1');
 
 /* Aktives Standardmenue: ein Eintrag der Ebene 0. Schluessel 23 ist der Register, den
    frmmivinia immer anzeigt und fuer den es keine Dokumentenart verlangt. */

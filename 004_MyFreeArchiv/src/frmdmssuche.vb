@@ -12,7 +12,7 @@ Public Class frmdmssuche
     Dim xListe As String
     Dim xmemo01 As String
     Dim xCmdCommandText As String
-    Dim xBerechtigungKeine As String = "Sie haben keine Berechtigung!"
+    Shared xBerechtigungKeine As String = "Sie haben keine Berechtigung!"
     'dgvform1dokumente
     Dim Datei As String
     Dim ID As String
@@ -713,6 +713,16 @@ Public Class frmdmssuche
     End Sub
 
     Private Sub DGVForm1_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVForm1.CellClick
+        DokumentZeigen(DGVForm1)
+    End Sub
+
+    ''' <summary>
+    ''' The "Z" column of a document grid (this one and the archive window's): unpacks the stored
+    ''' document into the user's TMP folder and opens it.
+    ''' </summary>
+    Public Shared Sub DokumentZeigen(ByVal DGVForm1 As DataGridView)
+        Dim Datei As String
+        Dim ID As String
         Try
             For Each foundFile As String In Directory.GetFiles(userDir + "\MyFreeArchiv\TMP")
                 File.Delete(foundFile)
@@ -735,7 +745,7 @@ Public Class frmdmssuche
                 MsgBox(xBerechtigungKeine, MsgBoxStyle.Information, xProduktName)
                 Exit Sub
             End If
-            Cursor = Cursors.WaitCursor
+            DGVForm1.FindForm().Cursor = Cursors.WaitCursor
 
             'Ordnerstruktur Datei für Gezippte Datei in Filis bzw. Bilddatenbank anlegen
             Datei = dbpathimagetmp & "Gezippt.zip"
@@ -772,7 +782,7 @@ Public Class frmdmssuche
         If File.Exists(userDir & "\MyFreeArchiv\TMP\Gezippt.zip") Then
             File.Delete(userDir & "\MyFreeArchiv\TMP\Gezippt.zip")
         End If
-        Cursor = Cursors.Default
+        DGVForm1.FindForm().Cursor = Cursors.Default
     End Sub
 
     ''' <summary>

@@ -274,6 +274,10 @@ Partial Public Class frmdokrechte
         DGVForm3.AllowUserToAddRows = True
         DGVForm3.AllowUserToDeleteRows = True
         DGVForm3.ReadOnly = False
+        ' As .NET does for a grid that is read-only itself, the columns follow the grid (Mono keeps
+        ' the designer's read-only columns locked).
+        For Each spalte As DataGridViewColumn In DGVForm2.Columns : spalte.ReadOnly = False : Next
+        For Each spalte As DataGridViewColumn In DGVForm3.Columns : spalte.ReadOnly = False : Next
         FelderSchreibenDGVForm2()
         FelderSchreibenDGVForm3()
         'Buttons Registerkarte Benutzer aktivieren

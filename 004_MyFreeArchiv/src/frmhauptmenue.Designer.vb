@@ -32,11 +32,9 @@ Partial Class frmhauptmenue
         Me.btnrechte = New System.Windows.Forms.Button()
         Me.btnbetriebsdaten = New System.Windows.Forms.Button()
         Me.btnlogbuch = New System.Windows.Forms.Button()
-        Me.btnstandard = New System.Windows.Forms.Button()
         Me.btnhilfetexte = New System.Windows.Forms.Button()
         Me.btndbpfad = New System.Windows.Forms.Button()
         Me.btndatenbankupdate = New System.Windows.Forms.Button()
-        Me.btnzuordnung = New System.Windows.Forms.Button()
         Me.btnform1 = New System.Windows.Forms.Button()
         Me.btnform3 = New System.Windows.Forms.Button()
         Me.btnform4 = New System.Windows.Forms.Button()
@@ -144,15 +142,15 @@ Partial Class frmhauptmenue
         Me.btnlogbuch.Text = "Logbuch"
         Me.btnlogbuch.UseVisualStyleBackColor = True
         '
-        'btnstandard
+        'btndmszuordnung
         '
-        Me.btnstandard.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnstandard.Location = New System.Drawing.Point(12, 192)
-        Me.btnstandard.Name = "btnstandard"
-        Me.btnstandard.Size = New System.Drawing.Size(230, 30)
-        Me.btnstandard.TabIndex = 10
-        Me.btnstandard.Text = "Standard"
-        Me.btnstandard.UseVisualStyleBackColor = True
+        Me.btndmszuordnung.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btndmszuordnung.Location = New System.Drawing.Point(12, 192)
+        Me.btndmszuordnung.Name = "btndmszuordnung"
+        Me.btndmszuordnung.Size = New System.Drawing.Size(230, 30)
+        Me.btndmszuordnung.TabIndex = 19
+        Me.btndmszuordnung.Text = "DMS-Zuordnung"
+        Me.btndmszuordnung.UseVisualStyleBackColor = True
         '
         'btnhilfetexte
         '
@@ -183,16 +181,6 @@ Partial Class frmhauptmenue
         Me.btndatenbankupdate.TabIndex = 13
         Me.btndatenbankupdate.Text = "Datenbank-Update"
         Me.btndatenbankupdate.UseVisualStyleBackColor = True
-        '
-        'btnzuordnung
-        '
-        Me.btnzuordnung.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnzuordnung.Location = New System.Drawing.Point(12, 264)
-        Me.btnzuordnung.Name = "btnzuordnung"
-        Me.btnzuordnung.Size = New System.Drawing.Size(230, 30)
-        Me.btnzuordnung.TabIndex = 14
-        Me.btnzuordnung.Text = "Zuordnung"
-        Me.btnzuordnung.UseVisualStyleBackColor = True
         '
         'btnform1
         '
@@ -227,7 +215,7 @@ Partial Class frmhauptmenue
         'btnhilfe
         '
         Me.btnhilfe.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnhilfe.Location = New System.Drawing.Point(12, 336)
+        Me.btnhilfe.Location = New System.Drawing.Point(12, 264)
         Me.btnhilfe.Name = "btnhilfe"
         Me.btnhilfe.Size = New System.Drawing.Size(230, 30)
         Me.btnhilfe.TabIndex = 18
@@ -238,27 +226,15 @@ Partial Class frmhauptmenue
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        'btndmszuordnung
-        '
-        Me.btndmszuordnung.Font = New System.Drawing.Font("Verdana", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btndmszuordnung.Location = New System.Drawing.Point(248, 336)
-        Me.btndmszuordnung.Name = "btndmszuordnung"
-        Me.btndmszuordnung.Size = New System.Drawing.Size(230, 30)
-        Me.btndmszuordnung.TabIndex = 19
-        Me.btndmszuordnung.Text = "DMS-Zuordnung"
-        Me.btndmszuordnung.UseVisualStyleBackColor = True
-        '
-        Me.ClientSize = New System.Drawing.Size(490, 378)
+        Me.ClientSize = New System.Drawing.Size(490, 342)
         Me.Controls.Add(Me.btndmszuordnung)
         Me.Controls.Add(Me.btnhilfe)
         Me.Controls.Add(Me.btnform4)
         Me.Controls.Add(Me.btnform3)
         Me.Controls.Add(Me.btnform1)
-        Me.Controls.Add(Me.btnzuordnung)
         Me.Controls.Add(Me.btndatenbankupdate)
         Me.Controls.Add(Me.btndbpfad)
         Me.Controls.Add(Me.btnhilfetexte)
-        Me.Controls.Add(Me.btnstandard)
         Me.Controls.Add(Me.btnlogbuch)
         Me.Controls.Add(Me.btnbetriebsdaten)
         Me.Controls.Add(Me.btnrechte)
@@ -287,11 +263,9 @@ Partial Class frmhauptmenue
     Friend WithEvents btnrechte As System.Windows.Forms.Button
     Friend WithEvents btnbetriebsdaten As System.Windows.Forms.Button
     Friend WithEvents btnlogbuch As System.Windows.Forms.Button
-    Friend WithEvents btnstandard As System.Windows.Forms.Button
     Friend WithEvents btnhilfetexte As System.Windows.Forms.Button
     Friend WithEvents btndbpfad As System.Windows.Forms.Button
     Friend WithEvents btndatenbankupdate As System.Windows.Forms.Button
-    Friend WithEvents btnzuordnung As System.Windows.Forms.Button
     Friend WithEvents btnform1 As System.Windows.Forms.Button
     Friend WithEvents btnform3 As System.Windows.Forms.Button
     Friend WithEvents btnform4 As System.Windows.Forms.Button

@@ -24,9 +24,13 @@ Public Class frmhauptmenue
         xSuche.Activate()
     End Sub
     Private Sub btndmszuordnung_Click(sender As Object, e As EventArgs) Handles btndmszuordnung.Click
-        ' "2" shows the input tab: an object is assigned and its call file written, which opens the
-        ' archive window for it.
-        xtreewoher = "2"
+        ' frmzuordnung sets the mode of the input tab: Pfad "2" (the object is assigned and its call
+        ' file written, which opens the archive window for it), ID Objekt "1" (the object row only),
+        ' Abbrechen "0" (nothing opens).
+        Using xAuswahl As New frmzuordnung
+            xAuswahl.ShowDialog()
+        End Using
+        If xtreewoher = "0" Then Exit Sub
         Dim xZuordnung As New frmdmssuche
         xZuordnung.Show()
         xZuordnung.Activate()
@@ -57,9 +61,6 @@ Public Class frmhauptmenue
     Private Sub btnlogbuch_Click(sender As Object, e As EventArgs) Handles btnlogbuch.Click
         frmlogbuchIcon.Show()
     End Sub
-    Private Sub btnstandard_Click(sender As Object, e As EventArgs) Handles btnstandard.Click
-        frmStandardIcon.Show()
-    End Sub
     Private Sub btnhilfetexte_Click(sender As Object, e As EventArgs) Handles btnhilfetexte.Click
         frmHilfe.Show()
     End Sub
@@ -68,9 +69,6 @@ Public Class frmhauptmenue
     End Sub
     Private Sub btndatenbankupdate_Click(sender As Object, e As EventArgs) Handles btndatenbankupdate.Click
         DatenbankUpdate.Show()
-    End Sub
-    Private Sub btnzuordnung_Click(sender As Object, e As EventArgs) Handles btnzuordnung.Click
-        frmzuordnung.Show()
     End Sub
     Private Sub btnform1_Click(sender As Object, e As EventArgs) Handles btnform1.Click
         Form1.Show()

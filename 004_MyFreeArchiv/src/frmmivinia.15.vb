@@ -430,6 +430,9 @@ Partial Public Class frmmivinia
         DGVFormDokumente.AllowUserToDeleteRows = True
 
         DGVForm1.ReadOnly = False
+        ' As .NET does for a grid that is read-only itself, the columns follow the grid (Mono keeps
+        ' the designer's read-only columns locked).
+        For Each spalte As DataGridViewColumn In DGVForm1.Columns : spalte.ReadOnly = False : Next
         DGVForm1.AllowUserToAddRows = True
         DGVForm1.AllowUserToDeleteRows = True
         '------------------------------------------------------------

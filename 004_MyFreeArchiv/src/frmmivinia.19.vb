@@ -59,7 +59,7 @@ Partial Public Class frmmivinia
 
     ''' <summary>
     ''' In the freeware edition: sets xfehler to "J" when the stored documents and the new rows of
-    ''' the grid that are not marked deleted exceed yanzahldsfreeware.
+    ''' the grid, less the rows marked deleted, exceed yanzahldsfreeware.
     ''' </summary>
     Sub AnzahlDokumente()
 
@@ -77,6 +77,10 @@ Partial Public Class frmmivinia
         For Each zeile As DataGridViewRow In DGVForm1.Rows
             If zeile.IsNewRow = False AndAlso zeile.Cells("txtbildid1").Value & "" = "" AndAlso zeile.Cells("lkz1").Value <> True Then
                 Anzahl += 1
+            End If
+            ' A stored row marked deleted is no longer counted.
+            If zeile.IsNewRow = False AndAlso zeile.Cells("txtbildid1").Value & "" <> "" AndAlso zeile.Cells("lkz1").Value = True Then
+                Anzahl -= 1
             End If
         Next
 
@@ -159,6 +163,11 @@ Partial Public Class frmmivinia
         Me.Cursor = Cursors.Default
         Me.DGVForm1.Visible = Me.DGVForm1.Rows.Count > 0
 
+    End Sub
+
+    ''' <summary>The "Z" column opens the document, as in the DMS search.</summary>
+    Private Sub DGVForm1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGVForm1.CellClick
+        frmdmssuche.DokumentZeigen(DGVForm1)
     End Sub
 
 End Class

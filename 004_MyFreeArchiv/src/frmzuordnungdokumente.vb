@@ -1362,7 +1362,9 @@ Public Class frmzuordnungdokumente
         Next
 
         ' Removing the Filter tab leaves only "Allgemein". The grid on the removed tab still
-        ' exists but is not shown.
+        ' exists but is not shown. "Allgemein" is selected first, because Mono does not show the
+        ' page that becomes selected when the selected one is removed.
+        TabControl1.SelectTab(TabPage2)
         TabControl1.TabPages.Remove(TabPage1)
 
         ' txtgru and txttreekey must be set before Dokumentenartauslesen, which uses both in its

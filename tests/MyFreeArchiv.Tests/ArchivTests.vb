@@ -108,7 +108,7 @@ Public Class ArchivTests
         Dim name As String = Path.GetFileNameWithoutExtension(datei).ToUpper
         d.Sql("insert into tbldokumente (id, spalte1, spalte2, spalte3, spalte4, spalte5, spalte6, spalte7, spalte9, spalte10, spalte13, spalte16, spalte18, spalte19, spalte21, spalte24, spalte29, spalte1001, ablage) " &
               "values (@p0, @p1, @p2, '0', '', 'KUNDE', '01.02.2024 10:00:00', '1', @p3, 'PDF', @p4, 'Rechnungen\', '1', @p5, '1', @p6, @p0, @p1, 'nein')",
-              id, objekt, pfad, name, name & "01022024100000.PDF", datei, CInt(register))
+              id, objekt, pfad.Replace("/", "\"), name, name & "01022024100000.PDF", datei, CInt(register))
         Dim zip As String = ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen_vor(pfad, pfad)
         ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen(zip, id, 0)
         Return pfad
@@ -249,9 +249,32 @@ Public Class ArchivTests
         End Using
     End Sub
 
-    ''' <summary>In the freeware edition (the seed) marking is refused beyond yanzahldsfreeware documents.</summary>
+    ''' <summary>In edit mode the search words (Schlagworte) of a stored document take input and are saved.</summary>
     <Fact>
-    Public Sub FreewareGrenzeSperrtDasSpeichernEinerMarkierung()
+    Public Sub SchlagworteBearbeiten()
+        Dokument(daten, 16, "4724", "25", "Rechnung 16.pdf", New Byte() {16})
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4724")
+            Try
+                Bearbeiten(f, "Rechnungen")
+                Assert.True(f.DGVForm1.BeginEdit(True))
+                f.DGVForm1.EditingControl.Text = "Mahnung"
+                f.DGVForm1.EndEdit()
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal("Mahnung", daten.Sql("select spalte4 from tbldokumente where id = 16"))
+            Assert.Empty(m.Texte)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' In the freeware edition (the seed, yanzahldsfreeware 1) a stored document marked deleted no
+    ''' longer counts: one over the limit, the marking is saved; two over, saving stays off.
+    ''' </summary>
+    <Fact>
+    Public Sub FreewareGrenzeZaehltMarkierteDokumenteNicht()
         Dokument(daten, 11, "4721", "25", "Rechnung 11.pdf", New Byte() {11})
         Dokument(daten, 12, "4721", "25", "Rechnung 12.pdf", New Byte() {12})
         Using m As New Meldungen()
@@ -259,8 +282,41 @@ Public Class ArchivTests
             Try
                 Bearbeiten(f, "Rechnungen")
                 f.ZeileLöschenToolStripMenuItem.PerformClick()
+                Assert.True(f.cmdspeichern.Enabled)
+                Taste(f, Keys.F1)
+            Finally
+                f.Close()
+            End Try
+            Assert.Empty(m.Texte)
+            Assert.Equal(1, CInt(daten.Sql("select count(*) from tbldokumente where ablage = 'ja'")))
+
+            Dokument(daten, 13, "4721", "25", "Rechnung 13.pdf", New Byte() {13})
+            Dokument(daten, 14, "4721", "25", "Rechnung 14.pdf", New Byte() {14})
+            f = Oeffnen("4721")
+            Try
+                Bearbeiten(f, "Rechnungen")
+                f.ZeileLöschenToolStripMenuItem.PerformClick()
                 Assert.False(f.cmdspeichern.Enabled)
                 Assert.StartsWith("Dieses ist eine FREEWARE Lizenz", m.Texte.Single())
+            Finally
+                f.Close()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>A click on the "Z" cell unpacks the stored document byte for byte into the user's TMP folder.</summary>
+    <Fact>
+    Public Sub DokumentAnzeigen()
+        Dim inhalt As Byte() = {7, 0, 255, 13, 10}
+        Dokument(daten, 15, "4723", "25", "Rechnung 15.pdf", inhalt)
+        Dim tmp As String = Path.Combine(Environment.GetEnvironmentVariable("USERPROFILE"), "MyFreeArchiv", "TMP")
+        Using m As New Meldungen()
+            Dim f As frmmivinia = Oeffnen("4723")
+            Try
+                f.TreeView1.SelectedNode = Knoten(f, "Rechnungen")
+                f.DGVForm1.CurrentCell = f.DGVForm1.Rows(0).Cells("btnbildzeigen1")
+                Aufruf(f, "DGVForm1_CellClick", f.DGVForm1, New DataGridViewCellEventArgs(f.DGVForm1.CurrentCell.ColumnIndex, 0))
+                Assert.Equal(inhalt, File.ReadAllBytes(Path.Combine(tmp, "Rechnung 15.pdf")))
             Finally
                 f.Close()
             End Try
@@ -296,10 +352,12 @@ Public Class ArchivTests
     Public Sub IndexfelderBearbeiten()
         Dokument(daten, 21, "4731", "25", "Rechnung 21.pdf", New Byte() {21})
         Dim bezeichnung As String = Nothing
+        Dim sichtbar As Boolean
         Using m As New Meldungen()
             m.Dialog = Sub(d)
                            Dim felder As frmzuordnungdokumente = d
                            bezeichnung = felder.TabPage2.Controls("lbl31").Text
+                           sichtbar = felder.TabPage2.Controls("txtspalte31").Visible
                            felder.cmdändern.PerformClick()
                            felder.TabPage2.Controls("txtspalte31").Text = "RE-2024-17"
                            felder.cmdspeichern.PerformClick()
@@ -313,6 +371,7 @@ Public Class ArchivTests
                 f.Close()
             End Try
             Assert.Equal("Rechnungsnummer", bezeichnung)
+            Assert.True(sichtbar)
             Assert.Equal("RE-2024-17", daten.Sql("select spalte1003 from tbldokumente where id = 21"))
             Assert.Equal("4731", daten.Sql("select spalte1001 from tbldokumente where id = 21"))
             Assert.Empty(m.Texte)

@@ -37,6 +37,40 @@ Public Class DmsSucheTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The main menu's "DMS-Zuordnung" takes the mode from frmzuordnung: "ID Objekt" stores the object
+    ''' row and writes no call file; Abbrechen opens nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub ZuordnungAusDemHauptmenueNimmtDieGewaehlteArt()
+        ArchivTests.Anmelden(Nothing, Nothing, Nothing)
+        Dim menue As New frmhauptmenue()
+        Try
+            Using m As New Meldungen()
+                menue.Show()
+                m.Dialog = Sub(d) DirectCast(d, frmzuordnung).Cancel.PerformClick()
+                menue.btndmszuordnung.PerformClick()
+                Assert.Empty(Application.OpenForms.OfType(Of frmdmssuche)())
+                m.Dialog = Sub(d)
+                               Dim auswahl As frmzuordnung = d
+                               auswahl.cbgruppe.SelectedItem = "ID Objekt"
+                               auswahl.OK.PerformClick()
+                           End Sub
+                menue.btndmszuordnung.PerformClick()
+                Dim suche As frmdmssuche = Application.OpenForms.OfType(Of frmdmssuche)().Single()
+                Assert.Equal("1", Module1.xtreewoher)
+                suche.txtobjektid.Text = "4753"
+                suche.txtkurzbeschreibung.Text = "KRAUSE"
+                suche.OK.PerformClick()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal("KRAUSE", daten.Sql("select spalte3 from tbldokumentedaten where spalte1 = '4753' and ablage = 'nein'"))
+            Assert.False(File.Exists(Path.Combine(daten.Daten, "DMS", "DMS.4753.txt")))
+        Finally
+            menue.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DokumenteEinemAnderenObjektZuordnen()
         ArchivTests.Dokument(daten, 40, "4751", "25", "Rechnung 40.pdf", New Byte() {40})

@@ -20,6 +20,7 @@ Public Class LoginTests
         dmsnamekriegfb = Nothing
         dmsidkriegfb = Nothing
         dmsspalte = Nothing
+        xDokumentenRechte = Nothing
         umgebung.Sql("delete from tblanmeldung")
     End Sub
 
@@ -51,9 +52,14 @@ Public Class LoginTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' The start imports the document groups of CBGruppe.csv and the field list DataMapper.csv that
+    ''' ships with the program: extended properties (group 2) on columns of tbldokumente.
+    ''' </summary>
     <Fact>
     Public Sub StartAktualisiertDatenbankUndZeigtAnmeldung()
         File.WriteAllLines(Path.Combine(umgebung.Ordner, "CBGruppe.csv"), {"s1;s2;s3;s4;s5;ablage", "Kundenakte;KUNDE;1;J;spalte30;nein"})
+        File.Copy(Path.Combine(Testumgebung.Projekt, "004_MyFreeArchiv", "src", "DataMapper.csv"), Path.Combine(umgebung.Ordner, "DataMapper.csv"), True)
         Dim f As LoginForm = Nothing
         Try
             Using m As New Meldungen()
@@ -66,6 +72,9 @@ Public Class LoginTests
             Assert.Equal(370, f.Height)
             Assert.Equal("KUNDE", CStr(umgebung.Sql("select spalte2 from tblcbgruppe where spalte1 = 'Kundenakte'")).Trim())
             Assert.True(File.Exists(Path.Combine(umgebung.Ordner, "xCBGruppe.csv")))
+            Assert.True(CInt(umgebung.Sql("select count(*) from tblwertemengen where spalte5 = '2' and spalte9 between 1001 and 1099")) > 0)
+            Assert.Equal(0, CInt(umgebung.Sql("select count(*) from tblwertemengen w where spalte5 = '2' and not exists (select 1 from rdb$relation_fields f where f.rdb$relation_name = 'TBLDOKUMENTE' and trim(f.rdb$field_name) = upper(trim(w.spalte6)) and w.spalte6 = 'spalte' || w.spalte9)")))
+            Assert.True(File.Exists(Path.Combine(umgebung.Ordner, "xDataMapper.csv")))
         Finally
             Schliessen(f)
         End Try
@@ -85,8 +94,16 @@ Public Class LoginTests
 
     <Fact>
     Public Sub DemoWirdAngemeldet()
+        ' As on the first login: no user in the registry yet.
+        Using schluessel = My.Computer.Registry.CurrentUser.OpenSubKey("Software\MyFreeArchiv\User", True)
+            schluessel.DeleteValue("Benutzer", False)
+            schluessel.DeleteValue("Benutzername", False)
+            schluessel.Flush()
+        End Using
         Dim f = Anmeldemaske()
         Try
+            ' The user takes a while to type: what the start wrote to the registry is on disk by then.
+            Meldungen.Warten(3500)
             Using m As New Meldungen()
                 Anmelden(f, "demo")
                 Meldungen.Warten(500)
@@ -97,12 +114,46 @@ Public Class LoginTests
             Dim id As String = CStr(umgebung.Sql("select id from tblpasswortstammsatz where benutzer = 'Demo'")).Trim()
             Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tblanmeldung where serialnr = @p0", id & "--" & My.Computer.Name)))
             Assert.True(CInt(umgebung.Sql("select count(*) from tbllog where funktion = 'Anmeldung' and benutzer = 'Demo'")) > 0)
-            Assert.Equal(id, CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzer", Nothing)))
-            Assert.Equal("Demo", CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "Benutzername", Nothing)))
+            ' MyFreeArchivSynchro, started 2 s after the login, reads the user for its imports in a
+            ' process of its own.
+            Dim skript As String = Path.Combine(umgebung.Ordner, "benutzer.cs")
+            File.WriteAllText(skript, "foreach (var n in new[] {""Benutzer"", ""Benutzername""}) System.Console.Write(Microsoft.Win32.Registry.GetValue(@""HKEY_CURRENT_USER\Software\MyFreeArchiv\User"", n, null) + "" "");")
+            Assert.Equal(id & " Demo", Testumgebung.Ausfuehren("csharp", """" & skript & """").Trim())
         Finally
             f.Timer1.Enabled = False
             f.Timer4.Enabled = False
             Schliessen(Hauptmenue(), f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Demo's document rights (group 1 of the seed) let the archive window, opened from the main
+    ''' menu, show the registers that hold documents, not only the root.
+    ''' </summary>
+    <Fact>
+    Public Sub DemoSiehtImArchivRegisterUndDokumente()
+        Dim plan As String = "Archiv,0,22,0,-1," & vbCrLf & "Eingang,1,23,0,0," & vbCrLf & "Kunden,1,24,0,1," & vbCrLf
+        umgebung.Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", plan)
+        File.WriteAllText(Path.Combine(umgebung.Ordner, "StandardMenue.txt"), plan, Text.Encoding.Unicode)
+        Dim f = Anmeldemaske()
+        Dim archiv As frmmivinia = Nothing
+        Try
+            Using m As New Meldungen()
+                ArchivTests.Dokument(umgebung, 1, "4711", "24", "Brief 1.pdf", New Byte() {1})
+                Anmelden(f, "demo")
+                Meldungen.Warten(300)
+                f.Timer1.Enabled = False
+                f.Timer4.Enabled = False
+                Hauptmenue().btnmivinia.PerformClick()
+                Meldungen.Warten(300)
+                archiv = Application.OpenForms.OfType(Of frmmivinia)().Single()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal({"Archiv", "Eingang", "Kunden"}, ArchivTests.Alle(archiv.TreeView1.Nodes).Select(Function(n) n.Text).ToArray())
+            archiv.TreeView1.SelectedNode = ArchivTests.Knoten(archiv, "Kunden")
+            Assert.Equal("BRIEF 1", archiv.DGVForm1.Rows(0).Cells("tlfilename1").Value)
+        Finally
+            Schliessen(archiv, Hauptmenue(), f)
         End Try
     End Sub
 
@@ -129,6 +180,8 @@ Public Class LoginTests
         Dim f = Anmeldemaske()
         Try
             Using m As New Meldungen()
+                ' DMS-Zuordnung asks for the mode first.
+                m.Dialog = Sub(d) DirectCast(d, frmzuordnung).OK.PerformClick()
                 Anmelden(f, "demo")
                 Meldungen.Warten(300)
                 f.Timer1.Enabled = False

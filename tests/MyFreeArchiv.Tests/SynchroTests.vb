@@ -41,8 +41,10 @@ Public Class SynchroTests
     ''' <summary>The key field of document type 7: an extended property, a column of tbldokumente.</summary>
     Private Const Schluessel As String = "spalte1001"
 
+    ''' <summary>As on a fresh install: the import's work folder C:\MJCWAWIDMSFiles does not exist yet.</summary>
     <Fact>
     Public Sub JplWirdArchiviert()
+        Testumgebung.Ausfuehren("rm", "-rf ""C:\MJCWAWIDMSFiles""")
         Dim inhalt As Byte() = Original("rechnung.pdf")
         Dim beleg As String = JplSchreiben("Beleg1.jpl", "rechnung.pdf", "R-4711")
 
@@ -182,9 +184,7 @@ Public Class SynchroTests
                 f.Close()
                 f.Dispose()
             End Try
-            ' The only message allowed: the import empties C:\MJCWAWIDMSFiles, a Windows folder
-            ' that does not exist here.
-            Assert.Empty(m.Texte.Where(Function(t) Not t.Contains("C:\MJCWAWIDMSFiles")))
+            Assert.Empty(m.Texte)
         End Using
     End Sub
 

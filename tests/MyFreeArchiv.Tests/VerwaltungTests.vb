@@ -362,10 +362,9 @@ Public Class VerwaltungTests
 #End Region
 
 #Region "dokugruppe"
-    ''' <summary>The areas from company data (tblbetriebsdaten ID 2, spalte74) and one value set field.</summary>
+    ''' <summary>One value set field; the areas are the seed's (company data, tblbetriebsdaten ID 2, spalte74).</summary>
     Private Sub GruppenGrundlagen()
         umgebung.Sql("delete from tblcbgruppe")
-        umgebung.Sql("update tblbetriebsdaten set spalte74 = 'Verkauf|Einkauf|' where id = 2")
         umgebung.Sql("delete from tblwertemengen")
         umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (901, 'Testnummer', 'Alphanumerisch', '2', 'spalte30', '20', 1001, 'nein')")
     End Sub
@@ -382,12 +381,12 @@ Public Class VerwaltungTests
                 f.cmdspeichern.PerformClick()
                 Assert.Equal({"Bitte Pflichtfelder auswählen"}, m.Texte)
                 f.ComboBox3Laden()
-                f.ComboBox3.SelectedItem = "Einkauf"
+                f.ComboBox3.SelectedItem = "EINKAUF"
                 f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testnummer")
                 f.cmdspeichern.PerformClick()
                 Assert.Equal("Die Dokumentengruppe Kundenakte wurde angelegt.", m.Texte.Last())
             End Using
-            Assert.Equal("Kundenakte Einkauf spalte30 0 nein", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte5) || ' ' || trim(spalte3) || ' ' || trim(ablage) from tblcbgruppe"))
+            Assert.Equal("Kundenakte EINKAUF spalte30 0 nein", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte5) || ' ' || trim(spalte3) || ' ' || trim(ablage) from tblcbgruppe"))
             Assert.Equal(1, f.DGVForm1.Rows.Count)
         Finally
             Schliessen(f)
@@ -397,8 +396,8 @@ Public Class VerwaltungTests
     <Fact>
     Public Sub DokumentengruppeAendernBlaetternUndLoeschen()
         GruppenGrundlagen()
-        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (1, 'Kundenakte', 'Verkauf', '1', 'spalte30', 'nein')")
-        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (2, 'Lieferantenakte', 'Einkauf', '2', 'spalte30', 'nein')")
+        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (1, 'Kundenakte', 'VERKAUF', '1', 'spalte30', 'nein')")
+        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, spalte3, spalte5, ablage) values (2, 'Lieferantenakte', 'EINKAUF', '2', 'spalte30', 'nein')")
         Dim f As New dokugruppe()
         Try
             Using m As New Meldungen()
@@ -506,6 +505,30 @@ Public Class VerwaltungTests
             End Using
             Assert.Equal("5 3 Demo True True True", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte3) || ' ' || trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where spalte1 = '5' and spalte8 = 'A' and spalte2 = '3' and ablage = 'nein'"))
             Assert.Equal("5 1 3 True False", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte7) || ' ' || trim(spalte9) || ' ' || trim(spalte4) from tbldokrechtep where spalte8 = 'B' and ablage = 'nein'"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>In edit mode a rights flag of a user row takes the user's input and is saved.</summary>
+    <Fact>
+    Public Sub DokumentenrechteFlagWirdGespeichert()
+        RechtegruppenAnlegen()
+        Dim f As New frmdokrechte()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "5")
+                f.cmdändern.PerformClick()
+                f.TabControl1.SelectTab(1)
+                f.DGVForm2.CurrentCell = f.DGVForm2.Rows(0).Cells("tblloeschen")
+                Assert.True(f.DGVForm2.BeginEdit(True))
+                DirectCast(f.DGVForm2.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = False
+                f.DGVForm2.EndEdit()
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
+            End Using
+            Assert.Equal("True True False", Wert("select trim(spalte4) || ' ' || trim(spalte5) || ' ' || trim(spalte6) from tbldokrechtep where id = 2"))
         Finally
             Schliessen(f)
         End Try
