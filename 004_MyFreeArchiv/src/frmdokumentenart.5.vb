@@ -10,6 +10,9 @@ Partial Public Class frmdokumentenart
     ''' with the default color.
     ''' </summary>
     Public Sub FelderSchreibenFTLNeueZeile()
+        ' As .NET does for a writable cell of a read-only column, the column is opened (Mono keeps
+        ' the designer's read-only columns locked); the loop locks the other cells again.
+        For spalte As Integer = 11 To 14 : DGVForm2.Columns(spalte).ReadOnly = False : Next
         'durchläuft alle Zeilen
         For lngRow11 As Integer = 0 To DGVForm2.Rows.Count - 1
             For lnglin10 As Integer = 0 To DGVForm2.ColumnCount - 1

@@ -79,6 +79,14 @@ Public Class VerwaltungTests
         Ereignis(f, "DGVForm1_CellClick", New DataGridViewCellEventArgs(0, zeile.Index))
     End Sub
 
+    ''' <summary>Switches a check box cell as the user does: the cell takes the edit, the new value is committed.</summary>
+    Private Shared Sub Ankreuzen(ByVal grid As DataGridView, ByVal zelle As DataGridViewCell, ByVal wert As Boolean)
+        grid.CurrentCell = zelle
+        Assert.True(grid.BeginEdit(True))
+        DirectCast(zelle, IDataGridViewEditingCell).EditingCellFormattedValue = wert
+        grid.EndEdit()
+    End Sub
+
     ''' <summary>Clicks the row, then the form's delete button, and confirms its question.</summary>
     Private Shared Sub Loeschen(ByVal m As Meldungen, ByVal f As Form, ByVal grid As DataGridView, ByVal id As String, ByVal knopf As Button)
         ZeileKlicken(f, grid, id)
@@ -306,6 +314,27 @@ Public Class VerwaltungTests
         End Try
     End Sub
 
+    ''' <summary>The administrator (id 1) switches a field's flag (Selektion) in the grid; it is saved.</summary>
+    <Fact>
+    Public Sub DokumentenartFeldmerkmalWirdGespeichert()
+        DokumentenartAnlegen("N")
+        FeldzeileAnlegen(904, "1", "901", "spalte30")
+        Dim f As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                ZeileKlicken(f, f.DGVForm1, "3")
+                f.cmdändern.PerformClick()
+                Ankreuzen(f.DGVForm2, f.DGVForm2.Rows(0).Cells("tbl2spalte11"), True)
+                f.cmdspeichern.PerformClick()
+                Assert.Equal({"Die Dokumentenart Rechnungen wurde geändert"}, m.Texte)
+            End Using
+            Assert.Equal("J", Wert("select spalte11 from tbldokumentenart where id = 904"))
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DokumentenartMitLoeschschutzBleibt()
         DokumentenartAnlegen("J")
@@ -521,10 +550,7 @@ Public Class VerwaltungTests
                 ZeileKlicken(f, f.DGVForm1, "5")
                 f.cmdändern.PerformClick()
                 f.TabControl1.SelectTab(1)
-                f.DGVForm2.CurrentCell = f.DGVForm2.Rows(0).Cells("tblloeschen")
-                Assert.True(f.DGVForm2.BeginEdit(True))
-                DirectCast(f.DGVForm2.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = False
-                f.DGVForm2.EndEdit()
+                Ankreuzen(f.DGVForm2, f.DGVForm2.Rows(0).Cells("tblloeschen"), False)
                 f.cmdspeichern.PerformClick()
                 Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
             End Using
