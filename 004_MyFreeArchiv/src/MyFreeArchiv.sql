@@ -378,7 +378,7 @@ VALUES (1, 'DEMO', 'Demo', 'JJJJN', 'JJJJN', 'J', 'J', 'JJJJN', 'J',
 
 /* Anmeldebenutzer Demo / demo. Id 3: die Ids 1 und 2 nimmt der Code von der Pruefung der
    Lizenzanzahl (PasswortPruefen) und von Freeware-Grenzen (frmstandardMenue, frmRechteIcon) aus.
-   Dokumentenrechte-Gruppe 1 (spalte13): ohne sie zeigt das Archiv nur den obersten Register. */
+   Dokumentenrechte-Gruppe 1 (spalte13): ohne sie zeigt das Archiv nur das oberste Register. */
 INSERT INTO tblpasswortstammsatz (id, such12, benutzer, passwort, sprache, textfont,
                                   textforecolor, xadmin, tblrechtev, spalte6, spalte12, spalte13)
 VALUES (3, 'DEMO', 'Demo', 'demo', 'D', 'Verdana', 'Black', 'N', 1, 'J', '0', '1');
