@@ -233,9 +233,7 @@ Public Class Form1
 
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Dim myPath As String
-        myPath = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu)
-        ' Mono has no start menu (empty path): the links then go into the desktop's applications folder.
-        If myPath = "" Then myPath = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\applications"
+        myPath = StartMenuPfad()
 
         '-------------------
 

@@ -867,6 +867,15 @@ GetVolSerialNo_Err:
 
     End Function
 
+    ''' <summary>
+    ''' The current user's start menu. Mono has none (empty path): the links then go into the
+    ''' desktop's applications folder.
+    ''' </summary>
+    Public Function StartMenuPfad() As String
+        StartMenuPfad = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu)
+        If StartMenuPfad = "" Then StartMenuPfad = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\applications"
+    End Function
+
     Public Function FormatWertPruefen(ByVal xwert As String, ByVal xformat As String)
         Dim xArray(9) As String
         If Len(Trim(xwert)) = 0 Then

@@ -305,9 +305,7 @@ Public Class frmdbpfad
                 ' Verknüpfung aktualisieren mit anzeige maxamisiert
                 ' =================================================
 
-                Dim DesktopPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
-                ' Mono has no start menu (empty path): the links then go into the desktop's applications folder.
-                If DesktopPath = "" Then DesktopPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\applications"
+                Dim DesktopPath As String = StartMenuPfad()
 
                 ' Verzeichnis löschen MyFreeArchiv
                 ' Alle Dateien, die im \MyFreeArchiv. In allen Ordnern

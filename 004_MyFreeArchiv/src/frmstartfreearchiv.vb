@@ -247,9 +247,7 @@ Public Class frmstartfreearchiv
 
             ' StartMenu is the current user's start menu. The folder is deleted and recreated so
             ' only the shortcuts made below remain. Failures are ignored.
-            Dim commonStartMenuPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
-            ' Mono has no start menu (empty path): the links then go into the desktop's applications folder.
-            If commonStartMenuPath = "" Then commonStartMenuPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\applications"
+            Dim commonStartMenuPath As String = StartMenuPfad()
 
             Try
                 Directory.Delete(commonStartMenuPath & "\Programme\MyFreeArchiv", True)
@@ -309,8 +307,7 @@ Public Class frmstartfreearchiv
             writeKey.SetValue("LaufwerkServerFB", xLAUFWERKSERVERFB)
             writeKey.SetValue("LaufwerkServerFBORG", xLAUFWERKSERVERFBORG)
 
-            Dim commonStartMenuPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.StartMenu)
-            If commonStartMenuPath = "" Then commonStartMenuPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) & "\applications"
+            Dim commonStartMenuPath As String = StartMenuPfad()
             Try
                 Directory.Delete(commonStartMenuPath & "\Programme\MyFreeArchiv", True)
             Catch ex As Exception
