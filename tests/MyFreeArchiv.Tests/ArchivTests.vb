@@ -27,8 +27,7 @@ Public Class Archivdaten
             Sql("insert into tbldokumentenart (id, spalte4, spalte5, spalte6, spalte8, spalte11, spalte12, spalte14, spalte15, ablage) values (@p0, 'P', @p1, '25', @p2, 'J', 'J', 'N', @p3, 'nein')", feld, CStr(feld), CStr(feld), spalte)
         Next
         Dim menue As String = "Archiv,0,22,0,-1," & vbCrLf & "Eingang,1,23,0,0," & vbCrLf & "Kunden,1,24,0,1," & vbCrLf & "Rechnungen,2,25,0,1,0," & vbCrLf & "Briefe,1,26,0,2," & vbCrLf
-        Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", menue)
-        File.WriteAllText(Path.Combine(Ordner, "StandardMenue.txt"), menue, Text.Encoding.Unicode)
+        Aktenplan(menue)
     End Sub
 
 End Class
@@ -430,8 +429,7 @@ Public Class ArchivTests
                 Assert.Equal("27", neu.Tag)
             Finally
                 register.Close()
-                daten.Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", menue)
-                File.WriteAllText(Path.Combine(daten.Ordner, "StandardMenue.txt"), menue, Text.Encoding.Unicode)
+                daten.Aktenplan(menue)
             End Try
             Assert.Equal({"Speichern ?"}, m.Texte)
         End Using

@@ -133,8 +133,7 @@ Public Class LoginTests
     <Fact>
     Public Sub DemoSiehtImArchivRegisterUndDokumente()
         Dim plan As String = "Archiv,0,22,0,-1," & vbCrLf & "Eingang,1,23,0,0," & vbCrLf & "Kunden,1,24,0,1," & vbCrLf
-        umgebung.Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", plan)
-        File.WriteAllText(Path.Combine(umgebung.Ordner, "StandardMenue.txt"), plan, Text.Encoding.Unicode)
+        umgebung.Aktenplan(plan)
         Dim f = Anmeldemaske()
         Dim archiv As frmmivinia = Nothing
         Try

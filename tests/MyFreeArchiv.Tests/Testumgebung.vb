@@ -50,6 +50,15 @@ Public Class Testumgebung
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The active filing plan as "Aktenplan" leaves it: the menu text in the active standard menu
+    ''' row and StandardMenue.txt (UTF-16) in the install folder, which the archive window reads.
+    ''' </summary>
+    Public Sub Aktenplan(ByVal plan As String)
+        Sql("update tblstandardmenue set spalte3 = @p0 where ablage = 'nein'", plan)
+        File.WriteAllText(Path.Combine(Ordner, "StandardMenue.txt"), plan, Text.Encoding.Unicode)
+    End Sub
+
     ''' <summary>Runs a statement or query on the test database; returns the first value.</summary>
     Public Function Sql(ByVal text As String, ParamArray werte As Object()) As Object
         Using verbindung As New FbConnection(MyFreeArchivDLL.MyFreeArchivDLLFunktion.ObjektStreamIMG.ProviderStandardDLL(1))
