@@ -470,6 +470,7 @@ Public Class dokugruppe
 
     Public Sub ComboBox4Laden()
         ComboBox4.Items.Clear()
+        IDs.Clear()
         Try
             con.Open()
             cmd.CommandText = "Select * from tblwertemengen where ablage = 'nein'"
@@ -692,6 +693,7 @@ Public Class dokugruppe
         FelderFarbeDefault()
         Berechtigung()
         RechteSetzen()
+        txtModus.Text = "Z"
     End Sub
     Public Sub Vorwaerts()
         ' At the last row the selection stays put. Setting CurrentCell in code does not raise

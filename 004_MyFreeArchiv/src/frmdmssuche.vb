@@ -200,9 +200,9 @@ Public Class frmdmssuche
                 reader = cmd.ExecuteReader()
                 While reader.Read
                     With DGVForm1
-                        If Not IsDBNull(reader("spalte4")) Then .Rows(z).Cells("tblanzeigen1").Value = RTrim(reader("spalte4"))
-                        If Not IsDBNull(reader("spalte5")) Then .Rows(z).Cells("tblbearbeiten1").Value = RTrim(reader("spalte5"))
-                        If Not IsDBNull(reader("spalte6")) Then .Rows(z).Cells("tblloeschen1").Value = RTrim(reader("spalte6"))
+                        If Not IsDBNull(reader("spalte4")) Then .Rows(z).Cells("tblanzeigen1").Value = (RTrim(reader("spalte4")) = "True")
+                        If Not IsDBNull(reader("spalte5")) Then .Rows(z).Cells("tblbearbeiten1").Value = (RTrim(reader("spalte5")) = "True")
+                        If Not IsDBNull(reader("spalte6")) Then .Rows(z).Cells("tblloeschen1").Value = (RTrim(reader("spalte6")) = "True")
                     End With
                 End While
                 reader.Close()

@@ -195,13 +195,13 @@ Partial Public Class frmdokrechte
                         .Rows(zeile).Cells("tblbenutzer").Value = RTrim(reader.Item("spalte3"))
                     End If
                     If IsDBNull(reader.Item("spalte4")) = False Then
-                        .Rows(zeile).Cells("tblanzeigen").Value = RTrim(reader.Item("spalte4"))
+                        .Rows(zeile).Cells("tblanzeigen").Value = (RTrim(reader.Item("spalte4")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte5")) = False Then
-                        .Rows(zeile).Cells("tblbearbeiten").Value = RTrim(reader.Item("spalte5"))
+                        .Rows(zeile).Cells("tblbearbeiten").Value = (RTrim(reader.Item("spalte5")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte6")) = False Then
-                        .Rows(zeile).Cells("tblloeschen").Value = RTrim(reader.Item("spalte6"))
+                        .Rows(zeile).Cells("tblloeschen").Value = (RTrim(reader.Item("spalte6")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte7")) = False Then
                         .Rows(zeile).Cells("tblmenue").Value = RTrim(reader.Item("spalte7"))
@@ -387,13 +387,13 @@ Partial Public Class frmdokrechte
                         .Rows(zeile).Cells("tblbenutzer3").Value = RTrim(reader.Item("spalte3"))
                     End If
                     If IsDBNull(reader.Item("spalte4")) = False Then
-                        .Rows(zeile).Cells("tblanzeigen3").Value = RTrim(reader.Item("spalte4"))
+                        .Rows(zeile).Cells("tblanzeigen3").Value = (RTrim(reader.Item("spalte4")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte5")) = False Then
-                        .Rows(zeile).Cells("tblbearbeiten3").Value = RTrim(reader.Item("spalte5"))
+                        .Rows(zeile).Cells("tblbearbeiten3").Value = (RTrim(reader.Item("spalte5")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte6")) = False Then
-                        .Rows(zeile).Cells("tblloeschen3").Value = RTrim(reader.Item("spalte6"))
+                        .Rows(zeile).Cells("tblloeschen3").Value = (RTrim(reader.Item("spalte6")) = "True")
                     End If
                     If IsDBNull(reader.Item("spalte7")) = False Then
                         .Rows(zeile).Cells("tblmenue3").Value = RTrim(reader.Item("spalte7"))

@@ -591,7 +591,7 @@ Partial Public Class frmdokumentenart
             xCmdCommandText &= "', aendername = '" & Replace(xbenutzer, "'", "''")
             ' txtID.Text goes in unquoted as a number. An empty ID produces a SQL error, and an
             ' archived record matches no row.
-            xCmdCommandText &= "' where ID = " & txtID.Text & " and ablage = 'nein'"
+            xCmdCommandText &= "' where ID = " & txtID.Text & " and ablage = 'nein' and spalte4 = 'K'"
 
             cmd.CommandText = xCmdCommandText
 

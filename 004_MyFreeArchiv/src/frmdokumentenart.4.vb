@@ -88,7 +88,7 @@ Partial Public Class frmdokumentenart
                         xCommandText += "aendername = '" + Replace(xbenutzer, "'", "''") + "'"
                     End If
 
-                    xCommandText += " where ID = " & DGVForm2.Rows(i).Cells("tbl2dbid").Value
+                    xCommandText += " where ID = " & DGVForm2.Rows(i).Cells("tbl2dbid").Value & " and spalte4 = 'P'"
 
                     cmd.CommandText = xCommandText
                     rows = cmd.ExecuteNonQuery()
@@ -188,7 +188,7 @@ Partial Public Class frmdokumentenart
                     ' twice keeps the first stamp.
                     cmd.CommandText = "update tbldokumentenart set ablage = 'ja', ablagedatum = '" + _
                                       Date.Now + "', ablagename = '" + Replace(xbenutzer, "'", "''") + "'  where ID = " & _
-                                      Val(txtID.Text) & " and ablage = 'nein'"
+                                      Val(txtID.Text) & " and ablage = 'nein' and spalte4 = 'K'"
                     rows = cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.Message)
@@ -246,7 +246,7 @@ Partial Public Class frmdokumentenart
             ' Archived types return no row, so the boxes keep their earlier text; null columns
             ' also leave their box unchanged.
             cmd.CommandText = "select * from tbldokumentenart where ID = " & Val(txtID.Text) & _
-                " and ablage = 'nein'"
+                " and ablage = 'nein' and spalte4 = 'K'"
             reader = cmd.ExecuteReader()
             While reader.Read
                 If Not IsDBNull(reader("spalte1")) Then

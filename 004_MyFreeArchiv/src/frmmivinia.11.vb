@@ -292,17 +292,17 @@ Partial Public Class frmmivinia
                             ' A NULL field becomes False here, so each right has a definite value
                             ' before the role pass.
                             If IsDBNull(reader("spalte4")) = False Then
-                                .Rows(j).Cells("tblanzeigen1").Value = RTrim(reader("spalte4"))
+                                .Rows(j).Cells("tblanzeigen1").Value = (RTrim(reader("spalte4")) = "True")
                             Else
                                 .Rows(j).Cells("tblanzeigen1").Value = False
                             End If
                             If IsDBNull(reader("spalte5")) = False Then
-                                .Rows(j).Cells("tblbearbeiten1").Value = RTrim(reader("spalte5"))
+                                .Rows(j).Cells("tblbearbeiten1").Value = (RTrim(reader("spalte5")) = "True")
                             Else
                                 .Rows(j).Cells("tblbearbeiten1").Value = False
                             End If
                             If IsDBNull(reader("spalte6")) = False Then
-                                .Rows(j).Cells("tblloeschen1").Value = RTrim(reader("spalte6"))
+                                .Rows(j).Cells("tblloeschen1").Value = (RTrim(reader("spalte6")) = "True")
                             Else
                                 .Rows(j).Cells("tblloeschen1").Value = False
                             End If
@@ -329,13 +329,13 @@ Partial Public Class frmmivinia
                     While reader.Read
                         With DGVForm1
                             If IsDBNull(reader("spalte4")) = False Then
-                                .Rows(j).Cells("tblanzeigen1").Value = RTrim(reader("spalte4"))
+                                .Rows(j).Cells("tblanzeigen1").Value = (RTrim(reader("spalte4")) = "True")
                             End If
                             If IsDBNull(reader("spalte5")) = False Then
-                                .Rows(j).Cells("tblbearbeiten1").Value = RTrim(reader("spalte5"))
+                                .Rows(j).Cells("tblbearbeiten1").Value = (RTrim(reader("spalte5")) = "True")
                             End If
                             If IsDBNull(reader("spalte6")) = False Then
-                                .Rows(j).Cells("tblloeschen1").Value = RTrim(reader("spalte6"))
+                                .Rows(j).Cells("tblloeschen1").Value = (RTrim(reader("spalte6")) = "True")
                             End If
                         End With
                     End While

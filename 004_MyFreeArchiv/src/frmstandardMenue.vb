@@ -1050,7 +1050,7 @@ Public Class frmstandardMenue
         Dim xanzsatz As Integer
         Try
             con.Open()
-            cmd.CommandText = "select count(*) from tbldokumentenart where id = '" & SqlText(xxtreekey) & "' and ablage = 'nein'"
+            cmd.CommandText = "select count(*) from tbldokumentenart where id = '" & SqlText(xxtreekey) & "' and ablage = 'nein' and spalte4 = 'K'"
             xanzsatz = cmd.ExecuteScalar()
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -1787,7 +1787,9 @@ Public Class frmstandardMenue
 
 
             DokumentenartBearbeiten()
-            frmdokumentenart.ShowDialog()
+            Using xDokumentenart As New frmdokumentenart
+                xDokumentenart.ShowDialog()
+            End Using
         End If
     End Sub
 End Class

@@ -227,6 +227,59 @@ Public Class VerwaltungTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The type of a second register is created although a field row of the first one holds its
+    ''' key as id (MAX(id)+1); deleting that type leaves the field row.
+    ''' </summary>
+    <Fact>
+    Public Sub AktenplanDokumentenartDesZweitenRegistersNebenFeldzeilen()
+        DokumentenartAnlegen("N")
+        FeldzeileAnlegen(4, "1", "901", "spalte30")
+        Dim f As New frmstandardMenue()
+        Dim art As New frmdokumentenart()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(1)
+                f.btn_dokumentenart.PerformClick()
+                art.Show()
+                Loeschen(m, art, art.DGVForm1, "4", art.cmdlöschen)
+            End Using
+            Assert.Equal("3K nein, 4K ja, 4P nein", Wert("select list(id || trim(spalte4) || ' ' || trim(ablage), ', ') from (select * from tbldokumentenart order by id, spalte4)"))
+        Finally
+            Schliessen(f, art)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dokumentenart opens from the filing plan each time, after it was closed with its own button.
+    ''' A form shown again as a dialog does not close under Mono: the test then waits until
+    ''' tools/test.sh ends the run.
+    ''' </summary>
+    <Fact>
+    Public Sub AktenplanDokumentenartDreimalOeffnen()
+        DokumentenartAnlegen("N")
+        Dim f As New frmstandardMenue()
+        Dim gezeigt As New List(Of Form)
+        Try
+            Using m As New Meldungen()
+                m.Dialog = Sub(d)
+                               gezeigt.Add(d)
+                               DirectCast(d, frmdokumentenart).cmdschließen.PerformClick()
+                           End Sub
+                f.Show()
+                f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0)
+                For i As Integer = 1 To 3
+                    f.btn_dokumentenart.PerformClick()
+                Next
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal(3, gezeigt.Distinct().Count())
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
     ''' <summary>Other users may not change the fixed folders (keys up to 50), nor edit at all with xAktenplan "N".</summary>
     <Fact>
     Public Sub AktenplanFesteOrdnerNurFuerDenAdministrator()
@@ -413,10 +466,34 @@ Public Class VerwaltungTests
                 f.ComboBox3.SelectedItem = "EINKAUF"
                 f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testnummer")
                 f.cmdspeichern.PerformClick()
+                Assert.Equal(1, f.DGVForm1.Rows.Count)
+                f.cmdschließen.PerformClick()
                 Assert.Equal("Die Dokumentengruppe Kundenakte wurde angelegt.", m.Texte.Last())
             End Using
             Assert.Equal("Kundenakte EINKAUF spalte30 0 nein", Wert("select trim(spalte1) || ' ' || trim(spalte2) || ' ' || trim(spalte5) || ' ' || trim(spalte3) || ' ' || trim(ablage) from tblcbgruppe"))
-            Assert.Equal(1, f.DGVForm1.Rows.Count)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
+    ''' <summary>A DB field added to the value sets while the window is open is the one saved.</summary>
+    <Fact>
+    Public Sub DokumentengruppeSpeichertDasNachGeaenderterListeGewaehlteFeld()
+        GruppenGrundlagen()
+        Dim f As New dokugruppe()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                umgebung.Sql("insert into tblwertemengen (id, spalte1, spalte2, spalte5, spalte6, spalte7, spalte9, ablage) values (902, 'Testdatum', 'Datum(TT.MM.JJJJ)', '2', 'spalte35', '10', 1002, 'nein')")
+                f.cmdneu.PerformClick()
+                f.txtspalte1.Text = "Kundenakte"
+                f.ComboBox3Laden()
+                f.ComboBox3.SelectedItem = "EINKAUF"
+                Ereignis(f, "ComboBox4_GotFocus", EventArgs.Empty)
+                f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testdatum")
+                f.cmdspeichern.PerformClick()
+            End Using
+            Assert.Equal("spalte35", Wert("select trim(spalte5) from tblcbgruppe"))
         Finally
             Schliessen(f)
         End Try
@@ -539,7 +616,7 @@ Public Class VerwaltungTests
         End Try
     End Sub
 
-    ''' <summary>In edit mode a rights flag of a user row takes the user's input and is saved.</summary>
+    ''' <summary>A user row shows its stored rights flags checked; in edit mode a flag takes the user's input and is saved.</summary>
     <Fact>
     Public Sub DokumentenrechteFlagWirdGespeichert()
         RechtegruppenAnlegen()
@@ -550,6 +627,7 @@ Public Class VerwaltungTests
                 ZeileKlicken(f, f.DGVForm1, "5")
                 f.cmdändern.PerformClick()
                 f.TabControl1.SelectTab(1)
+                Assert.Equal(Of Object)(True, f.DGVForm2.Rows(0).Cells("tblloeschen").FormattedValue)
                 Ankreuzen(f.DGVForm2, f.DGVForm2.Rows(0).Cells("tblloeschen"), False)
                 f.cmdspeichern.PerformClick()
                 Assert.Equal({"Der Datensatz 5 wurde geändert"}, m.Texte)
