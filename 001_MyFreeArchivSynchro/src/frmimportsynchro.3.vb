@@ -95,6 +95,11 @@ Partial Public Class frmimportsynchro
                     xCommandText &= "', spalte40_1 = '" & SqlText(ArchiveGrid.Rows(i).Cells("spalte40_1").Value)
                     ' When a spalteNN_1 cell holds a column name, the matching spalteNN value is
                     ' also written into that column. SqlSpalte checks the name first.
+                    If ArchiveGrid.Rows(i).Cells("spalte30_1").Value = Nothing Then
+
+                    Else
+                        xCommandText &= "', " & SqlSpalte(ArchiveGrid.Rows(i).Cells("spalte30_1").Value) & " = '" & SqlText(ArchiveGrid.Rows(i).Cells("spalte30").Value)
+                    End If
                     If ArchiveGrid.Rows(i).Cells("spalte31_1").Value = Nothing Then
 
                     Else
@@ -414,6 +419,8 @@ Partial Public Class frmimportsynchro
                         MsgBox(ex.Message)
                         Exit For
                     End Try
+                Else
+                    xJaNein = "J"
                 End If
                 ' "J" skips storing the file for this row.
                 If xJaNein = "J" Then
