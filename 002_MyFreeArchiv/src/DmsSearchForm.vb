@@ -98,8 +98,8 @@ Public Class DmsSearchForm
             con.Close()
         End Try
         ' The Finally above already closed con, so it is opened again for the insert.
-        con.Open()
         Try
+            con.Open()
             xCmdCommandText = "insert into tbldokumentedaten "
             xCmdCommandText += "(spalte1,spalte2,spalte3,spalte4,id,"
             xCmdCommandText += "ablage,erfass,erfassname )"
@@ -127,10 +127,10 @@ Public Class DmsSearchForm
     ''' If several rows match, the last one read wins; NULL columns leave the text box as it was.
     ''' </summary>
     Sub DokumentedatenLesen()
-        con.Open()
-        cmd.CommandText = "select * from tbldokumentedaten where spalte1 = '" & SqlText(txtobjektid.Text) & "' and spalte2 = '" & SqlText(xdbspalte.Text) & "'"
-        reader = cmd.ExecuteReader()
         Try
+            con.Open()
+            cmd.CommandText = "select * from tbldokumentedaten where spalte1 = '" & SqlText(txtobjektid.Text) & "' and spalte2 = '" & SqlText(xdbspalte.Text) & "'"
+            reader = cmd.ExecuteReader()
             While reader.Read()
 
                 If IsDBNull(reader("spalte3")) = False Then
@@ -363,6 +363,8 @@ Public Class DmsSearchForm
                 Else
                     MsgBox("Nur Numerische Werte erlaubt", vbInformation, xProduktName)
                     txtid.Text = Nothing
+                    Cursor = Cursors.Default
+                    DGVForm1.Visible = DGVForm1.Rows.Count > 0
                     Exit Sub
                 End If
             End If
