@@ -206,7 +206,8 @@ Public Class frmhilfe
         End Try
     End Sub
     Public Sub HilfeAufbauen()
-        HilfeDatenLesenTag(CInt(TreeView1.SelectedNode.Tag.ToString))
+        HilfeDatenLesenTag(CInt(TreeView2.SelectedNode.Tag.ToString))
+        txthtmx2.Text = txthtmx.Text
         DateiSchreibenMenueClient()
         DateiAufbauenMenueClient()
         WebBrowser1.Navigate("about:blank")
