@@ -140,6 +140,8 @@ Public Class Form3
 
             cmd.CommandText = "select * from tblhilfe where ID = " & xTag
 
+            txthtmx.Text = vbNullString
+
             reader = cmd.ExecuteReader
             Do While reader.Read
                 If IsDBNull(reader("spalte2")) = False Then
@@ -222,10 +224,14 @@ Public Class Form3
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' FileStream throws if the path is empty or the file is missing; nothing catches it here.
-        MD5FileHash(txtdbpath.Text)
-        txthash.Text = xa3
-        My.Computer.Clipboard.SetText(xa3)
+        ' FileStream throws if the path is empty or the file is missing; the error is shown here.
+        Try
+            MD5FileHash(txtdbpath.Text)
+            txthash.Text = xa3
+            My.Computer.Clipboard.SetText(xa3)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
@@ -239,13 +245,16 @@ Public Class Form3
             Dim sr1 As New StreamReader(txtdbpath.Text, System.Text.Encoding.Default)
 
             Do While Not sr1.EndOfStream
-                ' Lines are joined without line breaks.
+                ' Lines are joined with a blank instead of the line break.
+                If data <> Nothing Then data &= " "
                 data = data & sr1.ReadLine()
 
             Loop
             sr1.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         ' Removes every "=unicode" from the text before it is shown and saved.
