@@ -34,7 +34,7 @@ Public Class Form4
             Try
                 ' Window style 0 hides the console, and Run does not wait, so this catch sees only
                 ' a failure to start gsec, never gsec's own error.
-                xShell.Run("" & xdbpath & "gsec.exe -user SYSDBA -password masterkey -modify SYSDBA -pw CHANGE_ME", 0)
+                xShell.Run("""" & xdbpath & "gsec.exe"" -user SYSDBA -password masterkey -modify SYSDBA -pw CHANGE_ME", 0)
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -121,12 +121,13 @@ Public Class Form4
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         con.ConnectionString = MyFreeArchivDLL.MyFreeArchivDLLFunktion.ObjektStreamIMG.ProviderStandardDLL(1)
         cmd.Connection = con
-        ' The connection is left open when this handler returns.
+        ' The connection is closed again before this handler returns.
         Try
             con.Open()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+        con.Close()
 
 
     End Sub
@@ -144,6 +145,7 @@ Public Class Form4
             lines(i).EndPoint = New Drawing.Point(500, shape_top)
             lines(i).BorderColor = Color.Blue
             container.Shapes.Add(lines(i))
+            shape_top += 1
         Next i
         Me.Controls.Add(container)
     End Sub
@@ -196,19 +198,24 @@ Public Class Form4
     End Sub
 
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
-        xsqldb = " from tbldokumente where ablage = 'nein' and spalte7 = '1' and spalte24 = '13' and spalte1029 between '03.09.2019' and '31.09.2019' and spalte1020 >= 1928 and spalte1020 <= 1928"
+        xsqldb = " from tbldokumente where ablage = 'nein' and spalte7 = '1' and spalte24 = '13' and spalte1029 between '03.09.2019' and '30.09.2019' and spalte1020 >= 1928 and spalte1020 <= 1928"
         Dim xwertsql As Integer = 0
         ' xsqldb starts with " from", so it is appended directly after the select list.
         cmd.CommandText = "select count(*) " & xsqldb
-        con.Open()
-        Dim y As Integer = cmd.ExecuteScalar
+        Try
+            con.Open()
+            Dim y As Integer = cmd.ExecuteScalar
 
-        ' count(*) is never negative, so xwertsql always ends equal to y.
-        If y > 0 Then
-            xwertsql = y
-        Else
-        End If
-        con.Close()
+            ' count(*) is never negative, so xwertsql always ends equal to y.
+            If y > 0 Then
+                xwertsql = y
+            Else
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            con.Close()
+        End Try
         MsgBox(xwertsql)
     End Sub
 End Class
