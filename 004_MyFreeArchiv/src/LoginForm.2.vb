@@ -106,9 +106,9 @@ Partial Public Class LoginForm
 
         Dim dtReturn As DateTime = DateTime.MinValue
 
-        Try
+        Dim timeClient As TcpClient = New TcpClient
 
-            Dim timeClient As TcpClient = New TcpClient
+        Try
 
             ' Port 13 is the daytime service, which returns a single text line.
             timeClient.Connect(sTimeServer, 13)
@@ -143,17 +143,19 @@ Partial Public Class LoginForm
                         ' The two-digit year is taken as 20YY.
                         dtReturn = New DateTime(2000 + CInt(dateparts(0)), CInt(dateparts(1)), CInt(dateparts(2)), CInt(timeparts(0)), CInt(timeparts(1)), CInt(timeparts(2)))
 
-                        ' Takes the first three characters of the UTC offset. "+02:00" gives 2
-                        ' hours, and "+05:30" gives only 5, so the minutes are dropped.
-                        Dim n As Integer = CInt(Val(Now.ToString("zzzz").Substring(0, 3)))
+                        ' Takes the full local UTC offset in minutes. "+02:00" gives 120
+                        ' minutes, and "+05:30" gives 330.
+                        Dim n As Integer = CInt(TimeZoneInfo.Local.GetUtcOffset(Now).TotalMinutes)
                         If n <> 0 Then
-                            dtReturn = dtReturn.AddHours(n)
+                            dtReturn = dtReturn.AddMinutes(n)
                         End If
                     End If
                 End If
             End If
         Catch ex As Exception
             dtReturn = DateTime.MinValue
+        Finally
+            timeClient.Close()
         End Try
         Return dtReturn
     End Function
