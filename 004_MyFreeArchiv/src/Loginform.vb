@@ -318,11 +318,12 @@ Partial Public Class LoginForm
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlidlog.Close()
         End Try
-        ' The increment sits after the Try, so after an error, shown in a message box, the value
-        ' left from the previous call is still raised by one.
+        ' The increment sits after the Try; after an error, shown in a message box, the exception
+        ' is passed on to the caller and the increment does not run.
         xnewidlog = xnewidlog + 1
     End Sub
     ''' <summary>
@@ -344,10 +345,11 @@ Partial Public Class LoginForm
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
-        ' As in the log routine, this also runs after a failed query.
+        ' As in the log routine, this does not run after a failed query.
         xnewid = xnewid + 1
     End Sub
     ''' <summary>
@@ -370,6 +372,7 @@ Partial Public Class LoginForm
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
