@@ -819,7 +819,9 @@ GetVolSerialNo_Err:
             cmd.Parameters.AddWithValue("@xkey", If(xkey, ""))
             reader = cmd.ExecuteReader
             Do While reader.Read
-                Return RTrim(reader.Item("spalte1"))
+                Dim xwert As String = RTrim(reader.Item("spalte1"))
+                reader.Close()
+                Return xwert
             Loop
             reader.Close()
         Catch ex As Exception
