@@ -79,7 +79,6 @@ Public Class frmHilfe
     Public Sub DateiSchreibenMenueServer()
         ''Schreiben der Datei
 
-        MsgBox(_DataFileServer)
         ' With xListe set to Nothing, WriteAllText creates an empty file, and the append that
         ' follows fills it.
         xListe = Nothing
@@ -278,11 +277,14 @@ Public Class frmHilfe
             Dim sReader As New StreamReader(txtdbpath.Text, System.Text.Encoding.Default)
 
             Do While sReader.EndOfStream = False
+                If xLine <> Nothing Then xLine += " "
                 xLine += sReader.ReadLine
             Loop
             sReader.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            txthtmx.Text = Nothing
+            Exit Sub
         End Try
 
         ' This removes every occurrence of "=unicode", case-sensitive, before the text is shown.
@@ -602,6 +604,7 @@ Public Class frmHilfe
         ' txthtmx1, and Button10 writes txthtmx1 to Hilfe<txtid>.htm. txtid must already hold the
         ' ID, because Button10 clears it afterwards.
         Button3.PerformClick()
+        If String.IsNullOrEmpty(txthtmx.Text) Then Exit Sub
         Button7.PerformClick()
         Button10.PerformClick()
 

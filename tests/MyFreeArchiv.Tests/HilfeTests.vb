@@ -44,7 +44,7 @@ Public Class HilfeTests
                 autor.Button3.PerformClick()
                 autor.Button6.PerformClick()
                 autor.Button11.PerformClick()
-                Assert.Contains("C:\MyFreeArchiv\Hilfe\Hilfe1040.htm", m.Texte)
+                Assert.DoesNotContain("C:\MyFreeArchiv\Hilfe\Hilfe1040.htm", m.Texte)
             End Using
             Assert.Equal(Seite, umgebung.Sql("select spalte2 from tblhilfe where id = 1040"))
             Dim geschrieben As String = File.ReadAllText("C:\MyFreeArchiv\Hilfe\Hilfe1040.htm", Text.Encoding.Default)
