@@ -64,10 +64,11 @@ Partial Public Class frmmivinia
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlidlog.Close()
         End Try
-        ' This increment also runs after an error, so xnewidlog then becomes its previous value
+        ' This increment only runs after a successful query, so xnewidlog becomes the maximum
         ' plus one. Example: a maximum of 41 gives 42.
         xnewidlog = xnewidlog + 1
     End Sub
@@ -86,7 +87,7 @@ Partial Public Class frmmivinia
             cmdlid.CommandText = "SELECT MAX(id) FROM dokumente "
             Dim anz As String
             ' An empty table yields NULL, which becomes an empty string, so counting starts at 1.
-            ' A failed query leaves the old xnewid in place and still adds one to it.
+            ' A failed query is passed on to the caller after the message, so no ID is produced.
             anz = cmdlid.ExecuteScalar().ToString()
             If Len(anz) = 0 Then
                 xnewid = 0
@@ -99,6 +100,7 @@ Partial Public Class frmmivinia
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
@@ -127,6 +129,7 @@ Partial Public Class frmmivinia
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
@@ -153,6 +156,7 @@ Partial Public Class frmmivinia
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
@@ -178,6 +182,7 @@ Partial Public Class frmmivinia
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         Finally
             conlid.Close()
         End Try
