@@ -322,13 +322,13 @@ Public Class frmRechteIcon
         If CDbl(xpwid) = 1 Then
         Else
             ' For users other than ID 1, profiles 1 and 6 cannot be edited or deleted. They can
-            ' still be shown, copied and used as the start of a new profile.
+            ' still be shown, and copied or used as the start of a new profile where the rights allow it.
             If txtID.Text = "1" Or txtID.Text = "6" Then
                 cmdändern.Enabled = False
-                cmdneu.Enabled = True
+                cmdneu.Enabled = txtmrechte.Text Like "??J??"
                 cmdlöschen.Enabled = False
-                cmdspeichern.Enabled = True
-                cmdkopieren.Enabled = True
+                cmdspeichern.Enabled = False
+                cmdkopieren.Enabled = txtmrechte.Text Like "??J??"
                 cmdzeigen.Enabled = True
             End If
         End If
@@ -799,6 +799,7 @@ Public Class frmRechteIcon
         If Me.WindowState = FormWindowState.Maximized Then
             regKey.SetValue("frmgenerell13", xsplitter)
         End If
+        regKey.Close()
     End Sub
 
     Public Sub Maskenaufbau()
@@ -966,6 +967,7 @@ Public Class frmRechteIcon
                 e.Cancel = True
             End If
         End If
+        If e.Cancel Then Exit Sub
 
         ' This is reset so the next opening lists all profiles again.
         xMid = 0

@@ -160,7 +160,7 @@ Public Class WerkzeugTests
         Dim texte = Maske(Of frmRechteIcon)(
             Sub(f, m)
                 ZeileWaehlen(f, f.DGVForm1, 1)
-                Assert.False(f.cmdändern.Enabled OrElse f.cmdlöschen.Enabled)
+                Assert.False(f.cmdändern.Enabled OrElse f.cmdlöschen.Enabled OrElse f.cmdspeichern.Enabled)
                 Assert.True(f.cmdkopieren.Enabled)
                 umgebung.Sql("insert into tblanmeldung (id, benutzerid, benutzer, serialnr) values (2, '1', 'Administrator', @p0)", "1--" & mycomputer)
                 xpwid = "1"
