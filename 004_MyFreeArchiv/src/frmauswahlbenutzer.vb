@@ -50,10 +50,10 @@ Public Class frmauswahlbenutzer
         If gid = Nothing Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
-        con.Open()
         Dim dgtbl As DataGridView
         dsauswahlgenerell.Clear()
         Try
+            con.Open()
             cmd.Parameters.Clear()
 
             Select Case maskenname.Text
@@ -77,8 +77,8 @@ Public Class frmauswahlbenutzer
                 Case "BGruppe"
                     txtsabassuchwort.Text = gid
                     xCmdCommandText = "select id,such,spalte1 from tbldokrechte where ablage = 'nein' "
-                    xCmdCommandText &= "and such like @gid"
-                    ' Only the pattern is upper-cased here, and the column is compared as stored.
+                    xCmdCommandText &= "and UPPER(such) like @gid"
+                    ' Both sides are upper-cased, so the match ignores case.
                     ParameterSetzen("@gid", gid.ToUpper)
                     xCmdCommandText &= " ORDER BY such"
                     ' gid and xdmsgruppe are used up here. Every caller must set them again before
@@ -162,7 +162,7 @@ Public Class frmauswahlbenutzer
             MsgBox("Beim Verbinden mit der Datenbank trat ein Fehler auf", MsgBoxStyle.Critical, "Fehler")
         Finally
             cmd.Parameters.Clear()
-            reader.Close()
+            If reader IsNot Nothing Then reader.Close()
             con.Close()
         End Try
 
