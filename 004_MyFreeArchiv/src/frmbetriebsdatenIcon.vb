@@ -1103,6 +1103,7 @@ Public Class frmbetriebsdatenIcon
         If Me.WindowState = FormWindowState.Maximized Then
             regKey.SetValue("frmgenerell13", xsplitter)
         End If
+        regKey.Close()
     End Sub
 
     Private Sub frmbetriebsdatenIcon_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -1210,6 +1211,9 @@ Public Class frmbetriebsdatenIcon
             Exit Sub
         End If
 
+        If txtModus.Text = "B" Then
+            DatensatzEntSperren()
+        End If
         Berechtigung()
         Anmeldungok()
 
@@ -1317,6 +1321,9 @@ Public Class frmbetriebsdatenIcon
     End Sub
 
     Private Sub btnrueckwaerts_Click(sender As System.Object, e As System.EventArgs) Handles btnrueckwaerts.Click
+        If txtModus.Text = "B" Then
+            DatensatzEntSperren()
+        End If
         Rueckwaerts()
         FelderLesen()
         FelderFarbeDefault()
@@ -1329,6 +1336,9 @@ Public Class frmbetriebsdatenIcon
     End Sub
 
     Private Sub btnvorwaerts_Click(sender As System.Object, e As System.EventArgs) Handles btnvorwaerts.Click
+        If txtModus.Text = "B" Then
+            DatensatzEntSperren()
+        End If
         Vorwaerts()
         FelderLesen()
         FelderFarbeDefault()

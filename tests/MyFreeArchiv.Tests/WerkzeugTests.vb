@@ -196,6 +196,10 @@ Public Class WerkzeugTests
         Dim texte = Maske(Of frmbetriebsdatenIcon)(
             Sub(f, m)
                 Bearbeiten(f)
+                ' Choosing a row while editing frees the record.
+                ZeileWaehlen(f, f.DGVForm1, 2)
+                Assert.Equal("N", CStr(umgebung.Sql("select gesperrt from tblbetriebsdaten where id = 2")))
+                Bearbeiten(f)
                 Assert.Equal("B", f.txtModus.Text)
                 Assert.Equal("J", CStr(umgebung.Sql("select gesperrt from tblbetriebsdaten where id = 2")))
                 ' The licence fields stay read-only while editing.
