@@ -329,6 +329,8 @@ Public Class frmdbpfad
 
                     Directory.CreateDirectory((DesktopPath & "\" & "Programme" & "\" & "MyFreeArchiv"))
 
+                    MakeShortcut(txtLaufwerkServerFBORGNEU.Text & "MyFreeArchivstart.exe", DesktopPath & "\" & "Programme" & "\" & "MyFreeArchiv", "MyFreeArchiv", txtLaufwerkServerFBORGNEU.Text)
+
                 Catch ex As Exception
 
                     MsgBox(ex.Message)
