@@ -72,8 +72,8 @@ Public Class frmdmssuche
         Finally
             con.Close()
         End Try
-        con.Open()
         Try
+            con.Open()
             xCmdCommandText = "insert into tbldokumentedaten "
             xCmdCommandText += "(spalte1,spalte2,spalte3,spalte4,id,"
             xCmdCommandText += "ablage,erfass,erfassname )"
@@ -102,10 +102,10 @@ Public Class frmdmssuche
     ''' text box content unchanged.
     ''' </summary>
     Sub DokumentedatenLesen()
-        con.Open()
-        cmd.CommandText = "select * from tbldokumentedaten where spalte1 = '" & Replace(txtobjektid.Text, "'", "''") & "' and spalte2 = '" & Replace(xdbspalte.Text, "'", "''") & "'"
-        reader = cmd.ExecuteReader()
         Try
+            con.Open()
+            cmd.CommandText = "select * from tbldokumentedaten where spalte1 = '" & Replace(txtobjektid.Text, "'", "''") & "' and spalte2 = '" & Replace(xdbspalte.Text, "'", "''") & "'"
+            reader = cmd.ExecuteReader()
             While reader.Read
                 If Not IsDBNull(reader("spalte3")) Then txtkurzbeschreibung.Text = RTrim(reader("spalte3"))
                 If Not IsDBNull(reader("spalte4")) Then txtbeschreibung.Text = RTrim(reader("spalte4"))
@@ -305,6 +305,8 @@ Public Class frmdmssuche
             Else
                 MsgBox("Nur Numerische Werte erlaubt", MsgBoxStyle.Information, xProduktName)
                 txtid.Text = Nothing
+                Cursor = Cursors.Default
+                DGVForm1.Visible = DGVForm1.Rows.Count > 0
                 Exit Sub
             End If
             Select Case cbgruppe1.Text
