@@ -395,14 +395,16 @@ Partial Public Class frmdokrechte
         End If
         Try
             ' txtbid joins header id and user id, e.g. header 12 and user 5 give "12-5". Empty
-            ' cells throw, and the empty Catch then leaves the previous texts in place.
+            ' cells throw, and the Catch then clears the texts so no previous user stays selected.
             txtbid.Text = CStr(DGVForm2.CurrentRow.Cells(0).Value.ToString & "-" & DGVForm2.CurrentRow.Cells(2).Value.ToString)
             txtbbenutzer.Text = CStr(DGVForm2.CurrentRow.Cells(2).Value.ToString & " / " & DGVForm2.CurrentRow.Cells(3).Value.ToString)
             txtbidbenutzer.Text = CStr(DGVForm2.CurrentRow.Cells(2).Value.ToString)
         Catch ex As Exception
+            txtbid.Text = Nothing
+            txtbbenutzer.Text = Nothing
+            txtbidbenutzer.Text = Nothing
         End Try
-        ' Runs even when the texts above could not be set, using whatever user was selected
-        ' before.
+        ' Runs even when the texts above could not be set, then with no user selected.
         DatenbanksehenDGVForm3()
     End Sub
     Private Sub DGVForm3_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGVForm3.CellClick
@@ -564,7 +566,7 @@ Partial Public Class frmdokrechte
         Next
     End Sub
     Private Sub ZeileLöschenAufhebenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileLöschenAufhebenToolStripMenuItem.Click
-        ' Columns 4 to 6 get back the edit colour and the rest the table default.
+        ' Columns 4 to 6 and 8 get back the edit colour and the rest the table default.
         DGVForm2.CurrentRow.Cells("tblkz").Value = False
         Dim xAnzSpalten As Integer = DGVForm2.ColumnCount - 1
         For rS = 0 To xAnzSpalten
@@ -574,6 +576,8 @@ Partial Public Class frmdokrechte
                 Case Is = 5
                     DGVForm2.CurrentRow.Cells(rS).Style.BackColor = xFelderFarbeBearbeiten
                 Case Is = 6
+                    DGVForm2.CurrentRow.Cells(rS).Style.BackColor = xFelderFarbeBearbeiten
+                Case Is = 8
                     DGVForm2.CurrentRow.Cells(rS).Style.BackColor = xFelderFarbeBearbeiten
                 Case Else
                     DGVForm2.CurrentRow.Cells(rS).Style.BackColor = xFelderTabelleDefaultColor
