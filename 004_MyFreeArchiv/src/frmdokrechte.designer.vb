@@ -610,6 +610,7 @@ Partial Class frmdokrechte
       Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
       Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
       Me.ShapeContainer1.Name = "ShapeContainer1"
+      Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.LineShape1})
       Me.ShapeContainer1.Size = New System.Drawing.Size(1900, 309)
       Me.ShapeContainer1.TabIndex = 125
       Me.ShapeContainer1.TabStop = false
