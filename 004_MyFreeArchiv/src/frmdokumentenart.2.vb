@@ -2,9 +2,8 @@ Partial Public Class frmdokumentenart
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Finds the next free log id as MAX(id) + 1, e.g. a highest id of 41 gives 42. The increment
-    ''' sits after the Try block, so it also runs when the query fails and xnewidlog keeps its
-    ''' earlier value.
+    ''' Finds the next free log id as MAX(id) + 1, e.g. a highest id of 41 gives 42. When the
+    ''' query fails, xnewidlog is set to 0 and no increment runs.
     ''' </summary>
     Sub letzteIDermittelnLogbuch()
         Try
@@ -22,6 +21,8 @@ Partial Public Class frmdokumentenart
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            xnewidlog = 0
+            Exit Sub
         Finally
             conlidlog.Close()
         End Try
@@ -103,6 +104,7 @@ Partial Public Class frmdokumentenart
         ' The id must be known before the insert. It uses its own connection, so it runs before
         ' con is opened.
         letzteIDermittelnLogbuch()
+        If xnewidlog = 0 Then Exit Sub
         Try
             con.Open()
             cmd.CommandText = "insert into tbllog(id,benutzerid, benutzer, datum, funktion, barbid)values (@id, @benutzerid, @benutzer, @datum, @funktion, @barbid)"
