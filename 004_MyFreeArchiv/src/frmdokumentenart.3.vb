@@ -4,6 +4,7 @@ Partial Public Class frmdokumentenart
     Inherits System.Windows.Forms.Form
 
 #Region "Deklarationen"
+    Private xSpeichernFehlgeschlagen As Boolean
 
 #End Region
 
@@ -332,16 +333,19 @@ Partial Public Class frmdokumentenart
             End If
 
             ' Other modes write nothing but still go through the reload steps below.
+            xSpeichernFehlgeschlagen = False
             Select Case txtModus.Text
                 Case "B"
 
                     Call Bearbeiten()
+                    If xSpeichernFehlgeschlagen Then Exit Sub
                     Call BearbeitenPositionen()
 
 
                 Case "N"
 
                     Call Einfügen()
+                    If xSpeichernFehlgeschlagen Then Exit Sub
                     Call BearbeitenPositionen()
 
             End Select
@@ -544,9 +548,10 @@ Partial Public Class frmdokumentenart
 
         Catch ex As Exception
 
-            ' A failed insert only shows the message and is not passed on, so the caller continues
-            ' with logging and reloading.
+            ' A failed insert shows the message and sets the flag, so the caller stops before
+            ' positions and logging.
             MsgBox(ex.Message)
+            xSpeichernFehlgeschlagen = True
 
         Finally
             con.Close()
@@ -600,6 +605,7 @@ Partial Public Class frmdokumentenart
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            xSpeichernFehlgeschlagen = True
 
         Finally
             con.Close()
