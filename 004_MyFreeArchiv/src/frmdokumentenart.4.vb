@@ -203,9 +203,9 @@ Partial Public Class frmdokumentenart
                     cmd.CommandText = "update tbldokumentenart set ablage = 'ja', ablagedatum = '" + _
                                       Date.Now + "', ablagename = '" + Replace(xbenutzer, "'", "''") + "'  where spalte6 = '" + _
                                       Replace(txtID.Text, "'", "''") + "' and ablage = 'nein' and spalte4 = 'P'"
-                    rows = cmd.ExecuteNonQuery()
-                    ' The message depends only on position rows; a type without positions gets no
-                    ' confirmation even though its own row was archived.
+                    rows += cmd.ExecuteNonQuery()
+                    ' The message counts the type row and its position rows, so a type without
+                    ' positions is confirmed as well.
                     If rows > 0 Then
                         MsgBox("Der Datensatz wurde gelöscht.", MsgBoxStyle.Information, ("Information"))
                     End If
@@ -235,7 +235,7 @@ Partial Public Class frmdokumentenart
             Dim idSpaltenWert As String
 
             ' Cells(0) of the current row holds the ID. An error here is swallowed, and the label
-            ' and positions below still load with the fields as they stand.
+            ' and positions below are not reloaded.
             idSpaltenWert = DGVForm1.CurrentRow.Cells(0).Value.ToString
             txtID.Text = idSpaltenWert
             ' An empty ID leaves before the label and positions are reloaded.
@@ -272,6 +272,7 @@ Partial Public Class frmdokumentenart
             reader.Close()
 
         Catch ex As Exception
+            Exit Sub
         Finally
             con.Close()
         End Try
@@ -313,6 +314,7 @@ Partial Public Class frmdokumentenart
             reader.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             con.Close()
         End Try
