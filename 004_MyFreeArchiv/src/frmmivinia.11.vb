@@ -68,6 +68,7 @@ Partial Public Class frmmivinia
                 If DGVForm1.Rows(lfd1).Cells("txtbildid1").Value = Nothing Then
                     ' A failed query shows a message for that row only, and the loop goes on with
                     ' the next row.
+                    lkzsatzgef = 0
                     Try
                         cmd.CommandText = "select count(*) from tbldokumente where spalte13 = @vgldatei and ablage = 'nein'"
                         cmd.Parameters.Clear()
@@ -130,6 +131,7 @@ Partial Public Class frmmivinia
                         reader.Close()
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
                     End Try
                 End If
                 Select Case lfd1
