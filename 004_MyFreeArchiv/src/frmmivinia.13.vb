@@ -192,6 +192,7 @@ Partial Public Class frmmivinia
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             cmd.Parameters.Clear()
             con.Close()
@@ -310,18 +311,21 @@ Partial Public Class frmmivinia
 
         con.Open()
         Dim maxid As Integer
-        cmd.Parameters.Clear()
-        cmd.CommandText = "select MAX(id) from tbldokrechtep where spalte2 = @pwid and ablage = 'nein' and spalte1 = @rechte and spalte8 = 'A'"
-        SqlParameterAnfuegen("@pwid", xpwid)
-        SqlParameterAnfuegen("@rechte", xDokumentenRechte)
-        ' MAX(id) returns NULL when no 'A' record exists. That is read here as 0.
-        If Len(cmd.ExecuteScalar.ToString) = 0 Then
-            maxid = 0
-        Else
-            maxid = cmd.ExecuteScalar
-        End If
-        cmd.Parameters.Clear()
-        con.Close()
+        Try
+            cmd.Parameters.Clear()
+            cmd.CommandText = "select MAX(id) from tbldokrechtep where spalte2 = @pwid and ablage = 'nein' and spalte1 = @rechte and spalte8 = 'A'"
+            SqlParameterAnfuegen("@pwid", xpwid)
+            SqlParameterAnfuegen("@rechte", xDokumentenRechte)
+            ' MAX(id) returns NULL when no 'A' record exists. That is read here as 0.
+            If Len(cmd.ExecuteScalar.ToString) = 0 Then
+                maxid = 0
+            Else
+                maxid = cmd.ExecuteScalar
+            End If
+        Finally
+            cmd.Parameters.Clear()
+            con.Close()
+        End Try
 
         ' Without an 'A' record every row except the first is hidden.
         If maxid = 0 Then
@@ -355,6 +359,7 @@ Partial Public Class frmmivinia
                 End While
                 reader.Close()
             Catch ex As Exception
+                If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
                 ' An error is reported for this row only, and the loop goes on with the next row.
                 MsgBox(ex.Message)
             End Try
