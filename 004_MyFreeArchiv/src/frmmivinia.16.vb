@@ -21,7 +21,7 @@ Partial Public Class frmmivinia
         Dim xFilehi As String
         Dim fi As IO.FileInfo
         Dim xlastwritedatum As Date
-        Dim lllängeerg As Int32
+        Dim lllängeerg As Int64
         Dim lllänge As String
 
         ' Both temp folders are emptied on every drop. Any failure is swallowed, and the deletion
@@ -46,6 +46,7 @@ Partial Public Class frmmivinia
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             For Each file As String In e.Data.GetData(DataFormats.FileDrop)
+                If IO.Directory.Exists(file) Then Continue For
 
                 i = Me.DGVForm1.Rows.Add()
                 ' The path is kept with "\" separators, which the code splits on (Mono hands in "/").
@@ -79,9 +80,9 @@ Partial Public Class frmmivinia
                         lllänge = CStr(lllängeerg) & " Byte"
                     Case 1024 To 1048575
                         lllänge = Format(lllängeerg / 1024, "###0.00") & " KB"
-                    Case 1048576 To 1043741824
+                    Case 1048576 To 1073741823
                         lllänge = Format(lllängeerg / 1048576, "###0.00") & " MB"
-                    Case Is > 1043741824
+                    Case Is >= 1073741824
                         lllänge = Format(lllängeerg / 1073741824, "###0.00") & " GB"
                 End Select
 
@@ -108,7 +109,7 @@ Partial Public Class frmmivinia
                 Worte = Split(xFilehi, ".")
                 xFilehi = Nothing
 
-                If Worte.Length = 2 Then
+                If Worte.Length <= 2 Then
                     xFilehi += Worte(0)
                 Else
                     For half = 0 To Worte.Length - 2
@@ -255,8 +256,8 @@ Partial Public Class frmmivinia
 
         Dim anzahl1 As Integer
 
-        ' Each row gets its own open/update/close. A failed update only shows the error and SQL,
-        ' and the log entry is still written.
+        ' Each row gets its own open/update/close. A failed update shows the error and SQL,
+        ' and no log entry is written for that row.
         For Each iRow As Object In Me.DGVForm1.SelectedRows
             con.Open()
             Try
@@ -282,6 +283,8 @@ Partial Public Class frmmivinia
             Catch ex As Exception
                 MsgBox(ex.Message)
                 MsgBox(xCommandText)
+                con.Close()
+                Continue For
             Finally
                 cmd.Parameters.Clear()
             End Try

@@ -189,6 +189,16 @@ Public Class ArchivTests
             Finally
                 f.Close()
             End Try
+            ' A file without an extension keeps its whole name.
+            f = Oeffnen("4715")
+            Try
+                Bearbeiten(f, "Eingang")
+                Fallenlassen(f, Datei(daten, "Notiz", 40))
+                Taste(f, Keys.F1)
+                Assert.Equal("NOTIZ", daten.Sql("select trim(spalte9) from tbldokumente where spalte1001 = '4715'"))
+            Finally
+                f.Close()
+            End Try
             Assert.Empty(m.Texte)
         End Using
     End Sub
