@@ -89,6 +89,7 @@ Partial Public Class frmmivinia
                 Else
                     ' Dokument aktualisieren in der Datenbank
                     con.Open()
+                    Dim geaendert As Boolean = False
                     Try
                         xCommandText = "update tbldokumente set spalte16 = @spalte16"
                         xCommandText += ", spalte24 = @spalte24, "
@@ -107,6 +108,7 @@ Partial Public Class frmmivinia
                         cmd.Parameters.AddWithValue("@id", zeilen.Cells("txtbildid1").Value)
                         Dim n As Integer
                         n = cmd.ExecuteNonQuery
+                        geaendert = True
                     Catch ex As Exception
                         MsgBox(ex.Message)
                         MsgBox(xCommandText)
@@ -114,9 +116,11 @@ Partial Public Class frmmivinia
                     cmd.Parameters.Clear()
                     con.Close()
                     ' The log entry has the form "Geändert DMS__<folder>__<id>__<path>", one per
-                    ' row that was not flagged.
-                    xPosLoesch = "Geändert DMS__" & zeilen.Cells("tblordnerstruktur1").Value.ToString & "__" & zeilen.Cells("txtbildid1").Value.ToString & "__" & zeilen.Cells("txtbildpfad1").Value.ToString
-                    LogfilePos()
+                    ' row that was not flagged and whose update ran without error.
+                    If geaendert Then
+                        xPosLoesch = "Geändert DMS__" & zeilen.Cells("tblordnerstruktur1").Value.ToString & "__" & zeilen.Cells("txtbildid1").Value.ToString & "__" & zeilen.Cells("txtbildpfad1").Value.ToString
+                        LogfilePos()
+                    End If
                 End If
             Next
             ' Anzahl aller Dokumente ermitteln
