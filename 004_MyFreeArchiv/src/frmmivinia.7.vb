@@ -39,28 +39,36 @@ Partial Public Class frmmivinia
         xDokumenteAnzahl = 0
 
         con.Open()
+        Try
 
-        ' cmd is reused for the count and the select, so its parameters are cleared before each
-        ' build to avoid stale @id or @gruppe values.
-        cmd.Parameters.Clear()
-        cmd.CommandText = "select count(*) from tbldokumente where ablage = 'nein' and spalte7 = '1' "
+            ' cmd is reused for the count and the select, so its parameters are cleared before each
+            ' build to avoid stale @id or @gruppe values.
+            cmd.Parameters.Clear()
+            cmd.CommandText = "select count(*) from tbldokumente where ablage = 'nein' and spalte7 = '1' "
 
-        ' The ID and group columns depend on xcbsqlid: "1" uses spalte30 and spalte40, "2" uses
-        ' spalte33 and spalte38. Any other value adds no ID or group condition.
-        Select Case Module1.xcbsqlid
-            Case Is = "1"
-                cmd.CommandText = cmd.CommandText & " and spalte30 = @id and spalte40 = @gruppe"
-                cmd.Parameters.AddWithValue("@id", Me.txtID.Text)
-                cmd.Parameters.AddWithValue("@gruppe", einfeldgruppe)
-            Case Is = "2"
-                cmd.CommandText = cmd.CommandText & " and spalte33 = @id and spalte38 = @gruppe"
-                cmd.Parameters.AddWithValue("@id", Me.txtID.Text)
-                cmd.Parameters.AddWithValue("@gruppe", einfeldgruppe)
-        End Select
+            ' The ID and group columns depend on xcbsqlid: "1" uses spalte30 and spalte40, "2" uses
+            ' spalte33 and spalte38. Any other value adds no ID or group condition.
+            Select Case Module1.xcbsqlid
+                Case Is = "1"
+                    cmd.CommandText = cmd.CommandText & " and spalte30 = @id and spalte40 = @gruppe"
+                    cmd.Parameters.AddWithValue("@id", Me.txtID.Text)
+                    cmd.Parameters.AddWithValue("@gruppe", einfeldgruppe)
+                Case Is = "2"
+                    cmd.CommandText = cmd.CommandText & " and spalte33 = @id and spalte38 = @gruppe"
+                    cmd.Parameters.AddWithValue("@id", Me.txtID.Text)
+                    cmd.Parameters.AddWithValue("@gruppe", einfeldgruppe)
+            End Select
 
-        ' Assigning to an Integer relies on implicit conversion of the scalar count.
-        anzahl1 = cmd.ExecuteScalar
-        cmd.Parameters.Clear()
+            ' Assigning to an Integer relies on implicit conversion of the scalar count.
+            anzahl1 = cmd.ExecuteScalar
+            cmd.Parameters.Clear()
+        Catch ex As Exception
+            MsgBox("Beim Verbinden mit der Datenbank trat ein Fehler auf", MsgBoxStyle.Critical, xProduktName)
+            MsgBox(ex.Message)
+        Finally
+            cmd.Parameters.Clear()
+            con.Close()
+        End Try
 
         If anzahl1 > 0 Then
             xDokumenteAnzahl = anzahl1
@@ -114,14 +122,22 @@ Partial Public Class frmmivinia
                     i = DGVForm1.Rows.Add()
                     With DGVForm1
 
-                        ' These five fields are read without a DBNull check. A NULL here makes the
+                        ' The id field is read without a DBNull check. A NULL there makes the
                         ' string conversion throw, the Catch reports it, and the rows added so far
                         ' stay in the grid.
                         .Rows(i).Cells("txtbildid1").Value = RTrim(reader("id"))
-                        .Rows(i).Cells("txtbildpfad1").Value = RTrim(reader("spalte2"))
-                        .Rows(i).Cells("txtartid1").Value = RTrim(reader("spalte1"))
-                        .Rows(i).Cells("tpos1").Value = RTrim(reader("spalte3"))
-                        .Rows(i).Cells("bildbesch1").Value = RTrim(reader("spalte4"))
+                        If IsDBNull(reader("spalte2")) = False Then
+                            .Rows(i).Cells("txtbildpfad1").Value = RTrim(reader("spalte2"))
+                        End If
+                        If IsDBNull(reader("spalte1")) = False Then
+                            .Rows(i).Cells("txtartid1").Value = RTrim(reader("spalte1"))
+                        End If
+                        If IsDBNull(reader("spalte3")) = False Then
+                            .Rows(i).Cells("tpos1").Value = RTrim(reader("spalte3"))
+                        End If
+                        If IsDBNull(reader("spalte4")) = False Then
+                            .Rows(i).Cells("bildbesch1").Value = RTrim(reader("spalte4"))
+                        End If
                         If IsDBNull(reader("spalte6")) = False Then
                             .Rows(i).Cells("tlastwritedatum1").Value = RTrim(reader("spalte6"))
                         End If
@@ -248,6 +264,9 @@ Partial Public Class frmmivinia
             MsgBox(ex.Message)
         Finally
 
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
+                reader.Close()
+            End If
             cmd.Parameters.Clear()
             con.Close()
 
@@ -308,10 +327,18 @@ wietergehtauchnicht:
                     With DGVForm1
 
                         .Rows(i).Cells("txtbildid1").Value = RTrim(reader("id"))
-                        .Rows(i).Cells("txtbildpfad1").Value = RTrim(reader("spalte2"))
-                        .Rows(i).Cells("txtartid1").Value = RTrim(reader("spalte1"))
-                        .Rows(i).Cells("tpos1").Value = RTrim(reader("spalte3"))
-                        .Rows(i).Cells("bildbesch1").Value = RTrim(reader("spalte4"))
+                        If IsDBNull(reader("spalte2")) = False Then
+                            .Rows(i).Cells("txtbildpfad1").Value = RTrim(reader("spalte2"))
+                        End If
+                        If IsDBNull(reader("spalte1")) = False Then
+                            .Rows(i).Cells("txtartid1").Value = RTrim(reader("spalte1"))
+                        End If
+                        If IsDBNull(reader("spalte3")) = False Then
+                            .Rows(i).Cells("tpos1").Value = RTrim(reader("spalte3"))
+                        End If
+                        If IsDBNull(reader("spalte4")) = False Then
+                            .Rows(i).Cells("bildbesch1").Value = RTrim(reader("spalte4"))
+                        End If
                         If IsDBNull(reader("spalte6")) = False Then
                             .Rows(i).Cells("tlastwritedatum1").Value = RTrim(reader("spalte6"))
                         End If
