@@ -23,8 +23,8 @@ Partial Public Class frmmivinia
         DGVForm1.Visible = False
         Dim nEnd As Integer
         Me.Cursor = Cursors.WaitCursor
-        con.Open()
         Try
+            con.Open()
             xCmdCommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1'"
             xCmdCommandText += " and spalte22 like @oid"
             xCmdCommandText += " and spalte16 = @treeviewname"
@@ -124,6 +124,9 @@ Partial Public Class frmmivinia
             ' The shared command keeps its parameters otherwise, and the next caller's query would
             ' carry @oid and @treeviewname.
             cmd.Parameters.Clear()
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then
+                reader.Close()
+            End If
             con.Close()
         End Try
         ' Runs after the Finally block, so the count also reflects a partial or failed load.
