@@ -766,11 +766,11 @@ Public Class frmordnerstrukturneuTV
         xdbpathpruefORG = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\MyFreeArchiv\User", "LaufwerkServerFBORG", Nothing))
         xdbpathpruef = xdbpathpruefORG
         _DataFile = System.IO.Path.GetFullPath(xdbpathpruef + "\StandardMenue.txt")
-        ' The order matters. The menu text from the database overwrites the file first, and the
+        ' The order matters. The menu text from the database, when one was read, overwrites the file first, and the
         ' tree is built from that file. ImportMenue then reads the same file into the grid, and
         ' VerschachtelungMenue matches grid rows to the split tree.
         Call DatenlesenStandardMenue()
-        Call DateiAufbauenMenueStandardOLD()
+        If Len(txtstdmenue.Text) > 0 Then Call DateiAufbauenMenueStandardOLD()
         If xtreewoher = "1" Then
             SplitContainer8.Panel1.Show()
             SplitContainer8.Panel2.Hide()
@@ -1049,8 +1049,8 @@ ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
     Private Sub cmdspeichern_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdspeichern.Click
         Dim xlen As Integer
         xlen = Len(txtneuerregister.Text)
-        If txtneuerregister.Text Like "*\*" Then
-            MsgBox("Keine Trennzeichen erlaubt \ !", MsgBoxStyle.Information, xProduktName)
+        If txtfunktion.Text <> "3" AndAlso txtneuerregister.Text Like "*[\,#]*" Then
+            MsgBox("Keine Trennzeichen erlaubt \ , # !", MsgBoxStyle.Information, xProduktName)
         Else
             If MessageBox.Show("Speichern ?", xProduktName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
             Dim xEinfügepos As Integer
@@ -1061,7 +1061,10 @@ ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
             ' When checked, the new entry is a child of the selected one, placed directly after it
             ' and one level deeper. Example: selected row 4 at level 1 gives a new row 5 at level
             ' 2.
-            If cbebene.Checked = True Then
+            If txtfunktion.Text = "3" Then
+                ' In delete mode the selected leaf row is removed.
+                DGVForm3.Rows.RemoveAt(CInt(txtcell.Text))
+            ElseIf cbebene.Checked = True Then
                 ' Hier wird ein neuer Ast ins Menü angelegt.
                 DGVForm3.Rows.Insert(xEinfügepos, 1)
                 DGVForm3.CurrentCell = DGVForm3(0, xEinfügepos)
@@ -1080,11 +1083,11 @@ ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
                 xuntereEbene1 = CInt(DGVForm3.CurrentRow.Cells(1).Value)
                 MsgBox(xuntereEbene1)
                 ' Otherwise the new entry is a sibling. It is inserted before the first later row
-                ' at the same level as the selected entry, which is behind that entry's own
+                ' at the same or a shallower level than the selected entry, which is behind that entry's own
                 ' subtree. With no such row the loop ends without inserting anything.
                 For X1 = CInt(txtcell.Text) + 1 To DGVForm3.Rows.Count - 1
 
-                    If CInt(DGVForm3.Rows(X1).Cells(1).Value) = xuntereEbene1 Then
+                    If CInt(DGVForm3.Rows(X1).Cells(1).Value) <= xuntereEbene1 Then
                         ' hier einsetzen 
                         DGVForm3.Rows.Insert(X1, 1)
                         DGVForm3.CurrentCell = DGVForm3(0, X1)

@@ -437,11 +437,20 @@ Public Class ArchivTests
                 Dim neu As TreeNode = Alle(register.TreeView1.Nodes).First(Function(n) n.Text = "Mahnungen")
                 Assert.Equal("Kunden", neu.Parent.Text)
                 Assert.Equal("27", neu.Tag)
+                m.Antworten.Enqueue(DialogResult.Yes)
+                register.btnloereg.PerformClick()
+                register.cmdändern.PerformClick()
+                register.TreeView1.SelectedNode = neu
+                register.cmdspeichern.PerformClick()
+                Assert.True(register.IsDisposed)
+                register = New frmordnerstrukturneuTV()
+                register.Show()
+                Assert.DoesNotContain("Mahnungen", Alle(register.TreeView1.Nodes).Select(Function(n) n.Text))
             Finally
                 register.Close()
                 daten.Aktenplan(menue)
             End Try
-            Assert.Equal({"Speichern ?"}, m.Texte)
+            Assert.Equal({"Speichern ?", "Speichern ?"}, m.Texte)
         End Using
     End Sub
 
