@@ -74,7 +74,7 @@ Public Class frmseldokuart
             con.Open()
 
 
-            For i = 0 To xanzahlfelddokuart
+            For i = 0 To xanzahlfelddokuart - 1
                 With DGVForm1
                     cmd.CommandText = "select * from tblwertemengen where spalte6 = '" & Replace(.Columns(i + 1).Name, "'", "''") & "'"
                     reader = cmd.ExecuteReader
@@ -327,7 +327,7 @@ Public Class frmseldokuart
                         If IsDate(von) Then
                             sqldb.Text += " and " & xcspalte & " between '" & von & "'"
                         Else
-                            sqldb.Text += " and " & xcspalte & " >= " & von
+                            sqldb.Text += " and " & xcspalte & " >= " & CDec(von).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         End If
                     Else
                         sqldb.Text += " and " & xcspalte & " >= '" & Replace(von, "'", "''") & "'"
@@ -336,7 +336,7 @@ Public Class frmseldokuart
                         If IsDate(bis) Then
                             sqldb.Text += " and '" & bis & "'"
                         Else
-                            sqldb.Text += " and " & xcspalte & " <= " & bis
+                            sqldb.Text += " and " & xcspalte & " <= " & CDec(bis).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         End If
                     Else
                         sqldb.Text += " and " & xcspalte & " <= '" & Replace(bis, "'", "''") & "'"
@@ -346,7 +346,7 @@ Public Class frmseldokuart
                         If IsDate(von) Then
                             sqldb.Text += " and " & xcspalte & " = '" & von & "'"
                         Else
-                            sqldb.Text += " and " & xcspalte & " = " & von
+                            sqldb.Text += " and " & xcspalte & " = " & CDec(von).ToString(System.Globalization.CultureInfo.InvariantCulture)
                         End If
                     Else
                         sqldb.Text += " and " & xcspalte & " like '" & Replace(von, "'", "''") & "'"
