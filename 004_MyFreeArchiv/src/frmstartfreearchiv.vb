@@ -89,27 +89,28 @@ Public Class frmstartfreearchiv
         DateiINI = xdbpathpruef & "RegestryEintrag.ini" ' Dateiname der Rohdaten
 
         Try
-            Dim RegestryIni As System.IO.StreamReader = New System.IO.StreamReader(DateiINI, System.Text.Encoding.Default) ' Rohdatendatei Stream dieser wird nur gelesen
-            Dim SatzRegestryIni As String = String.Empty ' Satzbuffer mit dem der Inhalt gelesen wird
-            Dim MyFreeArchivEANZeile As DataRow = Nothing
+            Using RegestryIni As System.IO.StreamReader = New System.IO.StreamReader(DateiINI, System.Text.Encoding.Default) ' Rohdatendatei Stream dieser wird nur gelesen
+                Dim SatzRegestryIni As String = String.Empty ' Satzbuffer mit dem der Inhalt gelesen wird
+                Dim MyFreeArchivEANZeile As DataRow = Nothing
 
-            'REm Datei zeilenweise lesen, bis Ende der Datei
-            Dim xzeile As Integer = 0
-            While Not RegestryIni.EndOfStream
-                ' Zeile einlesen
-                SatzRegestryIni = RegestryIni.ReadLine()
-                Dim splittstringartikel As String() = SatzRegestryIni.Split("|"c)
-                xzeile = xzeile + 1
-                Select Case splittstringartikel(0)
-                    Case "LAUFWERKSERVERFB"
-                        xLAUFWERKSERVERFB = splittstringartikel(1)
-                    Case "LAUFWERKSERVERFBORG"
-                        xLAUFWERKSERVERFBORG = splittstringartikel(1)
-                    Case Else
-                End Select
-            End While
-            ' Datei schließen
-            RegestryIni.Close()
+                'REm Datei zeilenweise lesen, bis Ende der Datei
+                Dim xzeile As Integer = 0
+                While Not RegestryIni.EndOfStream
+                    ' Zeile einlesen
+                    SatzRegestryIni = RegestryIni.ReadLine()
+                    Dim splittstringartikel As String() = SatzRegestryIni.Split("|"c)
+                    xzeile = xzeile + 1
+                    Select Case splittstringartikel(0)
+                        Case "LAUFWERKSERVERFB"
+                            xLAUFWERKSERVERFB = splittstringartikel(1)
+                        Case "LAUFWERKSERVERFBORG"
+                            xLAUFWERKSERVERFBORG = splittstringartikel(1)
+                        Case Else
+                    End Select
+                End While
+                ' Datei schließen
+                RegestryIni.Close()
+            End Using
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
