@@ -178,7 +178,7 @@ Public Class frmwertemenge
             con.Open()
 
             cmd.CommandText = "insert into tbllog(id,benutzerid, benutzer, datum, funktion, barbid)" & _
-                "values (" & xnewidlog & ", '" & xpwid & "', '" & xbenutzer & "', '" & Date.Now() & "', '" & SqlText(Me.Text) & "', '" & SqlText(xbarbid) & "')"
+                "values (" & xnewidlog & ", '" & xpwid & "', '" & SqlText(xbenutzer) & "', '" & Date.Now() & "', '" & SqlText(Me.Text) & "', '" & SqlText(xbarbid) & "')"
             Dim x22 As Integer
             x22 = cmd.ExecuteNonQuery
 
@@ -525,7 +525,7 @@ Public Class frmwertemenge
             If ysuchen.Text = vbNullString Then
                 xstring = xstring & " and UPPER(spalte1) like '%'"
             Else
-                xstring = xstring & " and UPPER(spalte1) like '" & SqlText(ysuchen.Text.ToUpper) & "'"
+                xstring = xstring & " and UPPER(spalte1) like '%" & SqlText(ysuchen.Text.ToUpper) & "%'"
             End If
             xstring = xstring & " and spalte5 = " & feldeigenschaftengruppe.Text
             cmd.CommandText = xstring
@@ -587,12 +587,17 @@ Public Class frmwertemenge
 
         End If
 
+        xfehler = "N"
         Select Case txtModus.Text
             Case Is = "B"
                 Bearbeiten()
             Case Is = "N"
                 Einfügen()
         End Select
+        If xfehler = "J" Then
+            xfehler = "N"
+            Exit Sub
+        End If
 
         ' After saving, the order is: log, clear, read-only, reload, then rights. Berechtigung
         ' must follow Maskeleeren because clearing empties txtmrechte.
@@ -636,13 +641,14 @@ Public Class frmwertemenge
             ' connection.
             letzteIDermitteln()
             xCmdCommandText += xnewid & "', '"
-            xCmdCommandText += "nein', '" & Date.Now() & "', '" & xbenutzer & "')"
+            xCmdCommandText += "nein', '" & Date.Now() & "', '" & SqlText(xbenutzer) & "')"
             cmd.CommandText = xCmdCommandText
             Dim x22 As Integer = cmd.ExecuteNonQuery
             If x22 > 0 Then MsgBox("Der Wertemengenstammsatz " & txtspalte1.Text & " wurde angelegt.", MsgBoxStyle.Information, "Information")
 
         Catch ex As Exception
             con.Close()
+            xfehler = "J"
             MsgBox(ex.Message & "..................E")
         Finally
             con.Close()
@@ -674,12 +680,13 @@ Public Class frmwertemenge
             End If
             xCmdCommandText += "', ablage = '" & "nein"
             xCmdCommandText += "', aender = '" & Date.Now()
-            xCmdCommandText += "', aendername = '" & xbenutzer
+            xCmdCommandText += "', aendername = '" & SqlText(xbenutzer)
             xCmdCommandText += "' where ID = @id"
             cmd.CommandText = xCmdCommandText
             IdParameterSetzen(txtID.Text)
             x22 = cmd.ExecuteNonQuery
         Catch ex As Exception
+            xfehler = "J"
             MsgBox(ex.Message)
         Finally
             cmd.Parameters.Clear()
@@ -877,8 +884,10 @@ Public Class frmwertemenge
             If MessageBox.Show(xMaskenName + " Maske schließen?", xProduktName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then e.Cancel = True
         End If
         ' Resets the shared xMid so the next open lists all records again.
-        xMid = 0
-        xMaskenName = ""
+        If Not e.Cancel Then
+            xMid = 0
+            xMaskenName = ""
+        End If
     End Sub
     Private Sub frmwertemenge_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The group is handed over by a global, which is reset so each caller must set it again

@@ -702,6 +702,9 @@ Public Class VerwaltungTests
                 f.ComboBox4Laden()
                 f.ComboBox4.SelectedIndex = f.ComboBox4.Items.IndexOf("Testnummer")
                 f.cmdspeichern.PerformClick()
+                f.ysuchen.Text = "ahlung"
+                Assert.Equal({"902"}, f.DGVForm1.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value).Trim()).ToArray())
+                f.ysuchen.Text = ""
                 ZeileKlicken(f, f.DGVForm1, "902")
                 f.cmdändern.PerformClick()
                 f.txtspalte4.Text = "Bar|Karte|Rechnung|"
