@@ -1181,6 +1181,7 @@ Public Class frmzuordnungdokumente
         '----------------------------------------------------------
 
         xzähler = CInt(txtugru.Text)
+        xfehler = "N"
 
         Try
             con.Open()
@@ -1207,6 +1208,7 @@ Public Class frmzuordnungdokumente
 
 
         Catch ex As Exception
+            xfehler = "J"
             MsgBox("Beim Verbinden mit der Datenbank trat ein Fehler auf", MsgBoxStyle.Critical, xProduktName)
             MsgBox(ex.Message)
         Finally
@@ -1423,6 +1425,7 @@ Public Class frmzuordnungdokumente
         If txtModus.Text = "N" Or txtModus.Text = "B" Then
             If MessageBox.Show(xMaskenName & " Maske schließen?", xProduktName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                 e.Cancel = True
+                Exit Sub
             End If
         End If
 
@@ -1465,6 +1468,9 @@ Public Class frmzuordnungdokumente
 
     Private Sub cmdspeichern_Click(sender As Object, e As EventArgs) Handles cmdspeichern.Click
         zuordnungbearbeiten()
+        If xfehler = "J" Then
+            Exit Sub
+        End If
         ' Set after the write and before Close, so FormClosing sees "S" and skips clearing the
         ' shared values.
         xStatusMaskeDokumentenzuordnung = "S"
