@@ -1315,8 +1315,9 @@ Public Class frmstandardMenue
 
         ' \ is the TreeView path separator. AfterSelect takes the name as the last part of
         ' FullPath, so a name containing \ would come back cut.
-        If txtneuerregister.Text Like "*\*" Then
-            MsgBox("Keine Trennzeichen erlaubt \ !", MsgBoxStyle.Information, xProduktName)
+        ' , and # separate the fields of a line in the menu file and a node's name from its key.
+        If txtneuerregister.Text Like "*[\,#]*" Then
+            MsgBox("Keine Trennzeichen erlaubt \ , # !", MsgBoxStyle.Information, xProduktName)
             Exit Sub
         Else
             If MessageBox.Show("Speichern ?", xProduktName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -1433,8 +1434,8 @@ Public Class frmstandardMenue
         xstring = Len(txtneuerregister.Text)
         Dim Neu As TreeNode
         ' Same separator rule as Button12_Click.
-        If txtneuerregister.Text Like "*\*" Then
-            MsgBox("Keine Trennzeichen erlaubt \ !", MsgBoxStyle.Information, xProduktName)
+        If txtneuerregister.Text Like "*[\,#]*" Then
+            MsgBox("Keine Trennzeichen erlaubt \ , # !", MsgBoxStyle.Information, xProduktName)
             Exit Sub
         Else
 
@@ -1518,8 +1519,8 @@ Public Class frmstandardMenue
         txtneuerregister.Focus()
         Dim xstring As Integer
         xstring = Len(txtneuerregister.Text)
-        If txtneuerregister.Text Like "*\*" Then
-            MsgBox("Keine Trennzeichen erlaubt \ !", MsgBoxStyle.Information, xProduktName)
+        If txtneuerregister.Text Like "*[\,#]*" Then
+            MsgBox("Keine Trennzeichen erlaubt \ , # !", MsgBoxStyle.Information, xProduktName)
             Exit Sub
         End If
 

@@ -110,11 +110,13 @@ Public Class VerwaltungTests
                 Bearbeiten(f)
                 f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
                 f.btn_insert.PerformClick()
+                f.txtneuerregister.Text = "Gutschriften, Boni"
+                f.btn_insert.PerformClick()
                 f.txtneuerregister.Text = "Gutschriften"
                 m.Antworten.Enqueue(DialogResult.Yes)
                 f.btn_insert.PerformClick()
                 f.cmdspeichern.PerformClick()
-                Assert.Equal({"Speichern ?"}, m.Texte)
+                Assert.Equal({"Keine Trennzeichen erlaubt \ , # !", "Speichern ?"}, m.Texte)
             End Using
             Assert.Equal(String.Join(vbCrLf, {"Aktenplan,0,1,0,-1,", "Verkauf,1,2,0,0,", "Rechnungen,2,3,0,0,0,", "Angebote,2,4,0,0,1,",
                 "Gutschriften,2,7,0,0,2,", "Einkauf,1,5,0,1,", "Bestellungen,2,6,0,1,0,", ""}), Wert("select spalte3 from tblstandardmenue where ablage = 'nein'") & vbCrLf)
