@@ -91,6 +91,7 @@ Partial Public Class frmdokumentenart
         If Me.WindowState = FormWindowState.Maximized Then
             RegistryKey.SetValue("frmgenerell13", xmyKey) 'Standardswert
         End If
+        RegistryKey.Close()
     End Sub
 
 

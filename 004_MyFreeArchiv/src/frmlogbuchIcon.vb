@@ -407,6 +407,7 @@ Public Class frmlogbuchIcon
         If Me.WindowState = FormWindowState.Maximized Then
             key.SetValue("frmgenerell13", xSplitterDistance)
         End If
+        key.Close()
     End Sub
 
 #End Region

@@ -341,6 +341,7 @@ Partial Public Class frmmivinia
         ' Written only while maximized. Index 1 is a placeholder, and the reader uses only indices
         ' 0 and 2.
         If WindowState = FormWindowState.Maximized Then key3.SetValue("frmgenerell13", mysplitterdistance)
+        key3.Close()
 
 
     End Sub

@@ -419,6 +419,7 @@ Public Class frmuserIcon
         If Me.WindowState = FormWindowState.Maximized Then
             regWert.SetValue("frmgenerell13", mydatakennung)
         End If
+        regWert.Close()
     End Sub
     Private Sub btnrueckwaerts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnrueckwaerts.Click
         Rueckwaerts()
