@@ -219,7 +219,7 @@ Partial Public Class frmimportsynchro
                             '  ''  lastwritedatum und länge
                             Dim readFileInfo As New System.IO.FileInfo(ArchiveGrid.CurrentRow.Cells("txtbildpfad1").Value)
                             Dim xlastedit As Date = readFileInfo.LastWriteTime
-                            Dim klength As Integer = readFileInfo.Length
+                            Dim klength As Long = readFileInfo.Length
                             Dim xlength As String
                             ' For example, 1536 bytes gives 1.50 KB and 5242880 gives 5.00 MB. The
                             ' decimal separator follows the current culture.
