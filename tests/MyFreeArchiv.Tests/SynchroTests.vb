@@ -5,7 +5,7 @@ Imports MyFreeArchivDLL.MyFreeArchivDLLFunktion
 Imports Synchro = MyFreeArchivSynchro
 
 ''' <summary>
-''' MyFreeArchivSynchro (PLAN Y1 to Y3): .jpl import through Timer1 and Button6, PDF to .jpl
+''' MyFreeArchivSynchro: .jpl import through Timer1 and Button6, PDF to .jpl
 ''' through Timer3 and Button2 (pdftotext64.exe of the install folder), the watchdog Timer2.
 ''' </summary>
 Public Class SynchroTests
