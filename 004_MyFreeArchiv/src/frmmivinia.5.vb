@@ -158,7 +158,7 @@ Partial Public Class frmmivinia
                 ' Both sides are upper-cased, so the match ignores case. The text is wrapped in %,
                 ' so it can match anywhere in spalte19. For example, o'k becomes '%O''K%'. A % or
                 ' _ typed into the search still acts as a wildcard.
-                cmd.CommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1' and UPPER(spalte19) like '%" & xsearchfile.ToUpper.Replace("'", "''") & "%' ORDER BY spalte9 ASC"
+                cmd.CommandText = "select * from tbldokumente where ablage = 'nein' and spalte7 = '1' and UPPER(spalte19) like '%" & xnewfilesearch.ToUpper.Replace("'", "''") & "%' ORDER BY spalte9 ASC"
             End If
             reader = cmd.ExecuteReader
             Me.DGVFormDokumente.Rows.Clear()
