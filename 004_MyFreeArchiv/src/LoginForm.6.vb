@@ -21,19 +21,19 @@ Partial Public Class LoginForm
             If System.IO.File.Exists(xdir) Then
 
                 Try
-                    ' This removes only the rows whose spalte5 is '2' before the file is read, so
+                    str = System.IO.File.ReadAllLines(xdir, System.Text.Encoding.Default)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
+                Try
+                    ' This removes only the rows whose spalte5 is '2' once the file is read, so
                     ' the import replaces that group rather than appending to it.
                     cmd.CommandText = "delete from tblwertemengen where spalte5 = '2'"
                     x = cmd.ExecuteNonQuery
                 Catch ex As Exception
                     MsgBox(ex.Message)
 
-                End Try
-                Try
-                    str = System.IO.File.ReadAllLines(xdir, System.Text.Encoding.Default)
-                Catch ex As Exception
-                    MsgBox(ex.Message)
-                    Exit Sub
                 End Try
 
                 ' The first line is treated as a header and never imported. For example, a file of
@@ -141,18 +141,18 @@ Partial Public Class LoginForm
 
 
                 Try
-                    ' This empties the whole table, not just one group.
+                    str = System.IO.File.ReadAllLines(xdir, System.Text.Encoding.Default)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    Exit Sub
+                End Try
+                Try
+                    ' This empties the whole table, not just one group, once the file is read.
                     cmd.CommandText = "delete from tblcbgruppe "
                     x = cmd.ExecuteNonQuery
                 Catch ex As Exception
                     MsgBox(ex.Message)
 
-                End Try
-                Try
-                    str = System.IO.File.ReadAllLines(xdir, System.Text.Encoding.Default)
-                Catch ex As Exception
-                    MsgBox(ex.Message)
-                    Exit Sub
                 End Try
 
                 Length = str.GetLength(0)

@@ -92,6 +92,26 @@ Public Class LoginTests
         End Try
     End Sub
 
+    ''' <summary>A CBGruppe.csv that another program holds open keeps the stored groups.</summary>
+    <Fact>
+    Public Sub GesperrteCsvLaesstDieGruppenStehen()
+        Dim f = Anmeldemaske()
+        Dim csv As String = Path.Combine(umgebung.Ordner, "CBGruppe.csv")
+        File.WriteAllLines(csv, {"s1;s2;s3;s4;s5;ablage", "Lieferakte;LIEFERANT;1;J;spalte30;nein"})
+        umgebung.Sql("insert into tblcbgruppe (id, spalte1, spalte2, ablage) values (990, 'Kundenakte', 'KUNDE', 'nein')")
+        Dim vorher As Integer = CInt(umgebung.Sql("select count(*) from tblcbgruppe"))
+        Try
+            Using gesperrt As New FileStream(csv, FileMode.Open, FileAccess.ReadWrite, FileShare.None), m As New Meldungen()
+                f.UpdateFelderCBGRUPPE()
+                Assert.Single(m.Texte)
+            End Using
+            Assert.Equal(vorher, CInt(umgebung.Sql("select count(*) from tblcbgruppe")))
+        Finally
+            File.Delete(csv)
+            Schliessen(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DemoWirdAngemeldet()
         ' As on the first login: no user in the registry yet.
