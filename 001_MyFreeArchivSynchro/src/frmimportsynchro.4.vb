@@ -494,11 +494,13 @@ Schleife:       'dateieinlesen
                 File.Move(jplpathpdf & txtfilenurname.Text, jplpathdok & txtfilenurname.Text)
             End If
             Randomize()
-            ' Rnd is in [0, 1), so zufall is 1 to 999; WriteAllText replaces an existing file with
-            ' the same number.
-            Dim zufall As Integer = Int(999 * Rnd() + 1)
-
-            DateiJPL = jplpath & "Beleg" & zufall & ".jpl"
+            ' Rnd is in [0, 1), so zufall is 1 to 999; a number whose file still waits for import
+            ' is drawn again.
+            Dim zufall As Integer
+            Do
+                zufall = Int(999 * Rnd() + 1)
+                DateiJPL = jplpath & "Beleg" & zufall & ".jpl"
+            Loop While File.Exists(DateiJPL)
             DateiSchreibenJPL()
         End If
 

@@ -181,11 +181,13 @@ Partial Public Class frmimportsynchro
                     ArchiveGrid.CurrentRow.Cells("tldateilength1").Value = xdateigroesse
                     Dim x1 As String
                     ' The extension is the text after the last "." of the full path. For
-                    ' C:\in\a.b.pdf this is "pdf", and xFileArtNormal keeps its original case.
+                    ' C:\in\a.b.pdf this is "pdf", and xFileArtNormal keeps its original case. A
+                    ' file name without a dot has none.
                     Dim x3() As String = Split(ArchiveGrid.CurrentRow.Cells("txtbildpfad1").Value, ".")
                     Dim x4 As Integer
                     x4 = x3.Length - 1
                     x1 = x3(x4)
+                    If InStr(x1, "\") > 0 Then x1 = ""
                     xFileArtNormal = x1
                     x1 = x1.ToUpper
                     ArchiveGrid.CurrentRow.Cells("tlfileart1").Value = x1.ToUpper
@@ -198,7 +200,7 @@ Partial Public Class frmimportsynchro
                     ' "a".
                     Dim x11() As String = Split(x2, ".")
                     x2 = Nothing
-                    If x11.Length = 2 Then
+                    If x11.Length <= 2 Then
                         x2 = x2 & x11(0)
                     Else
                         For n = 0 To x11.Length - 2

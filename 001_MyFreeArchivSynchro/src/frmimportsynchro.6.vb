@@ -240,9 +240,10 @@ Partial Public Class frmimportsynchro
                             ' Dateiart und Dateiname
                             Dim xfileart As String
                             Dim partsart() As String = Split(ArchiveGrid.CurrentRow.Cells("txtbildpfad1").Value, ".")
-                            ' The extension is the text after the last dot. A path without a dot
-                            ' yields the whole path.
+                            ' The extension is the text after the last dot. A file name without a
+                            ' dot has none.
                             xfileart = partsart(partsart.Length - 1)
+                            If InStr(xfileart, "\") > 0 Then xfileart = ""
 
                             xFileArtNormal = xfileart
 
@@ -257,7 +258,7 @@ Partial Public Class frmimportsynchro
                             Dim xfilename1() As String = Split(xfilename, ".")
                             xfilename = Nothing
                             ' Only the last dot is dropped, so a.b.pdf becomes a.b.
-                            If xfilename1.Length = 2 Then
+                            If xfilename1.Length <= 2 Then
                                 xfilename += xfilename1(0)
                             Else
                                 For fx1 = 0 To xfilename1.Length - 2
@@ -637,9 +638,11 @@ naechste1:
                     Randomize()
                     Dim iTmp As Integer
                     ' Rnd is in [0,1), so iTmp is 1 to 999. For example, Rnd 0.5 gives Int(500.5)
-                    ' = 500.
-                    iTmp = Int((999 * Rnd()) + 1)
-                    DateiJPL = jplpath & "Beleg" & iTmp & ".jpl"
+                    ' = 500. A number whose file still waits for import is drawn again.
+                    Do
+                        iTmp = Int((999 * Rnd()) + 1)
+                        DateiJPL = jplpath & "Beleg" & iTmp & ".jpl"
+                    Loop While System.IO.File.Exists(DateiJPL)
                     DateiSchreibenJPL()
                 End If
 naechste3:

@@ -102,6 +102,35 @@ Public Class SynchroTests
         Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbldokumente where " & Schluessel & " = @p0", name)))
     End Sub
 
+    ''' <summary>An original without a file type is archived under its name.</summary>
+    <Theory>
+    <InlineData("Timer1_Tick")>
+    <InlineData("Button6_Click")>
+    Public Sub OriginalOhneDateitypWirdArchiviert(ByVal schritt As String)
+        Original("notiz")
+        JplSchreiben("Beleg6.jpl", "notiz", "N-" & schritt)
+
+        Ablauf(Sub(f) Handler(f, schritt))
+
+        Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbldokumente where spalte9 = 'NOTIZ' and " & Schluessel & " = @p0", "N-" & schritt)))
+    End Sub
+
+    ''' <summary>The .jpl of a PDF never replaces one that still waits for its import.</summary>
+    <Theory>
+    <InlineData("Timer3_Tick")>
+    <InlineData("Button2_Click")>
+    Public Sub PdfUeberschreibtKeineWartendeJpl(ByVal schritt As String)
+        For n As Integer = 1 To 999
+            If n <> 500 Then File.WriteAllText(Path.Combine(jpl, "Beleg" & n & ".jpl"), "wartet")
+        Next
+        PdfSchreiben("scan3.pdf", "@@JPLA@@", "dokuart=7|", Schluessel & "=R-11|", "@@JPLE")
+
+        Ablauf(Sub(f) Handler(f, schritt))
+
+        Assert.Equal(998, Directory.GetFiles(jpl, "Beleg*.jpl").Count(Function(d) File.ReadAllText(d) = "wartet"))
+        Assert.Contains(Schluessel & "=R-11", File.ReadAllText(Path.Combine(jpl, "Beleg500.jpl"), Encoding.Default))
+    End Sub
+
     <Fact>
     Public Sub PdfMitBlockWirdJpl()
         Dim pdf As String = PdfSchreiben("scan1.pdf", "Rechnung Nr. R-9", "@@JPLA@@", "dokuart=7|", "dokuorginal=" & Windowspfad(Path.Combine(jpldok, "scan1.pdf")) & "|", Schluessel & "=R-9|", "@@JPLE")
