@@ -526,6 +526,7 @@ Public Class frmstandardMenue
 
     End Sub
     Public Sub Datenlesen()
+        If DGVForm1.CurrentRow Is Nothing Then Exit Sub
         Dim xid As String = DGVForm1.CurrentRow.Cells(0).Value.ToString
         txtid.Text = xid
         ' In VB, comparing with Nothing is also true for an empty string.

@@ -175,6 +175,23 @@ Public Class VerwaltungTests
         End Try
     End Sub
 
+    ''' <summary>With no archived stand the "Gesperrt" list is empty, and zeigen shows nothing.</summary>
+    <Fact>
+    Public Sub AktenplanZeigenInLeererListe()
+        Dim f As New frmstandardMenue()
+        Try
+            Using m As New Meldungen()
+                f.Show()
+                f.ablage.Text = "Gesperrt"
+                f.cmdzeigen.PerformClick()
+                Assert.Empty(m.Texte)
+            End Using
+            Assert.Equal(0, f.DGVForm1.Rows.Count)
+        Finally
+            Schliessen(f)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The search (frmtree1mivinia) runs through the stored plan, also when another window left a
     ''' tree path in xruefind.
