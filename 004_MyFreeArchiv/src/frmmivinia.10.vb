@@ -44,55 +44,75 @@ Partial Public Class frmmivinia
                 Dim rowsAffected As Integer
                 xPosLoesch = Nothing
                 Try
-                    xCommandText += "update tbldokumente set spalte1 = '" & DGVForm1.Rows(anti2).Cells("txtartid1").Value
-                    xCommandText += "', spalte2 = '" & DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value & "', "
-                    xCommandText += "spalte3 = '" & DGVForm1.Rows(anti2).Cells("tpos1").Value & "', "
-                    xCommandText += "spalte4 = '" & DGVForm1.Rows(anti2).Cells("bildbesch1").Value
-                    xCommandText += "', spalte6 = '" & DGVForm1.Rows(anti2).Cells("tlastwritedatum1").Value
-                    xCommandText += "', spalte8 = '" & DGVForm1.Rows(anti2).Cells("tldateilength1").Value
-                    xCommandText += "', spalte9 = '" & DGVForm1.Rows(anti2).Cells("tlfilename1").Value
-                    xCommandText += "', spalte10 = '" & DGVForm1.Rows(anti2).Cells("tlfileart1").Value
-                    xCommandText += "', spalte14 = '" & DGVForm1.Rows(anti2).Cells("tbldmsid1").Value
-                    xCommandText += "', spalte15 = '" & DGVForm1.Rows(anti2).Cells("tblnurpfad1").Value
-                    xCommandText += "', spalte16 = '" & DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value
-                    xCommandText += "', spalte19 = '" & xFileNameOrginal
+                    xCommandText += "update tbldokumente set spalte1 = @spalte1"
+                    xCommandText += ", spalte2 = @spalte2, "
+                    xCommandText += "spalte3 = @spalte3, "
+                    xCommandText += "spalte4 = @spalte4"
+                    xCommandText += ", spalte6 = @spalte6"
+                    xCommandText += ", spalte8 = @spalte8"
+                    xCommandText += ", spalte9 = @spalte9"
+                    xCommandText += ", spalte10 = @spalte10"
+                    xCommandText += ", spalte14 = @spalte14"
+                    xCommandText += ", spalte15 = @spalte15"
+                    xCommandText += ", spalte16 = @spalte16"
+                    xCommandText += ", spalte19 = @spalte19"
 
-                    xCommandText += "', spalte21 = '" & DGVForm1.Rows(anti2).Cells("tblanzgruppe").Value
-                    xCommandText += "', spalte30 = '" & DGVForm1.Rows(anti2).Cells("spalte30").Value
-                    xCommandText += "', spalte31 = '" & DGVForm1.Rows(anti2).Cells("spalte31").Value
-                    xCommandText += "', spalte32 = '" & DGVForm1.Rows(anti2).Cells("spalte32").Value
-                    xCommandText += "', spalte33 = '" & DGVForm1.Rows(anti2).Cells("spalte33").Value
-                    xCommandText += "', spalte34 = '" & DGVForm1.Rows(anti2).Cells("spalte34").Value
-                    xCommandText += "', spalte35 = '" & DGVForm1.Rows(anti2).Cells("spalte35").Value
-                    xCommandText += "', spalte36 = '" & DGVForm1.Rows(anti2).Cells("spalte36").Value
-                    xCommandText += "', spalte37 = '" & DGVForm1.Rows(anti2).Cells("spalte37").Value
-                    xCommandText += "', spalte38 = '" & DGVForm1.Rows(anti2).Cells("spalte38").Value
-                    xCommandText += "', spalte39 = '" & DGVForm1.Rows(anti2).Cells("spalte39").Value
-                    xCommandText += "', spalte40 = '" & DGVForm1.Rows(anti2).Cells("spalte40").Value
+                    xCommandText += ", spalte21 = @spalte21"
+                    xCommandText += ", spalte30 = @spalte30"
+                    xCommandText += ", spalte31 = @spalte31"
+                    xCommandText += ", spalte32 = @spalte32"
+                    xCommandText += ", spalte33 = @spalte33"
+                    xCommandText += ", spalte34 = @spalte34"
+                    xCommandText += ", spalte35 = @spalte35"
+                    xCommandText += ", spalte36 = @spalte36"
+                    xCommandText += ", spalte37 = @spalte37"
+                    xCommandText += ", spalte38 = @spalte38"
+                    xCommandText += ", spalte39 = @spalte39"
+                    xCommandText += ", spalte40 = @spalte40"
 
 
                     If DGVForm1.Rows(anti2).Cells("lkz1").Value = True Then
                         xPosLoesch = "Gelöscht " & "DMS__" & DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value.ToString & "__" & DGVForm1.Rows(anti2).Cells("txtbildid1").Value.ToString & "__" & DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value.ToString
                         LogfilePos()
 
-                        xCommandText += "', loesch = '" & DateTime.Now
-                        xCommandText += "', loeschname = '" & Module1.xbenutzer
-                        xCommandText += "', ablagedatum = '" & DateTime.Now
+                        xCommandText += ", loesch = '" & DateTime.Now
+                        xCommandText += "', loeschname = @benutzer"
+                        xCommandText += ", ablagedatum = '" & DateTime.Now
                         xCommandText += "', ablage = 'ja', "
-                        xCommandText += "ablagename = '" & Module1.xbenutzer & "'"
+                        xCommandText += "ablagename = @benutzer"
                     Else
-                        xCommandText += "', ablage = 'nein', "
+                        xCommandText += ", ablage = 'nein', "
                         xCommandText += "aender = '" & DateTime.Now & "', "
-                        xCommandText += "aendername = '" & Module1.xbenutzer & "'"
+                        xCommandText += "aendername = @benutzer"
                     End If
 
-                    xCommandText += " where ID = " & DGVForm1.Rows(anti2).Cells("txtbildid1").Value
+                    xCommandText += " where ID = @id"
                     cmd.CommandText = xCommandText
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.AddWithValue("@spalte1", DGVForm1.Rows(anti2).Cells("txtartid1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte2", DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte3", DGVForm1.Rows(anti2).Cells("tpos1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte4", DGVForm1.Rows(anti2).Cells("bildbesch1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte6", DGVForm1.Rows(anti2).Cells("tlastwritedatum1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte8", DGVForm1.Rows(anti2).Cells("tldateilength1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte9", DGVForm1.Rows(anti2).Cells("tlfilename1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte10", DGVForm1.Rows(anti2).Cells("tlfileart1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte14", DGVForm1.Rows(anti2).Cells("tbldmsid1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte15", DGVForm1.Rows(anti2).Cells("tblnurpfad1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte16", DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value & "")
+                    cmd.Parameters.AddWithValue("@spalte19", xFileNameOrginal & "")
+                    cmd.Parameters.AddWithValue("@spalte21", DGVForm1.Rows(anti2).Cells("tblanzgruppe").Value & "")
+                    For Each spalte As String In {"spalte30", "spalte31", "spalte32", "spalte33", "spalte34", "spalte35", "spalte36", "spalte37", "spalte38", "spalte39", "spalte40"}
+                        cmd.Parameters.AddWithValue("@" & spalte, DGVForm1.Rows(anti2).Cells(spalte).Value & "")
+                    Next
+                    cmd.Parameters.AddWithValue("@benutzer", Module1.xbenutzer & "")
+                    cmd.Parameters.AddWithValue("@id", DGVForm1.Rows(anti2).Cells("txtbildid1").Value & "")
                     rowsAffected = cmd.ExecuteNonQuery()
 
                 Catch e As Exception
                     MsgBox(e.Message)
                 Finally
+                    cmd.Parameters.Clear()
                 End Try
             Else
                 If DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value = "" Then
@@ -111,63 +131,59 @@ Partial Public Class frmmivinia
                         xCommandText += "spalte6,spalte7,spalte8,spalte9,spalte10,id,spalte12,spalte13,spalte14,spalte15,spalte16,spalte17,spalte18,spalte21,spalte19,spalte24,spalte28,spalte29,"
                         xCommandText += "spalte30,spalte31,spalte32,spalte33,spalte34,spalte35,spalte36,spalte37,spalte38,spalte39,spalte40,"
                         xCommandText += "ablage,erfass,erfassname )"
-                        xCommandText += "values ('" & DGVForm1.Rows(anti2).Cells("txtartid1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value & "', '"
+                        xCommandText += "values (@spalte1, @spalte2, @spalte3, @spalte4, @spalte5, @spalte6, '1', @spalte8, @spalte9, @spalte10, "
+                        xCommandText += "@id, @spalte12, @spalte13, @spalte14, @spalte15, @spalte16, @spalte17, @spalte18, @spalte21, @spalte19, @spalte24, @spalte28, @spalte29, "
+                        xCommandText += "@spalte30, @spalte31, @spalte32, @spalte33, @spalte34, @spalte35, @spalte36, @spalte37, @spalte38, @spalte39, @spalte40, "
+                        xCommandText += "'nein', '" & DateTime.Now & "', @benutzer)"
+                        cmd.Parameters.Clear()
+                        cmd.Parameters.AddWithValue("@spalte1", DGVForm1.Rows(anti2).Cells("txtartid1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte2", DGVForm1.Rows(anti2).Cells("txtbildpfad1").Value & "")
                         If DGVForm1.Rows(anti2).Cells("tpos1").Value = "" Then
-                            xCommandText += "0', '"
+                            cmd.Parameters.AddWithValue("@spalte3", "0")
                         Else
-                            xCommandText += DGVForm1.Rows(anti2).Cells("tpos1").Value & "', '"
+                            cmd.Parameters.AddWithValue("@spalte3", DGVForm1.Rows(anti2).Cells("tpos1").Value & "")
                         End If
-                        xCommandText += DGVForm1.Rows(anti2).Cells("bildbesch1").Value & "', '"
-                        xCommandText += txtgruppe.Text & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tlastwritedatum1").Value & "', '"
-                        xCommandText += "1', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tldateilength1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tlfilename1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tlfileart1").Value & "', '"
+                        cmd.Parameters.AddWithValue("@spalte4", DGVForm1.Rows(anti2).Cells("bildbesch1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte5", txtgruppe.Text)
+                        cmd.Parameters.AddWithValue("@spalte6", DGVForm1.Rows(anti2).Cells("tlastwritedatum1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte8", DGVForm1.Rows(anti2).Cells("tldateilength1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte9", DGVForm1.Rows(anti2).Cells("tlfilename1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte10", DGVForm1.Rows(anti2).Cells("tlfileart1").Value & "")
 
                         letzteIDermittelnDoku()
 
-                        xCommandText += xnewid & "', '"
+                        cmd.Parameters.AddWithValue("@id", xnewid)
 
                         dat2a3 = DGVForm1.Rows(anti2).Cells("tlastwritedatum1").Value
                         dat2a3 = Replace(dat2a3, ".", "")
                         dat2a3 = Replace(dat2a3, ":", "")
                         dat2a3 = Replace(dat2a3, " ", "")
 
-                        xCommandText += dat2a3 & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tlfilename1").Value & dat2a3 & "." _
-                                    & DGVForm1.Rows(anti2).Cells("tlfileart1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tbldmsid1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tblnurpfad1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value & "', '"
-                        xCommandText += xpwid & "', '"
+                        cmd.Parameters.AddWithValue("@spalte12", dat2a3 & "")
+                        cmd.Parameters.AddWithValue("@spalte13", DGVForm1.Rows(anti2).Cells("tlfilename1").Value & dat2a3 & "." _
+                                    & DGVForm1.Rows(anti2).Cells("tlfileart1").Value)
+                        cmd.Parameters.AddWithValue("@spalte14", DGVForm1.Rows(anti2).Cells("tbldmsid1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte15", DGVForm1.Rows(anti2).Cells("tblnurpfad1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte16", DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte17", DGVForm1.Rows(anti2).Cells("tblordnerstruktur1").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte18", xpwid & "")
 
-                        xCommandText += DGVForm1.Rows(anti2).Cells("tblanzgruppe").Value & "', '"
-                        xCommandText += xFileNameOrginal & "', '"
-                        xCommandText += txttreekey.Text & "', '"
-                        xCommandText += xa3 & "', '"
+                        cmd.Parameters.AddWithValue("@spalte21", DGVForm1.Rows(anti2).Cells("tblanzgruppe").Value & "")
+                        cmd.Parameters.AddWithValue("@spalte19", xFileNameOrginal & "")
+                        cmd.Parameters.AddWithValue("@spalte24", txttreekey.Text)
+                        cmd.Parameters.AddWithValue("@spalte28", xa3 & "")
                         If DGVForm1.Rows(anti2).Cells("tbl1bildid").Value = Nothing Then
-                            xCommandText += xnewid & "', '"
+                            cmd.Parameters.AddWithValue("@spalte29", xnewid & "")
                         Else
-                            xCommandText += DGVForm1.Rows(anti2).Cells("tbl1bildid").Value & "', '"
+                            cmd.Parameters.AddWithValue("@spalte29", DGVForm1.Rows(anti2).Cells("tbl1bildid").Value & "")
                             wfrage = "J"
                         End If
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte30").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte31").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte32").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte33").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte34").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte35").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte36").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte37").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte38").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte39").Value & "', '"
-                        xCommandText += DGVForm1.Rows(anti2).Cells("spalte40").Value & "', '"
+                        For Each spalte As String In {"spalte30", "spalte31", "spalte32", "spalte33", "spalte34", "spalte35", "spalte36", "spalte37", "spalte38", "spalte39", "spalte40"}
+                            cmd.Parameters.AddWithValue("@" & spalte, DGVForm1.Rows(anti2).Cells(spalte).Value & "")
+                        Next
 
 
-                        xCommandText += "nein', '" & DateTime.Now & "', '" & xbenutzer & "')"
+                        cmd.Parameters.AddWithValue("@benutzer", xbenutzer & "")
                         cmd.CommandText = xCommandText
                         If DGVForm1.Rows(anti2).Cells("lkz1").Value = True Then
                             wfrage = "J"
@@ -181,7 +197,7 @@ Partial Public Class frmmivinia
                         MsgBox(xCommandText)
                         MsgBox(e.Message)
                     Finally
-
+                        cmd.Parameters.Clear()
                     End Try
                 Else
                     wfrage = "J"
@@ -215,18 +231,23 @@ Partial Public Class frmmivinia
                             con.Open()
                         Catch ex As Exception
                         End Try
-                        xCommandText = "update tbldokumente set spalte1 = '" & DGVForm1.Rows(anti2).Cells("txtartid1").Value
-                        xCommandText += "', loesch = '" & DateTime.Now
-                        xCommandText += "', loeschname = '" & Module1.xbenutzer
-                        xCommandText += "', ablagedatum = '" & DateTime.Now
+                        xCommandText = "update tbldokumente set spalte1 = @spalte1"
+                        xCommandText += ", loesch = '" & DateTime.Now
+                        xCommandText += "', loeschname = @benutzer"
+                        xCommandText += ", ablagedatum = '" & DateTime.Now
                         xCommandText += "', ablage = 'ja', "
-                        xCommandText += "ablagename = '" & Module1.xbenutzer & "'"
+                        xCommandText += "ablagename = @benutzer"
                         xCommandText += " where ID = " & xnewid
                         cmd.CommandText = xCommandText
+                        cmd.Parameters.Clear()
+                        cmd.Parameters.AddWithValue("@spalte1", DGVForm1.Rows(anti2).Cells("txtartid1").Value & "")
+                        cmd.Parameters.AddWithValue("@benutzer", Module1.xbenutzer & "")
                         rowsAffected = cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(xCommandText)
                         MsgBox(ex.Message)
+                    Finally
+                        cmd.Parameters.Clear()
                     End Try
                     Exit For
 
