@@ -139,7 +139,7 @@ Partial Public Class frmmivinia
 
                 Me.Cursor = Cursors.WaitCursor
 
-                Dim Objekt_Name As String = ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen_vor(xbildpfad, DGVForm1.Rows(xzähler).Cells("txtbildpfad").Value)
+                Dim Objekt_Name As String = ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen_vor(xbildpfad, DGVFormDokumente.Rows(xzähler).Cells("txtbildpfad").Value)
                 Dim xdateiinhalt As String = ObjektStreamIMG.objekt_stream_MyFreeArchiv_anlegen(Objekt_Name, xnewid, xDateizähler)
                 MsgBox(xdateiinhalt)
 
