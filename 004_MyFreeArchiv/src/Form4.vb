@@ -165,7 +165,7 @@ Public Class Form4
         xShell = CreateObject("WScript.Shell")
         Try
             ' Reverses the password change made by Button1, back to the default password.
-            xShell.Run("" & xdbpath & "gsec.exe -user SYSDBA -password CHANGE_ME -modify SYSDBA -pw masterkey", 0)
+            xShell.Run("""" & xdbpath & "gsec.exe"" -user SYSDBA -password CHANGE_ME -modify SYSDBA -pw masterkey", 0)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -370,14 +370,17 @@ Public Class WerkzeugTests
 
     <Fact>
     Public Sub Form4SetztDasFirebirdPasswortMitGsecZurueck()
-        ' gsec.exe in the database folder (LaufwerkServerFB) stands for Firebird's gsec and notes
-        ' how WScript.Shell started it.
+        ' gsec.exe in the database folder (LaufwerkServerFB), here one whose name has a blank,
+        ' stands for Firebird's gsec and notes how WScript.Shell started it.
+        Dim ordner As String = Path.Combine(umgebung.Ordner, "Firebird 3")
+        Directory.CreateDirectory(ordner)
         Dim aufruf As String = Path.Combine(umgebung.Ordner, "gsec-aufruf.txt")
-        Dim gsec As String = Path.Combine(umgebung.Ordner, "gsec.exe")
+        Dim gsec As String = Path.Combine(ordner, "gsec.exe")
         File.WriteAllText(gsec, "#!/bin/sh" & vbLf & "echo ""$@"" > '" & aufruf & "'" & vbLf)
-        Testumgebung.Ausfuehren("chmod", "+x " & gsec)
+        Testumgebung.Ausfuehren("chmod", "+x """ & gsec & """")
         Dim texte = Maske(Of Form4)(
             Sub(f, m)
+                xdbpath = ordner & "/"
                 f.Button7.PerformClick()
                 Dim ende As Date = Date.Now.AddSeconds(10)
                 Do Until File.Exists(aufruf) OrElse Date.Now > ende
