@@ -413,10 +413,11 @@ Partial Public Class frmimportsynchro
                             Dim i1 As Integer = cmd.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
-                        ' A failed insert shows the statement and the error, then stops processing
-                        ' all remaining rows.
+                        ' A failed insert shows the statement and the error, flags the package as
+                        ' an error and stops processing all remaining rows.
                         MsgBox(xCommandText)
                         MsgBox(ex.Message)
+                        xFehler = "J"
                         Exit For
                     End Try
                 Else

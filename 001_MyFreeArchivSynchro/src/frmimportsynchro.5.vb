@@ -126,6 +126,10 @@ Partial Public Class frmimportsynchro
                     Catch ex As Exception
                         MsgBox("1")
                         MsgBox(ex.Message)
+                        ' The package goes to Fehler and the original stays, so it can be
+                        ' imported again.
+                        xFehler = "J"
+                        GoTo skipschritt1
                     Finally
                         con.Close()
                         cmd.Parameters.Clear()
@@ -308,6 +312,7 @@ Partial Public Class frmimportsynchro
                     DatenSatzPrüfenDatenbankDGVForm1()
                     DatenSatzPrüfenDatenbankDGVForm1Gefunden()
                     BearbeitenDokumenteDGVForm1()
+                    If xFehler = "J" Then GoTo skipschritt1
                     ' On success the package file is removed from the inbox, and only the original
                     ' file is kept, in the archive.
                     If IO.File.Exists(ImagePathBox.Text) Then

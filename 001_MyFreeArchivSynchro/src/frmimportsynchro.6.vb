@@ -176,6 +176,10 @@ Partial Public Class frmimportsynchro
                             Catch ex As Exception
                                 MsgBox("1")
                                 MsgBox(ex.Message)
+                                ' The JPL file goes to Fehler and the original stays, so it can be
+                                ' imported again.
+                                xFehler = "J"
+                                GoTo naechste1
                             Finally
                                 con.Close()
                             End Try
@@ -386,6 +390,7 @@ Partial Public Class frmimportsynchro
                                 '  neu eintragen
                                 ' ''Hauptdatei , Details, Keys, ID/Datei
                                 BearbeitenDokumenteDGVForm1()
+                                If xFehler = "J" Then GoTo naechste1
 
                                 '      Dateien löschen  jpl
                                 If System.IO.File.Exists(ImagePathBox.Text) = True Then
@@ -415,7 +420,8 @@ Partial Public Class frmimportsynchro
 
                     End If
                 End If
-' Reached after the licence limit or a missing original, both with xFehler set to "J".
+' Reached after the licence limit, a missing original or a row the database refused, all with
+' xFehler set to "J".
 naechste1:
 
             End If

@@ -115,6 +115,34 @@ Public Class SynchroTests
         Assert.Equal(1, CInt(umgebung.Sql("select count(*) from tbldokumente where spalte9 = 'NOTIZ' and " & Schluessel & " = @p0", "N-" & schritt)))
     End Sub
 
+    ''' <summary>
+    ''' A row that the database refuses (a key too long for the document's column, 60, or also for
+    ''' tbldokumentedaten's, 254) leaves the .jpl in Fehler and the original in place.
+    ''' </summary>
+    <Theory>
+    <InlineData("Timer1_Tick", 100)>
+    <InlineData("Timer1_Tick", 300)>
+    <InlineData("Button6_Click", 100)>
+    <InlineData("Button6_Click", 300)>
+    Public Sub AbgelehnterDatensatzBleibtZumNeuenImport(ByVal schritt As String, ByVal laenge As Integer)
+        Original("abgelehnt.pdf")
+        JplSchreiben("Beleg7.jpl", "abgelehnt.pdf", New String("A"c, laenge))
+
+        Using New Meldungen()
+            Dim f As New Synchro.frmimportsynchro()
+            Try
+                f.Show()
+                Handler(f, schritt)
+            Finally
+                f.Close()
+                f.Dispose()
+            End Try
+        End Using
+
+        Assert.True(File.Exists(Path.Combine(jpl, "Fehler", "Beleg7.jpl")))
+        Assert.True(File.Exists(Path.Combine(jpldok, "abgelehnt.pdf")))
+    End Sub
+
     ''' <summary>The .jpl of a PDF never replaces one that still waits for its import.</summary>
     <Theory>
     <InlineData("Timer3_Tick")>
