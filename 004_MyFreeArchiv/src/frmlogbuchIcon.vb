@@ -505,6 +505,7 @@ Public Class frmlogbuchIcon
     End Sub
 
     Private Sub btnrueckwaerts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnrueckwaerts.Click
+        If DGVForm1.Rows.Count = 0 Then Exit Sub
         Rueckwaerts()
         FelderLesen()
         txtModus.Text = "Z"
@@ -513,6 +514,7 @@ Public Class frmlogbuchIcon
     End Sub
 
     Private Sub btnvorwaerts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnvorwaerts.Click
+        If DGVForm1.Rows.Count = 0 Then Exit Sub
         Vorwaerts()
         FelderLesen()
         txtModus.Text = "Z"

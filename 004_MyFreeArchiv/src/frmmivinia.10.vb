@@ -196,6 +196,7 @@ Partial Public Class frmmivinia
                     Catch e As Exception
                         MsgBox(xCommandText)
                         MsgBox(e.Message)
+                        wfrage = "J"
                     Finally
                         cmd.Parameters.Clear()
                     End Try

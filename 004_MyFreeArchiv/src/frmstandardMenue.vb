@@ -1326,6 +1326,7 @@ Public Class frmstandardMenue
             Neu = New TreeNode(CStr(txtneuerregister.Text & "," & CInt(txtebene.Text) + 1 & "," & CInt(txtmaxnummer.Text) + 1))
 
             TreeView1.SelectedNode.Nodes.Add(Neu)
+            txtmaxnummer.Text += +1
             xtreename = Nothing
             xTreeView1Tag1("xx", TreeView1.Nodes).ToString()
             DateiAufbauenMenueClientNeu()
