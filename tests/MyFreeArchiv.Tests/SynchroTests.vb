@@ -128,16 +128,7 @@ Public Class SynchroTests
         Original("abgelehnt.pdf")
         JplSchreiben("Beleg7.jpl", "abgelehnt.pdf", New String("A"c, laenge))
 
-        Using New Meldungen()
-            Dim f As New Synchro.frmimportsynchro()
-            Try
-                f.Show()
-                Handler(f, schritt)
-            Finally
-                f.Close()
-                f.Dispose()
-            End Try
-        End Using
+        Meldungstexte(Sub(f) Handler(f, schritt))
 
         Assert.True(File.Exists(Path.Combine(jpl, "Fehler", "Beleg7.jpl")))
         Assert.True(File.Exists(Path.Combine(jpldok, "abgelehnt.pdf")))
@@ -232,6 +223,11 @@ Public Class SynchroTests
 
     ''' <summary>Starts the form as the program does (Load), runs the step, answers message boxes, closes it.</summary>
     Private Sub Ablauf(ByVal schritt As Action(Of Synchro.frmimportsynchro))
+        Assert.Empty(Meldungstexte(schritt))
+    End Sub
+
+    ''' <summary>As Ablauf, for a step that shows messages: returns their texts.</summary>
+    Private Shared Function Meldungstexte(ByVal schritt As Action(Of Synchro.frmimportsynchro)) As List(Of String)
         Using m As New Meldungen()
             Dim f As New Synchro.frmimportsynchro()
             Try
@@ -241,9 +237,9 @@ Public Class SynchroTests
                 f.Close()
                 f.Dispose()
             End Try
-            Assert.Empty(m.Texte)
+            Return m.Texte
         End Using
-    End Sub
+    End Function
 
     Private Shared Sub Handler(ByVal f As Form, ByVal name As String)
         GetType(Synchro.frmimportsynchro).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
